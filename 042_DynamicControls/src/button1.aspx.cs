@@ -1,0 +1,13 @@
+namespace DynamicControls {
+    using System.Web;
+    using System.Web.SessionState;
+    using System.Web.UI;
+    using System.Web.UI.WebControls;
+    using System.Web.UI.HtmlControls;
+    
+    public class PanelButtonPage : System.Web.UI.Page {
+        private System.Web.UI.WebControls.PlaceHolder ControlsPlaceHolder;
+        private System.Web.UI.WebControls.Panel ButtonPanel;
+        private System.Web.UI.WebControls.Button AddButton;
+    }
+}

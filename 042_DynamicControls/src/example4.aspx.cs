@@ -1,0 +1,15 @@
+namespace DynamicControls {
+    using System.Data.OleDb;
+    using System.Web;
+    using System.Web.SessionState;
+    using System.Web.UI;
+    using System.Web.UI.WebControls;
+    using System.Web.UI.HtmlControls;
+    
+    public class LabelFormPage : System.Web.UI.Page {
+        private System.Web.UI.WebControls.Button ButtonAdd;
+        private System.Web.UI.WebControls.TextBox TextBox1;
+        private System.Web.UI.WebControls.Button GetListButton;
+        private System.Web.UI.WebControls.PlaceHolder ControlsPlaceHolder;
+    }
+}

@@ -1,0 +1,11 @@
+namespace DynamicControls {
+    using System.Web;
+    using System.Web.SessionState;
+    using System.Web.UI;
+    using System.Web.UI.WebControls;
+    using System.Web.UI.HtmlControls;
+    
+    public class HolderPage10 : System.Web.UI.Page {
+        private System.Web.UI.WebControls.PlaceHolder LabelPlaceHolder;
+    }
+}

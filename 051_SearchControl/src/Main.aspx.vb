@@ -1,0 +1,37 @@
+Public Class Main
+    Inherits System.Web.UI.Page
+
+#Region " Web Form Designer Generated Code "
+
+    'This call is required by the Web Form Designer.
+    <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
+
+    End Sub
+
+    Private Sub Page_Init(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Init
+        'CODEGEN: This method call is required by the Web Form Designer
+        'Do not modify it using the code editor.
+        InitializeComponent()
+    End Sub
+
+#End Region
+
+    Private Sub Page_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        If IsPostBack Then
+        Else
+            ' The control is created only on the first request.
+            Dim WebControl As New SearchControl
+            Dim i As Integer
+
+            ' Only direct children of the page are checked; the search control is added to each
+            ' HtmlForm found there.
+            For i = 0 To Me.Controls.Count - 1
+                If Me.Controls(i).GetType Is GetType(System.Web.UI.HtmlControls.HtmlForm) Then
+                    CType(CType(Me.Controls(i), System.Web.UI.HtmlControls.HtmlForm), System.Web.UI.Control).Controls.Add(WebControl)
+                End If
+            Next
+
+        End If
+    End Sub
+
+End Class

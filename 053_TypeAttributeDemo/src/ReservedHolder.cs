@@ -1,0 +1,5 @@
+namespace TypeAttributeDemo {
+    
+    public class ReservedHolder {
+    }
+}

@@ -1,0 +1,7 @@
+namespace TypeAttributeDemo {
+    
+    public abstract class WorkerBase {
+        
+        public abstract void MyMethod();
+    }
+}

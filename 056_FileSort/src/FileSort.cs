@@ -1,0 +1,186 @@
+using System;
+using System.Collections;
+using System.Diagnostics;
+using System.IO;
+using System.Runtime.CompilerServices;
+using Microsoft.VisualBasic;
+using Microsoft.VisualBasic.CompilerServices;
+namespace FileSort
+{
+    public class Main
+    {
+        private static bool ValidCommandLine(string CommandLine)
+        {
+            return Sorter.Valid(CommandLine);
+        }
+        private static IEnumerator GetEnumerator(string CommandLine)
+        {
+            // Splits the raw process command line on both comma and space, ignoring the passed
+            // argument. Doubled separators yield empty entries, which fail the File.Exists check
+            // and are skipped.
+            return Interaction.Command().Split(", ".ToCharArray()).GetEnumerator();
+        }
+        private static void ProcessEach(string CommandLine)
+        {
+            ProcessEach(GetEnumerator(CommandLine));
+        }
+        private static void ProcessEach(IEnumerator Enumerator)
+        {
+            while (Enumerator.MoveNext())
+            {
+                // Entries naming no existing file are skipped silently.
+                if (ValidCommandLine(StringType.FromObject(Enumerator.Current)))
+                {
+                    Sorter.Sort(StringType.FromObject(Enumerator.Current));
+                }
+            }
+        }
+        public static void Process(string CommandLine)
+        {
+            if (Help.WantsHelp(CommandLine))
+            {
+                Help.Show();
+            }
+            else
+            {
+                ProcessEach(CommandLine);
+            }
+        }
+        [STAThread]
+        public static void Start()
+        {
+            Process(Interaction.Command());
+        }
+    }
+    public partial class Sorter
+    {
+        private string FFileName;
+        public string FileName
+        {
+            get
+            {
+                return FFileName;
+            }
+            set
+            {
+                FFileName = value;
+            }
+        }
+        private ArrayList FData = new ArrayList();
+        private FileSystemWatcher Watcher;
+        private void OnCreated(object sender, FileSystemEventArgs e)
+        {
+            Console.WriteLine("Created: " + e.FullPath);
+        }
+        public Sorter(string AFileName)
+        {
+            FFileName = AFileName;
+            AddWatcher();
+        }
+        public void Read()
+        {
+            TextReader Reader = File.OpenText(FFileName);
+            try
+            {
+                // Peek returns -1 at end of stream, so every line, including empty ones, is added.
+                while (Reader.Peek() != -1)
+                    FData.Add(Reader.ReadLine());
+            }
+            finally
+            {
+                Reader.Close();
+            }
+        }
+        private void WriteElapsedTime(double Elapsed)
+        {
+            Debug.WriteLine(string.Format("Elapsed milliseconds: {0} ", Elapsed));
+        }
+        public void TimedSort()
+        {
+            // Timer counts seconds since midnight, so the logged value is seconds despite its
+            // label, and a run crossing midnight gives a negative difference.
+            double Start = DateAndTime.Timer;
+            Sort();
+            WriteElapsedTime(DateAndTime.Timer - Start);
+        }
+        public void Sort()
+        {
+            FData.Sort(new StringComparer());
+        }
+        private string TempFileName()
+        {
+            // GetTempFileName creates an empty file in the temp folder and only its name is reused
+            // here, so the output goes to the parent of the current working directory.
+            return (@"..\" + Path.GetFileName(Path.GetTempFileName()));
+        }
+        public void Write()
+        {
+            TextWriter Writer = File.CreateText(TempFileName());
+            IEnumerator en;
+            en = FData.GetEnumerator();
+            try
+            {
+                while (en.MoveNext())
+                    Writer.WriteLine(RuntimeHelpers.GetObjectValue(en.Current));
+            }
+            finally
+            {
+                Writer.Close();
+            }
+        }
+        private void Run()
+        {
+            Read();
+            TimedSort();
+            Write();
+        }
+        public static bool Valid(string CommandLine)
+        {
+            return File.Exists(CommandLine);
+        }
+    }
+    public class Help
+    {
+        private static bool ContainsHelpSwitch(string CommandLine)
+        {
+            // An empty command line counts as a help request. The "-HELP" test is already covered
+            // by "-H", and any argument containing "-h" in any case, such as a file name, triggers
+            // help.
+            return (CommandLine.IndexOf("-?") > -1 | CommandLine.ToUpper().IndexOf("-H") > -1 | CommandLine.ToUpper().IndexOf("-HELP") > -1 | StringType.StrCmp(CommandLine, "", false) == 0);
+        }
+        public static bool WantsHelp(string CommandLine)
+        {
+            return ContainsHelpSwitch(CommandLine);
+        }
+        public static string Usage()
+        {
+            return ("Usage: filesort filename.txt | [-h,-?-help] \r\nSorts lines of text in file\r\n" + "-h|-?-help - Displays the help message\r\n");
+        }
+        public static void Show()
+        {
+            Console.WriteLine(Usage());
+        }
+    }
+    public class StringComparer : IComparer
+    {
+        public int Compare(object x, object y)
+        {
+            int TempCompare = 0;
+            try
+            {
+                // Compares only the first three characters, so lines sharing a prefix may end up
+                // in any relative order, since ArrayList.Sort is not stable. Substring throws when
+                // either string is shorter than three characters, and the catch then compares the
+                // whole strings instead.
+                TempCompare = string.Compare(x.ToString().Substring(0, 3), y.ToString().Substring(0, 3));
+            }
+            catch (Exception ex)
+            {
+                ProjectData.SetProjectError(ex);
+                TempCompare = string.Compare(x.ToString(), y.ToString());
+                ProjectData.ClearProjectError();
+            }
+            return TempCompare;
+        }
+    }
+}
