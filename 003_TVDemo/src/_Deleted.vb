@@ -6,7 +6,6 @@ Partial Public Class _Deleted
   <STAThread()> _
   Public Shared Sub Main()
     ' The player is an ActiveX control, which needs an STA thread.
-    System.Threading.Thread.CurrentThread.ApartmentState = System.Threading.ApartmentState.STA
     Application.Run(New Form1)
   End Sub
 

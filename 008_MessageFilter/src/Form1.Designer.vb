@@ -3,6 +3,16 @@ Partial Class Form1
 
 #Region " Windows Form Designer generated code "
 
+    Public Sub New()
+        MyBase.New()
+
+        'This call is required by the Windows Form Designer.
+        InitializeComponent()
+
+        'Add any initialization after the InitializeComponent() call
+        Application.AddMessageFilter(Me)
+    End Sub
+
     Friend WithEvents RichTextBox1 As System.Windows.Forms.RichTextBox
     'Required by the Windows Form Designer
 

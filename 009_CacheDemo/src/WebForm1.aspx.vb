@@ -55,7 +55,7 @@ Partial Public Class WebForm1
 
     End Sub
 
-    Private Sub DataGrid1_PageIndexChanged(ByVal source As Object, ByVal e As System.Web.UI.WebControls.DataGridPageChangedEventArgs)
+    Private Sub DataGrid1_PageIndexChanged(ByVal source As Object, ByVal e As System.Web.UI.WebControls.DataGridPageChangedEventArgs) Handles DataGrid1.PageIndexChanged
         DataGrid1.CurrentPageIndex = e.NewPageIndex
         BindData(Query(FSortColumn))
     End Sub
@@ -107,6 +107,10 @@ Partial Public Class WebForm1
             End If
         End Set
     End Property
+
+    Private Sub AddToCache(ByVal Column As String, ByVal Table As DataTable)
+        CachedTable(Column) = Table
+    End Sub
 
     Private Sub Changed()
         If Me.CachedTable(FSortColumn) Is Nothing Then

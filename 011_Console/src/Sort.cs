@@ -51,6 +51,10 @@ namespace Console
 			// which sorts first and prints as a blank line.
 			DoCommand(input.Split(", ".ToCharArray()));
 		}
+		static void DoCommand(string[] Args)
+		{
+			new Sort(Args).Process();
+		}
 		void Process()
 		{
 			Sort _with1 = this;

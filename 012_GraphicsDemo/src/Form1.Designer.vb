@@ -1,6 +1,11 @@
 Partial Class Form1
  Inherits System.Windows.Forms.Form
 
+Public Sub New()
+   MyBase.New()
+   InitializeComponent()
+End Sub
+
 Protected Overloads Overrides Sub Dispose(ByVal disposing As Boolean)
    If disposing Then
       If Not (components Is Nothing) Then

@@ -76,7 +76,7 @@ End Sub
 
 Private Sub DrawText(ByVal G As Graphics)
    ' Relative path, resolved against the working directory.
-   Dim IMG As New Bitmap("..\..\Images\VBNET.jpg")
+   Dim IMG As New Bitmap("../../Images/VBNET.jpg")
    Dim TB As New TextureBrush(IMG)
    Dim F As New Font("Garamond", 50, FontStyle.Bold, GraphicsUnit.Pixel, 0)
    G.DrawString("UNLEASHED", F, TB, 10, 10)

@@ -33,6 +33,7 @@ Partial Class Form1
         Me.button5 = New System.Windows.Forms.Button
         Me.button2 = New System.Windows.Forms.Button
         Me.button3 = New System.Windows.Forms.Button
+        Me.button7 = New System.Windows.Forms.Button
         Me.SuspendLayout()
         '
         'button1
@@ -83,11 +84,19 @@ Partial Class Form1
         Me.button3.TabIndex = 2
         Me.button3.Text = "ArrayList"
         '
+        'button7
+        '
+        Me.button7.Location = New System.Drawing.Point(16, 232)
+        Me.button7.Name = "button7"
+        Me.button7.Size = New System.Drawing.Size(136, 23)
+        Me.button7.TabIndex = 4
+        Me.button7.Text = "Block Scope"
+        '
         'Form1
         '
         Me.AutoScaleBaseSize = New System.Drawing.Size(6, 15)
         Me.ClientSize = New System.Drawing.Size(292, 268)
-        Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.button6, Me.button5, Me.button4, Me.button3, Me.button2, Me.button1})
+        Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.button7, Me.button6, Me.button5, Me.button4, Me.button3, Me.button2, Me.button1})
         Me.Name = "Form1"
         Me.Text = "Form1"
         Me.ResumeLayout(False)

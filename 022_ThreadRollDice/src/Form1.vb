@@ -50,6 +50,14 @@ Partial Public Class Form1
         Score()
     End Sub
 
+    Private Sub RollDice()
+        Dim i As Integer
+        For i = 0 To FDice.Length - 1
+            System.Threading.ThreadPool.QueueUserWorkItem(AddressOf FDice(i).Roll, Me.CreateGraphics())
+        Next
+        Dice.Done.WaitOne()
+    End Sub
+
     Private Sub Form1_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles MyBase.Paint
         Dim i As Integer
         For i = 0 To FDice.Length - 1

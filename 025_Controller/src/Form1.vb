@@ -7,11 +7,11 @@ Partial Public Class Form1
 
     'This call is required by the Windows Form Designer.
     InitializeComponent()
+    FSorter = New Sorter(Command())
 
   End Sub
 
   <System.STAThread()> Public Shared Sub Main()
-    System.Threading.Thread.CurrentThread.ApartmentState = System.Threading.ApartmentState.STA
     System.Windows.Forms.Application.Run(New Form1())
   End Sub
 

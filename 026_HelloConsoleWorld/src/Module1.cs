@@ -7,6 +7,7 @@ namespace HelloConsoleWorld
     {
         public static void Main()
         {
+            HelloConsoleWorld.Main.ShowGreeting();
         }
     }
 

@@ -150,7 +150,7 @@ Public Class Form1
 
     Private ReadOnly Property Target() As String
         Get
-            Return "C:\Books\Caldemex\VISUAL BASIC .NET UNLEASHED\Source\Chapter 6\ReflectionEventDemo\bin\ReflectionEventDemo.exe"
+            Return Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "ReflectionEventDemo.exe")
         End Get
     End Property
 

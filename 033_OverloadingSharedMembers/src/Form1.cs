@@ -24,7 +24,6 @@ namespace OverloadingSharedMembers
 		[STAThread]
 		public static void Main()
 		{
-			System.Threading.Thread.CurrentThread.ApartmentState = System.Threading.ApartmentState.STA;
 			Application.Run(new Form1());
 		}
 		

@@ -31,7 +31,16 @@ namespace ImagingDemo
         public static void Main()
         {
             // Sets the thread to single-threaded apartment before the form runs.
-            Thread.CurrentThread.ApartmentState = System.Threading.ApartmentState.STA; Application.Run(new Form1());
+            Application.Run(new Form1());
+        }
+
+        public Form1()
+        {
+            InitializeComponent();
+            Load += Form1_Load;
+            Paint += Form1_Paint;
+            _ComboBox1.SelectedIndexChanged += ComboBox1_SelectedIndexChanged;
+            _Button1.Click += Button1_Click;
         }
 
         // Overridden to dispose declared nonstandard components 

@@ -40,6 +40,8 @@ Public Class Indexed
         Set(ByVal NewIndex As Integer)
             ' The string named Name moves to NewIndex, and the string there takes its old slot.
             ' Name must be present.
+            Validate(Name)
+            Validate(NewIndex)
             Swap(Names(Name), NewIndex)
         End Set
     End Property

@@ -141,5 +141,14 @@ namespace ModalDialogDemo
 		private void Button2_Click(System.Object sender, System.EventArgs e) {
 			CreateButton((Button) sender);
 		}
+
+		private void CreateButton(Button button) {
+			Button clone = new Button();
+			clone.Name = UniqueName();
+			clone.Text = button.Text;
+			clone.Size = button.Size;
+			clone.Location = new Point(button.Left, button.Top + (this.Controls.Count - 1) * (button.Height + 8));
+			this.Controls.Add(clone);
+		}
 	}
 }

@@ -12,9 +12,11 @@ Public Class Form1
 
     Private Function LoadListBox(ByVal Count As Integer) As Integer
         ' Bounds are inclusive: Count 100000 adds 100,001 items.
+        ListBox1.BeginUpdate() ' Mono lays the list out again on every Add otherwise
         For CurVal As Integer = 0 To Count
             ListBox1.Items.Add(CurVal)
         Next
+        ListBox1.EndUpdate()
         Return (Count)
     End Function
 
@@ -27,6 +29,7 @@ Public Class Form1
         ' EndInvoke below returns its result once it has run.
         Dim result As IAsyncResult = Me.BeginInvoke(New Invoker(AddressOf LoadListBox), [mds])
         'Do Some other work 
+        Application.DoEvents() ' Mono's EndInvoke on the UI thread does not run the queued call itself
         MsgBox(EndInvoke(result).ToString)
         MsgBox(result.IsCompleted)
 

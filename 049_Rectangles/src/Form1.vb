@@ -10,11 +10,9 @@ Public Class Form1
 
     End Sub
 
-    Shared Sub Main()
+    <STAThread()> Shared Sub Main()
         ' Windows Forms needs a single-threaded apartment, so this is set before the message loop
         ' starts.
-        System.Threading.Thread.CurrentThread.ApartmentState = _
-            System.Threading.ApartmentState.STA
         Application.Run(New Form1)
     End Sub
 

@@ -7,6 +7,7 @@ Public Class SearchControl
 
     'This call is required by the Web Form Designer.
     <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
+        Dim configurationAppSettings As System.Configuration.AppSettingsReader = New System.Configuration.AppSettingsReader
         Me.SqlConnection1 = New System.Data.SqlClient.SqlConnection
         Me.Adapter = New System.Data.SqlClient.SqlDataAdapter
         Me.SqlDeleteCommand1 = New System.Data.SqlClient.SqlCommand
@@ -16,8 +17,7 @@ Public Class SearchControl
         '
         'SqlConnection1
         '
-        Me.SqlConnection1.ConnectionString = "data source=dbserver.example;initial catalog=Northwind;integrated security=SSPI;persist se" & _
-        "curity info=False;user id=appuser;workstation id=webhost.example;packet size=4096"
+        Me.SqlConnection1.ConnectionString = CType(configurationAppSettings.GetValue("SqlConnection1.ConnectionString", GetType(System.String)), String)
         '
         'Adapter
         '

@@ -12,6 +12,11 @@ namespace TypeAttributeDemo
         #region "Windows Form Designer generated code "
         private System.ComponentModel.IContainer components;
 
+        public AddOneFormF()
+        {
+            InitializeComponent();
+        }
+
         /// <summary>
         /// Windows Forms needs its UI thread in a single-threaded apartment, and this attribute
         /// requests it before Main runs.
@@ -22,7 +27,7 @@ namespace TypeAttributeDemo
             System.Threading.Thread.CurrentThread.ApartmentState = System.Threading.ApartmentState.STA;
             // Run shows the form and pumps messages on this thread, returning only after that form
             // closes.
-            Application.Run(new Form1());
+            Application.Run(new AddOneForm());
         }
         [System.Diagnostics.DebuggerStepThrough()]
         private void InitializeComponent()

@@ -14,10 +14,14 @@ namespace TypeAttributeDemo {
         
         private System.ComponentModel.IContainer components;
         
+        public DemoAddOneForm() {
+            this.InitializeComponent();
+        }
+        
         [System.STAThreadAttribute()]
         public static void Main() {
             System.Threading.Thread.CurrentThread.ApartmentState = System.Threading.ApartmentState.STA;
-            System.Windows.Forms.Application.Run(new Form1());
+            System.Windows.Forms.Application.Run(new AddOneForm());
         }
         
         internal virtual System.Windows.Forms.Button Button1 {

@@ -13,6 +13,11 @@ namespace TypeAttributeDemo
 		#region "Windows Form Designer generated code "
 		private System.ComponentModel.IContainer components;
 
+		public _Deleted()
+		{
+			InitializeComponent();
+		}
+
         /// <summary>
         /// Windows Forms needs its UI thread in a single-threaded apartment, and this attribute
         /// requests it before Main runs.
@@ -23,7 +28,7 @@ namespace TypeAttributeDemo
 			System.Threading.Thread.CurrentThread.ApartmentState = System.Threading.ApartmentState.STA;
             // Run shows the form and pumps messages on this thread, returning only after that form
             // closes.
-            Application.Run(new Form1());
+            Application.Run(new AddOneForm());
 		}
 		[DebuggerStepThrough()]
 		private void InitializeComponent()

@@ -10,7 +10,6 @@ Public Class Form1
   End Sub
 
   <System.STAThread()> Public Shared Sub Main()
-    System.Threading.Thread.CurrentThread.ApartmentState = System.Threading.ApartmentState.STA
     System.Windows.Forms.Application.Run(New Form1())
   End Sub
 

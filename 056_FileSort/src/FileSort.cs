@@ -5,6 +5,8 @@ using System.IO;
 using System.Runtime.CompilerServices;
 using Microsoft.VisualBasic;
 using Microsoft.VisualBasic.CompilerServices;
+// The entry point: class Main can't hold a method named Main, so the program starts Main.Start here.
+FileSort.Main.Start();
 namespace FileSort
 {
     public class Main
@@ -72,6 +74,13 @@ namespace FileSort
         {
             Console.WriteLine("Created: " + e.FullPath);
         }
+        private void AddWatcher()
+        {
+            // Watches the folder Write puts the sorted file in.
+            Watcher = new FileSystemWatcher(Path.GetFullPath(".."));
+            Watcher.Created += OnCreated;
+            Watcher.EnableRaisingEvents = true;
+        }
         public Sorter(string AFileName)
         {
             FFileName = AFileName;
@@ -127,6 +136,10 @@ namespace FileSort
             {
                 Writer.Close();
             }
+        }
+        public static void Sort(string FileName)
+        {
+            new Sorter(FileName).Run();
         }
         private void Run()
         {

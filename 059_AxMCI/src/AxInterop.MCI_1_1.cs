@@ -35,6 +35,10 @@ namespace AxMCI {
         /// </summary>
         private System.Windows.Forms.AxHost.ConnectionPointCookie cookie;
         
+        public AxMMControl() : 
+                base("c1a8af25-1257-101b-8fb0-0020af039ca3") {
+        }
+        
         /// <summary>
         /// Every property carries DesignerSerializationVisibility.Hidden, so the designer writes
         /// none of them into generated code. The control's state is persisted through AxHost's own

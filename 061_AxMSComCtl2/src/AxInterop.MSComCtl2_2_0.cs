@@ -32,6 +32,11 @@ namespace AxMSComCtl2
         /// </summary>
         private System.Windows.Forms.AxHost.ConnectionPointCookie cookie;
 
+        public AxDTPicker() :
+                base("20dd1b9e-87c4-11d1-8be3-0000f8754da1")
+        {
+        }
+
         [DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden), DispId(10)]
         public virtual MSComCtl2.FormatConstants Format
         {

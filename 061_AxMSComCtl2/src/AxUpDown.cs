@@ -44,6 +44,10 @@ namespace AxMSComCtl2
         private EventHandler downClickHandler;
         private EventHandler changeHandler;
 
+        public AxUpDown() : base("603c7e80-87c2-11d1-8be3-0000f8754da1")
+        {
+        }
+
         /// <summary>
         /// Every add and remove lock this instance, so subscribers attaching from several threads
         /// cannot lose each other's handlers.

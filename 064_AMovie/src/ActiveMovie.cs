@@ -843,7 +843,7 @@ namespace AMovie
 
         public virtual void Dispose()
         {
-            this.Finalize();
+            typeof(object).GetMethod("Finalize", System.Reflection.BindingFlags.NonPublic | System.Reflection.BindingFlags.Instance).Invoke(this, null);
             // Finalization is suppressed after the cleanup call, so the finalizer does not run a
             // second time on this object.
             System.GC.SuppressFinalize(this);

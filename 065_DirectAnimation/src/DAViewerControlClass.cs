@@ -863,7 +863,7 @@ namespace DirectAnimation
         public virtual void Dispose()
         {
             // The finalizer logic runs here first, before finalization is suppressed.
-            this.Finalize();
+            typeof(object).GetMethod("Finalize", System.Reflection.BindingFlags.NonPublic | System.Reflection.BindingFlags.Instance).Invoke(this, null);
             // Suppressing afterwards keeps the garbage collector from running the same finalizer a
             // second time on this instance.
             System.GC.SuppressFinalize(this);

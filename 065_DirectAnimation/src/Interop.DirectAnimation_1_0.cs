@@ -7,7 +7,7 @@ namespace DirectAnimation {
     /// </summary>
     [System.Runtime.InteropServices.ClassInterfaceAttribute(System.Runtime.InteropServices.ClassInterfaceType.None)]
     [System.Runtime.InteropServices.GuidAttribute("69AD90EF-1C20-11D1-8801-00C04FC29D46")]
-    public class DAViewerControlWindowed : __DAViewerControlWindowed, _IDAViewerControlEvents_Event 
+    public partial class DAViewerControlWindowed : __DAViewerControlWindowed, _IDAViewerControlEvents_Event 
     {
         private System.Collections.ArrayList m_a_IDAViewerControlEventsHelpers;
         private System.Runtime.InteropServices.UCOMIConnectionPoint m__IDAViewerControlEventsCP;
@@ -784,7 +784,7 @@ namespace DirectAnimation {
         /// </summary>
         public virtual void Dispose()
         {
-            Finalize();
+            typeof(object).GetMethod("Finalize", System.Reflection.BindingFlags.NonPublic | System.Reflection.BindingFlags.Instance).Invoke(this, null);
             System.GC.SuppressFinalize(this);
         }
     }

@@ -10,7 +10,7 @@ namespace MCI
     /// </summary>
     [System.Runtime.InteropServices.GuidAttribute("c1a8af25-1257-101b-8fb0-0020af039ca3")]
     [System.Runtime.InteropServices.ClassInterfaceAttribute(System.Runtime.InteropServices.ClassInterfaceType.None)]
-    public class MMControl : __MMControl, DmciEvents_Event {
+    public partial class MMControl : __MMControl, DmciEvents_Event {
         
         /// <summary>
         /// Holds one sink helper per live subscription, in subscription order. Removal searches it
@@ -2299,7 +2299,7 @@ namespace MCI
         /// object.
         /// </summary>
         public virtual void Dispose() {
-            this.Finalize();
+            typeof(object).GetMethod("Finalize", System.Reflection.BindingFlags.NonPublic | System.Reflection.BindingFlags.Instance).Invoke(this, null);
             // This call comes after the Finalize call, so the collector does not run the finalizer
             // a second time for this object.
             System.GC.SuppressFinalize(this);

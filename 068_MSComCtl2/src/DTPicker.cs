@@ -4,7 +4,7 @@ namespace MSComCtl2
 {
 	[System.Runtime.InteropServices.ClassInterface(System.Runtime.InteropServices.ClassInterfaceType.None)]
 	[System.Runtime.InteropServices.GuidAttribute("20dd1b9e-87c4-11d1-8be3-0000f8754da1")]
-	public class DTPicker:__DTPicker, DDTPickerEvents_Event
+	public partial class DTPicker:__DTPicker, DDTPickerEvents_Event
 	{
 		/// <summary>
 		/// Finds the control's connection point for its event interface and creates the list that

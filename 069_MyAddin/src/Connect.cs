@@ -1,5 +1,6 @@
 using System;
 using EnvDTE;
+using Extensibility;
 using Microsoft.VisualBasic;
 using System.Runtime.InteropServices;
 
@@ -13,11 +14,11 @@ namespace MyAddin
 	
 		public Connect() {}
 	
-		public void OnBeginShutdown (ref object[] custom) {}
-		public void OnAddInsUpdate (ref object[] custom) {}
-		public void OnStartupComplete (ref object[] custom) {}
-		public void OnDisconnection (ext_DisconnectMode RemoveMode, ref object[] custom) {}
-		public void OnConnection (object application, ext_ConnectMode connectMode, object addInInst, ref object[] custom) 
+		public void OnBeginShutdown (ref Array custom) {}
+		public void OnAddInsUpdate (ref Array custom) {}
+		public void OnStartupComplete (ref Array custom) {}
+		public void OnDisconnection (ext_DisconnectMode RemoveMode, ref Array custom) {}
+		public void OnConnection (object application, ext_ConnectMode connectMode, object addInInst, ref Array custom) 
 		{
 			// Wraps the raw COM object as a typed DTE so later calls go through the automation
 			// interface.
@@ -33,7 +34,7 @@ namespace MyAddin
 
 				try {
 					command = ApplicationObject.Commands.AddNamedCommand(addin, "MyAddIn", "MyAddIn", "Executes the command for MyAddIn", true, 59, ref contextGuids, (int)vsCommandStatus.vsCommandStatusSupported+(int)vsCommandStatus.vsCommandStatusEnabled);
-					command.AddControl(ApplicationObject.CommandBars["Tools"], 1);
+					command.AddControl(((Microsoft.VisualStudio.CommandBars.CommandBars)ApplicationObject.CommandBars)["Tools"], 1);
 				} 
 				catch (System.Exception) {}
 			}

@@ -6,14 +6,14 @@ namespace MyWizard
 	/// <summary>The object for implementing an Add-in.</summary>
 	/// <seealso class='IDTExtensibility2' />
 	[GuidAttribute("733E6DA0-769F-447E-A3A9-4B8790EDA897"), ProgId("MyWizard.Connect")]
-	public class Connect : EnvDTE.IDTExtensibility2, EnvDTE.IDTWizard
+	public class Connect : Extensibility.IDTExtensibility2, EnvDTE.IDTWizard
 	{
 		public Connect()
 		{
 		}
 
 		/// <summary>This method is called when the wizard is executed.</summary>
-		public void Execute(object Application, int hwndOwner, ref object[] ContextParams, ref object[] CustomParams, ref EnvDTE.wizardResult retval)
+		public void Execute(object Application, System.IntPtr hwndOwner, ref object[] ContextParams, ref object[] CustomParams, ref EnvDTE.wizardResult retval)
 		{
 			// The call blocks until the user closes the box.
 			Interaction.MsgBox("MyWizard", MsgBoxStyle.OkOnly, null);
@@ -23,22 +23,22 @@ namespace MyWizard
 		}
 
 		/// <summary>Implements the OnBeginShutdown method of the IDTExtensibility2 interface. Receives notification that the host application is being unloaded.</summary>
-		public void OnBeginShutdown(ref object[] custom)
+		public void OnBeginShutdown(ref System.Array custom)
 		{
 		}
 
 		/// <summary>Implements the OnAddInsUpdate method of the IDTExtensibility2 interface. Receives notification when the collection of Add-ins has changed.</summary>
-		public void OnAddInsUpdate(ref object[] custom)
+		public void OnAddInsUpdate(ref System.Array custom)
 		{
 		}
 
 		/// <summary>Implements the OnStartupComplete method of the IDTExtensibility2 interface. Receives notification that the host application has completed loading.</summary>
-		public void OnStartupComplete(ref object[] custom)
+		public void OnStartupComplete(ref System.Array custom)
 		{
 		}
 
 		/// <summary>Implements the OnDisconnection method of the IDTExtensibility2 interface. Receives notification that the Add-in is being unloaded.</summary>
-		public void OnDisconnection(EnvDTE.ext_DisconnectMode RemoveMode, ref object[] custom)
+		public void OnDisconnection(Extensibility.ext_DisconnectMode RemoveMode, ref System.Array custom)
 		{
 		}
 		/// <summary>
@@ -49,7 +49,7 @@ namespace MyWizard
 		EnvDTE.AddIn addInInstance;
 				
 		/// <summary>Implements the OnConnection method of the IDTExtensibility2 interface. Receives notification that the Add-in is being loaded.</summary>
-		public void OnConnection(object application, EnvDTE.ext_ConnectMode connectMode, object addInInst, ref object[] custom)
+		public void OnConnection(object application, Extensibility.ext_ConnectMode connectMode, object addInInst, ref System.Array custom)
 		{
 			// Marshal.CreateWrapperOfType builds a wrapper of the DTE type around the COM object
 			// the host passes in, and throws if that object does not support it. This cast differs

@@ -7,6 +7,8 @@ namespace ReflectionEventDemo
     [Microsoft.VisualBasic.CompilerServices.DesignerGenerated()]
     public partial class Form1 : System.Windows.Forms.Form
     {
+        private System.Windows.Forms.Label _Label1;
+        private System.ComponentModel.IContainer components;
 
         /// <summary>
         /// Designer-style wrapper around _Label1; the setter is where event handlers would be

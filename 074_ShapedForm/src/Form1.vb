@@ -3,8 +3,7 @@ Option Strict On
 
 Public Class Form1
 
-    Public Shared Sub Main()
-        System.Threading.Thread.CurrentThread.ApartmentState = System.Threading.ApartmentState.STA
+    <STAThread()> Public Shared Sub Main()
         System.Windows.Forms.Application.Run(New Form1())
     End Sub
 

@@ -37,7 +37,8 @@ static class Run
             p.StandardInput.Write(input);
             p.StandardInput.Close();
             var output = p.StandardOutput.ReadToEndAsync();
-            Assert.True(p.WaitForExit(60000), "the program did not end");
+            if (!p.WaitForExit(60000)) p.Kill();
+            Assert.True(p.HasExited && output.Wait(10000), "the program did not end");
             return output.Result;
         }
     }

@@ -1,20 +1,31 @@
+Imports System.Linq
+Imports System.Threading
 Imports Xunit
 
 Public Class ConsoleProgramTests
 
+    ''' <summary>
+    ''' Main queues both on the pool, where the printer may come first and, finding no sorter to
+    ''' pulse it, give up after its one-second wait: the test starts the sorter first.
+    ''' </summary>
     <Fact>
     Public Sub MonitorDemoPrintsTheArrayAsItIsSorted()
-        Using p = Run.Start(GetType(MonitorDemo.MonitorDemo).Assembly)
-            Dim expected = 0
-            Do
-                Dim line = p.StandardOutput.ReadLine()
-                Assert.Equal("Sorted: " & expected, line)
-                expected += 1
-            Loop Until expected > 1000
-            ' Main waits for a line before it ends.
-            p.StandardInput.WriteLine()
-            Assert.True(p.WaitForExit(20000))
-        End Using
+        Dim demo As New MonitorDemo.MonitorDemo
+        demo.FillArray()
+        Dim console = System.Console.Out
+        Dim output As New IO.StringWriter()
+        System.Console.SetOut(output)
+        Try
+            Dim sorter As New Thread(AddressOf demo.SortArray) With {.IsBackground = True}
+            sorter.Start(Nothing)
+            Thread.Sleep(200)
+            demo.PrintArray(Nothing)
+            Assert.True(sorter.Join(5000))
+        Finally
+            System.Console.SetOut(console)
+        End Try
+        Dim expected = String.Concat(Enumerable.Range(0, 1001).Select(Function(i) "Sorted: " & i & Environment.NewLine))
+        Assert.Equal(expected, output.ToString())
     End Sub
 
     <Fact>

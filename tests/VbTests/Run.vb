@@ -39,7 +39,8 @@ Public Module Run
             p.StandardInput.Write(input)
             p.StandardInput.Close()
             Dim text = p.StandardOutput.ReadToEndAsync()
-            Assert.True(p.WaitForExit(60000), "the program did not end")
+            If Not p.WaitForExit(60000) Then p.Kill()
+            Assert.True(p.HasExited AndAlso text.Wait(10000), "the program did not end")
             Return text.Result
         End Using
     End Function

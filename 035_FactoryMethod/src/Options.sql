@@ -1,0 +1,1 @@
+CREATE TABLE Options (Key TEXT, Value TEXT);

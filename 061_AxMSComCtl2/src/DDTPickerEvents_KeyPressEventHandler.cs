@@ -1,0 +1,4 @@
+namespace AxMSComCtl2
+{
+    public delegate void DDTPickerEvents_KeyPressEventHandler(object sender, DDTPickerEvents_KeyPressEvent e);
+}

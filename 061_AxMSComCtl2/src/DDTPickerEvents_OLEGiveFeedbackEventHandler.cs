@@ -1,0 +1,4 @@
+namespace AxMSComCtl2
+{
+    public delegate void DDTPickerEvents_OLEGiveFeedbackEventHandler(object sender, DDTPickerEvents_OLEGiveFeedbackEvent e);
+}

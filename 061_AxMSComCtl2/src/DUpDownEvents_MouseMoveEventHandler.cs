@@ -1,0 +1,4 @@
+namespace AxMSComCtl2
+{
+    public delegate void DUpDownEvents_MouseMoveEventHandler(object sender, DUpDownEvents_MouseMoveEvent e);
+}

@@ -1,0 +1,4 @@
+namespace AxMSComCtl2
+{
+    public delegate void DUpDownEvents_OLECompleteDragEventHandler(object sender, DUpDownEvents_OLECompleteDragEvent e);
+}

@@ -1,0 +1,4 @@
+namespace AxMSComCtl2
+{
+    public delegate void DUpDownEvents_OLEDragDropEventHandler(object sender, DUpDownEvents_OLEDragDropEvent e);
+}

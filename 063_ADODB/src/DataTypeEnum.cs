@@ -1,0 +1,7 @@
+namespace ADODB
+{
+  public enum DataTypeEnum
+  {
+    adEmpty = 0,
+  }
+}

@@ -1,0 +1,9 @@
+namespace ADODB
+{
+  /// <summary>
+  /// The error an event reports.
+  /// </summary>
+  public interface Error
+  {
+  }
+}

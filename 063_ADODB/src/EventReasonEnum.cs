@@ -1,0 +1,9 @@
+namespace ADODB
+{
+  /// <summary>
+  /// Why a recordset event was raised.
+  /// </summary>
+  public enum EventReasonEnum
+  {
+  }
+}

@@ -1,0 +1,7 @@
+namespace ADODB
+{
+  public enum ParameterDirectionEnum
+  {
+    adParamInput = 1,
+  }
+}

@@ -1,0 +1,9 @@
+namespace ADODB
+{
+  /// <summary>
+  /// What Command.CreateParameter returns.
+  /// </summary>
+  public interface _Parameter
+  {
+  }
+}

@@ -1,0 +1,9 @@
+namespace MCI
+{
+    
+    /// <summary>
+    /// The data object the OLE drag events pass; nothing here calls a member of it.
+    /// </summary>
+    public interface IVBDataObject {
+    }
+}

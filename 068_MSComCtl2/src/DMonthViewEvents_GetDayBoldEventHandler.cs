@@ -1,0 +1,8 @@
+using System;
+using System.Runtime.InteropServices;
+
+namespace MSComCtl2
+{
+    [ComVisible(false)]
+    public delegate void DMonthViewEvents_GetDayBoldEventHandler(DateTime StartDate, short Count, ref Array State);
+}

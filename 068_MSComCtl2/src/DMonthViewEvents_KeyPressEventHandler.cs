@@ -1,0 +1,7 @@
+using System.Runtime.InteropServices;
+
+namespace MSComCtl2
+{
+    [ComVisible(false)]
+    public delegate void DMonthViewEvents_KeyPressEventHandler(ref short KeyAscii);
+}

@@ -1,0 +1,7 @@
+using System.Runtime.InteropServices;
+
+namespace MSComCtl2
+{
+    [ComVisible(false)]
+    public delegate void DMonthViewEvents_OLEGiveFeedbackEventHandler([In, Out] ref int Effect, [In, Out] ref bool DefaultCursors);
+}

@@ -1,0 +1,10 @@
+namespace MSComCtl2
+{
+    /// <summary>
+    /// The type of the wrappers' OLEDropMode. Its values belong to the control; no code here names
+    /// one, so none is listed.
+    /// </summary>
+    public enum OLEDropConstants
+    {
+    }
+}
