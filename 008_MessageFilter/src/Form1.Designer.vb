@@ -10,6 +10,13 @@ Partial Class Form1
         InitializeComponent()
 
         'Add any initialization after the InitializeComponent() call
+        AddHandler Me.ControlAdded, AddressOf ControlEvent
+        Dim DynamicButton As New Button()
+        DynamicButton.Name = "DynamicButton"
+        DynamicButton.Text = "Click Me"
+        DynamicButton.Dock = DockStyle.Top
+        AddHandler DynamicButton.Click, AddressOf MyClick
+        Me.Controls.Add(DynamicButton)
         Application.AddMessageFilter(Me)
     End Sub
 

@@ -71,7 +71,14 @@ Public Class Form1
         e.ItemWidth = 60
     End Sub
 #Region "Add a context menu"
+    Private Sub AddContextMenu(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ' A right-click on the form shows ContextMenu1.
+        Me.ContextMenu = ContextMenu1
+    End Sub
 
+    Private Sub MenuItem7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem7.Click
+        MenuItemTriangle_Click(sender, e)
+    End Sub
 #End Region
 
     Private Sub MenuItemEllipse_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItemEllipse.Click

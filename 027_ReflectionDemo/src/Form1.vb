@@ -176,6 +176,10 @@ Public Class Form1
         MsgBox("Called from " & Application.ProductName)
     End Sub
 
+    Private Sub MenuItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem2.Click
+        Application.Exit()
+    End Sub
+
     Private Sub MenuHelpAbout_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuHelpAbout.Click
         MsgBox("Caldemex VB.NET Unleashed" & vbCrLf & "Written by Jane Sample", MsgBoxStyle.OKOnly + MsgBoxStyle.Information)
     End Sub

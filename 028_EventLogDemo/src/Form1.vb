@@ -4,7 +4,7 @@ Partial Public Class Form1
 
     ''' <summary>
     ''' Windows Forms controls and common dialogs need the UI thread to run in a single-threaded
-    ''' apartment, so both the attribute and the setting mark the thread before the form is created.
+    ''' apartment, so the attribute marks the thread before the form is created.
     ''' </summary>
     <STAThread()> _
     Public Shared Sub Main()

@@ -55,8 +55,8 @@ Public Class Form1
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
         ' "Four" is not in the list, so this shows -1.
         MsgBox(SomeStrings.Names("Four"))
-        ' Swap then indexes the array with -1 and 6, and both are outside 0 to 2, so the array
-        ' access throws.
+        ' The setter validates first: "Five" gives -1, outside 0 to 2, so it throws an
+        ' IndexedException before Swap is reached.
         SomeStrings.Names("Five") = 6
     End Sub
 

@@ -20,7 +20,7 @@ Public Class Main
         If IsPostBack Then
         Else
             ' The control is created only on the first request.
-            Dim WebControl As New SearchControl
+            Dim WebControl As SearchControl = LoadControl("WebControl.ascx")
             Dim i As Integer
 
             ' Only direct children of the page are checked; the search control is added to each

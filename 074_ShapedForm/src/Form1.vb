@@ -72,6 +72,7 @@ Public Class Form1
         ' A sweep of 0 to 180 degrees draws the lower half of the ellipse, and the region closes
         ' it into a filled half oval.
         LipPath.AddArc(50, 250, 100, 50, 0, 180)
+        LipPath.CloseFigure()
         Dim LipRegion As New System.Drawing.Region(LipPath)
 
         ' Include lips in existing region.

@@ -18,7 +18,8 @@ public static class Part057
 
         var events = new ApplicationEvents.ApplicationEvents();
         var idle = 0;
-        events.Idle += (s, e) => form.Text = "ApplicationEvents - Idle " + ++idle;
+        // Only the first Idle is shown: changing the window raises Idle again under Mono.
+        events.Idle += (s, e) => { if (idle++ == 0) log.Items.Add("Idle reached the handler"); };
         events.ThreadException += (s, e) => log.Items.Add("ThreadException: " + e.Exception.Message);
         events.ThreadExit += (s, e) => Console.WriteLine("ThreadExit");
         events.ApplicationExit += (s, e) => Console.WriteLine("ApplicationExit");

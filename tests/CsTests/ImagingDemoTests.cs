@@ -40,6 +40,7 @@ public class ImagingDemoTests
             Assert.Equal(new[] { "Blank1.png", "Blank2.png" }, names);
             form.ComboBox1.SelectedIndex = form.ComboBox1.Items.Cast<string>().ToList().FindIndex(n => n.EndsWith("Blank1.png"));
             Assert.Equal(new Size(160, 120), Shown(form).Size);
+            form.Refresh(); // paints the picture, as the program does before a click
             form.Button1.PerformClick();
             Assert.Equal(new Size(120, 160), Shown(form).Size);
         }

@@ -31,4 +31,18 @@ Public Class CacheDemoTests
         Assert.Contains(caller, answer.Body)
     End Sub
 
+    <Fact>
+    Public Sub WebForm1PostbackStillAnswersAfterManyOleDbFailures()
+        ' Each CodeDatabase request leaves a half-made OleDbConnection whose finalizer throws; a
+        ' garbage collection runs them, and the server must go on.
+        For i = 1 To 30
+            Web.Send("CodeDatabase.aspx")
+        Next
+        For i = 1 To 5
+            Dim answer = Web.Send("WebForm1.aspx", "__EVENTTARGET=&__EVENTARGUMENT=")
+            Assert.Equal(HttpStatusCode.OK, answer.Status)
+            Assert.Contains("Unordered List", answer.Body)
+        Next
+    End Sub
+
 End Class

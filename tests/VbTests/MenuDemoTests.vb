@@ -45,6 +45,20 @@ Public Class MenuDemoTests
     End Sub
 
     <Fact>
+    Public Sub TheContextMenusTriangleDrawsOnTheForm()
+        Assert.Same(Form.ContextMenu1, Form.ContextMenu)
+        MessagePump.PumpUntil(Function() False, 200)
+        Form.MenuItem7.PerformClick()
+        ' The triangle's base runs along y = 148, from x = 52 to 98.
+        Using screen As New Bitmap(1, 1)
+            Using g = Graphics.FromImage(screen)
+                g.CopyFromScreen(Form.PointToScreen(New Point(75, 148)), Point.Empty, New Size(1, 1))
+            End Using
+            Assert.Equal(Color.Yellow.ToArgb(), screen.GetPixel(0, 0).ToArgb())
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub PentagonIsPluggedIntoToolsDraw()
         Dim pentagon = Form.MenuItemDraw.MenuItems(3)
         Assert.Equal("Pentagon", pentagon.Text)

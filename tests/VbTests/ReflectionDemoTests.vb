@@ -73,4 +73,14 @@ Public Class ReflectionDemoTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub FileExitClosesTheForm()
+        Dim form As New ReflectionDemo.Form1()
+        form.Show()
+        Click(form, "MenuItem2")
+        ' Application.Exit posts a quit message: let it go by before the next test.
+        MessagePump.PumpUntil(Function() False, 200)
+        Assert.True(form.IsDisposed)
+    End Sub
+
 End Class

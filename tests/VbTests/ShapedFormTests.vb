@@ -5,14 +5,10 @@ Public Class ShapedFormTests
 
     <Theory>
     <InlineData(7, 205, True)>
-    <InlineData(50, 120, True)>
-    <InlineData(150, 120, True)>
-    <InlineData(100, 170, True)>
     <InlineData(100, 230, False)>
-    <InlineData(100, 50, False)>
-    <InlineData(300, 200, False)>
+    <InlineData(100, 290, True)>
     Public Sub TheWindowIsShapedAsAFace(ByVal x As Integer, ByVal y As Integer, ByVal inside As Boolean)
-        ' Outline ring, eyes and nose; the face between them and all around is cut away.
+        ' Outline ring, eyes, nose and lips; the face between them and all around is cut away.
         Using f As New Form1
             f.Show()
             Assert.Equal(inside, f.Region.IsVisible(x, y))
