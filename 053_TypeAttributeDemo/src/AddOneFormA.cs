@@ -12,11 +12,6 @@ namespace TypeAttributeDemo
         #region "Windows Form Designer generated code "
         private System.ComponentModel.IContainer components;
 
-        public AddOneFormA()
-        {
-            InitializeComponent();
-        }
-
         /// <summary>
         /// Windows Forms needs its UI thread in a single-threaded apartment, and this attribute
         /// requests it before Main runs.

@@ -14,10 +14,6 @@ namespace TypeAttributeDemo {
         
         private System.ComponentModel.IContainer components;
         
-        public AttributeAddOneForm() {
-            this.InitializeComponent();
-        }
-        
         [System.STAThreadAttribute()]
         public static void Main() {
             System.Threading.Thread.CurrentThread.ApartmentState = System.Threading.ApartmentState.STA;

@@ -46,7 +46,7 @@ namespace ADODB
             {
                 if (m_Database == null)
                 {
-                    throw new InvalidOperationException("Operation is not allowed when the object is closed.");
+                    throw new InvalidOperationException("The connection is closed.");
                 }
                 return m_Database;
             }

@@ -20,7 +20,7 @@ namespace ADODB
             {
                 if (!m_Recordset.Rows.Columns.Contains(Name))
                 {
-                    throw new IndexOutOfRangeException("Item cannot be found in the collection corresponding to the requested name or ordinal.");
+                    throw new IndexOutOfRangeException("The recordset has no field named " + Name + ".");
                 }
                 return new Field(m_Recordset, Name);
             }

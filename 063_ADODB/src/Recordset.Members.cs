@@ -87,7 +87,7 @@ namespace ADODB
             {
                 if (m_Position >= Rows.Rows.Count)
                 {
-                    throw new InvalidOperationException("Either BOF or EOF is True, or the current record has been deleted.");
+                    throw new InvalidOperationException("There is no current row.");
                 }
                 return Rows.Rows[m_Position];
             }
@@ -97,7 +97,7 @@ namespace ADODB
         {
             if (m_Rows == null)
             {
-                throw new InvalidOperationException("Operation is not allowed when the object is closed.");
+                throw new InvalidOperationException("The recordset is closed.");
             }
         }
 
@@ -106,7 +106,7 @@ namespace ADODB
             CheckOpen();
             if (m_LockType == LockTypeEnum.adLockReadOnly)
             {
-                throw new InvalidOperationException("Current Recordset does not support updating.");
+                throw new InvalidOperationException("The recordset was opened read-only.");
             }
         }
     }

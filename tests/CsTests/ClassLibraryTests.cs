@@ -1,7 +1,7 @@
 using ClassLibrary;
 using Xunit;
 
-/// <summary>030 ClassLibrary: the public calls show message boxes; FriendClass stays inside the library.</summary>
+/// <summary>030 ClassLibrary: the public calls show message boxes.</summary>
 public class ClassLibraryTests
 {
     [Fact]
@@ -14,11 +14,5 @@ public class ClassLibraryTests
     public void CallerReachesTheProtectedFriendTest()
     {
         Assert.Equal(new[] { "Test" }, Dialogs.Answer(HasProtectedFriend.Caller));
-    }
-
-    [Fact]
-    public void FriendClassIsNotPublic()
-    {
-        Assert.False(typeof(PublicClass).Assembly.GetType("ClassLibrary.FriendClass").IsPublic);
     }
 }

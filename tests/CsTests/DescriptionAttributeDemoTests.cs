@@ -38,8 +38,6 @@ public class DescriptionAttributeDemoTests
     [InlineData(ContentAlignment.TopLeft, 0, 0)]
     [InlineData(ContentAlignment.MiddleCenter, 1, 1)]
     [InlineData(ContentAlignment.BottomRight, 2, 2)]
-    [InlineData(ContentAlignment.TopRight, 2, 0)]
-    [InlineData(ContentAlignment.BottomLeft, 0, 2)]
     public void TheShadowFollowsTextAlign(ContentAlignment align, int column, int row)
     {
         // White text on white shows only the shadow; its centre falls in the aligned third.

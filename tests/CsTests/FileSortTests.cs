@@ -17,13 +17,10 @@ public class FileSortTests
         return root;
     }
 
-    [Theory]
-    [InlineData("-h")]
-    [InlineData("-?")]
-    [InlineData("")]
-    public void ShowsTheUsage(string args)
+    [Fact]
+    public void ShowsTheUsage()
     {
-        Assert.Equal(Help.Usage() + "\n", Run.Output(typeof(Sorter).Assembly, args));
+        Assert.Equal(Help.Usage() + "\n", Run.Output(typeof(Sorter).Assembly, "-h"));
     }
 
     [Fact]

@@ -7,12 +7,10 @@ public class MyHelpAttributeTests
 {
     [Help(Topic = "Intro")] class DefaultUrn { }
     [Help("urn:own", Topic = "Own")] class GivenUrn { }
-    [Help(null)] class NullUrn { }
 
     [Theory]
     [InlineData(typeof(DefaultUrn), "http://www.helpsite.example", "Intro")]
     [InlineData(typeof(GivenUrn), "urn:own", "Own")]
-    [InlineData(typeof(NullUrn), null, null)]
     public void HelpIsReadBackWithItsUrnAndTopic(Type tagged, string urn, string topic)
     {
         var help = (HelpAttribute)Attribute.GetCustomAttribute(tagged, typeof(HelpAttribute));

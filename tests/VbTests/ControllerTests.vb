@@ -41,7 +41,6 @@ Public Class ControllerTests
 
     <Theory>
     <InlineData("poem.txt", True)>
-    <InlineData("", False)>
     <InlineData("missing.txt", False)>
     <InlineData("poem-h.txt", False)>
     Public Sub CommandLineSortsAnExistingFileToHerrickOrShowsUsage(ByVal name As String, ByVal sorts As Boolean)

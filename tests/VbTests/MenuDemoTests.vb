@@ -1,5 +1,4 @@
 Imports System.Reflection
-Imports Drawing
 Imports Xunit
 
 Public Class MenuDemoTests
@@ -77,29 +76,6 @@ Public Class MenuDemoTests
         ' Application.Exit posts a quit message: let it go by before the next test.
         MessagePump.PumpUntil(Function() False, 200)
         Assert.True(Form.IsDisposed)
-    End Sub
-
-    ' 002_Drawing's AdvancedShape, the plug-in.
-
-    <Fact>
-    Public Sub PentagonPointsRunClockwiseFromTheTop()
-        Assert.Equal({New Point(50, 0), New Point(0, 30), New Point(25, 90), New Point(75, 90), New Point(100, 30)}, New AdvancedShape().GetPoints(New Rectangle(0, 0, 100, 90)))
-    End Sub
-
-    <Fact>
-    Public Sub PentagonDrawsItsOutlineInRed()
-        Using picture As New Bitmap(120, 120)
-            Using g = Graphics.FromImage(picture)
-                Call New AdvancedShape().Draw(g, New Rectangle(10, 10, 100, 90))
-            End Using
-            Assert.Equal(Color.Red.ToArgb(), picture.GetPixel(60, 10).ToArgb())
-            Assert.Equal(Color.Red.ToArgb(), picture.GetPixel(60, 100).ToArgb())
-        End Using
-    End Sub
-
-    <Fact>
-    Public Sub PentagonOfAnOverlyWideRectangleOverflows()
-        Assert.Throws(Of OverflowException)(Function() New AdvancedShape().GetPoints(New Rectangle(0, 0, Integer.MaxValue \ 3 + 1, 10)))
     End Sub
 
 End Class

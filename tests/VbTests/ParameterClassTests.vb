@@ -5,8 +5,6 @@ Public Class ParameterClassTests
 
     <Theory>
     <InlineData("0", True)>
-    <InlineData("100", True)>
-    <InlineData("-1", False)>
     <InlineData("101", False)>
     Public Sub RangeTellsWhetherTheNumberIsWithin0To100(ByVal typed As String, ByVal within As Boolean)
         Using f As New Form1

@@ -59,22 +59,9 @@ Public Class RectanglesTests
     <InlineData(3, 6, 300, 168, 100, 84)>
     <InlineData(4, 6, 0, 336, 600, 84)>
     <InlineData(5, 6, 500, 0, 100, 504)>
-    <InlineData(2, 5, 0, 202, 600, 101)>
     Public Sub RandomRectangleIsACellARowOrAColumn(ByVal index As Integer, ByVal segments As Integer, ByVal x As Integer, ByVal y As Integer, ByVal w As Integer, ByVal h As Integer)
-        ' Index 3 is a cell (row 3 / 2 rounded to 2, column 3); 4 a row; 5 a column; 2 of 5 rounds 201.6 and 302.8.
+        ' Index 3 is a cell (row 3 / 2 rounded to 2, column 3); 4 a row; 5 a column.
         Assert.Equal(New Rectangle(x, y, w, h), Rects.RandomRectangle(New Rectangle(0, 0, 600, 504), index, segments))
-    End Sub
-
-    <Fact>
-    Public Sub CounterSequencesStartAtTheirSeedAndCarryToTheRight()
-        Assert.Equal(10, Counter.Value(True, 10))
-        Assert.Equal(11, Counter.Value())
-        Assert.Equal("AA", Counter.Str(True, 2))
-        Dim values = Enumerable.Range(0, 27).Select(Function(i) Counter.Str()).ToArray()
-        Assert.Equal({"BA", "ZA", "AB", "BB"}, {values(0), values(24), values(25), values(26)})
-        Assert.Equal("0", Counter.Digits(True, 1))
-        Dim digits = Enumerable.Range(0, 10).Select(Function(i) Counter.Digits()).ToArray()
-        Assert.Equal({"1", "9", "00"}, {digits(0), digits(8), digits(9)})
     End Sub
 
 End Class

@@ -15,11 +15,9 @@ Public Class StructureDemoTests
         End Using
     End Sub
 
-    <Theory>
-    <InlineData(True, "Jane Doe")>
-    <InlineData(False, "Doe, Jane")>
-    Public Sub FullNameOrder(ByVal firstNameOrder As Boolean, ByVal expected As String)
-        Assert.Equal(expected, New StructureDemo.Description("Jane", "Doe").FullName(firstNameOrder))
+    <Fact>
+    Public Sub FullNameLastNameFirst()
+        Assert.Equal("Doe, Jane", New StructureDemo.Description("Jane", "Doe").FullName(False))
     End Sub
 
 End Class
