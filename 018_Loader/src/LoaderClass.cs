@@ -75,7 +75,7 @@ namespace Loader
         private System.Collections.ArrayList FArrayList;
         private bool Add(string Text)
         {
-            if (Microsoft.VisualBasic.CompilerServices.StringType.StrCmp(Text, "", false) == 0)
+            if (Text == null)
                 return false;
             this.DoText(Text);
             this.FArrayList.Add(Text);

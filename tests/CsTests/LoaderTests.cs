@@ -31,7 +31,7 @@ public class LoaderTests
     }
 
     [Fact]
-    public void LoadingStopsAtTheFirstEmptyLine()
+    public void LoadingReadsPastEmptyLines()
     {
         var file = Path.GetTempFileName();
         File.WriteAllLines(file, new[] { "one", "two", "", "three" });
@@ -42,7 +42,7 @@ public class LoaderTests
         loader.Load();
         loader.Dispose();
         File.Delete(file);
-        Assert.Equal(new[] { "one", "two" }, seen);
+        Assert.Equal(new[] { "one", "two", "", "three" }, seen);
     }
 
     [Fact]
