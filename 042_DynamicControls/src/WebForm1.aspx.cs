@@ -126,6 +126,8 @@ namespace DynamicControls {
             OleDbDataReader myReader = myCommand.ExecuteReader();
             if (myReader.Read())
                 this.TextBox1.Text = myReader.GetString(0);
+            myReader.Close();
+            myConnection.Close();
 
         }
         private void CreateAndBind() {
@@ -146,6 +148,8 @@ namespace DynamicControls {
             newDropDownList.SelectedIndexChanged += new System.EventHandler(this.SelectedIndexChanged);
 
             newDropDownList.DataBind();
+            myReader.Close();
+            myConnection.Close();
         }
         private HtmlForm GetForm() {
             return ((HtmlForm)(this.FindControl("Form1")));
