@@ -181,11 +181,8 @@ namespace FileSort
             int TempCompare = 0;
             try
             {
-                // Compares only the first three characters, so lines sharing a prefix may end up
-                // in any relative order, since ArrayList.Sort is not stable. Substring throws when
-                // either string is shorter than three characters, and the catch then compares the
-                // whole strings instead.
-                TempCompare = string.Compare(x.ToString().Substring(0, 3), y.ToString().Substring(0, 3));
+                // Compares the whole strings.
+                TempCompare = string.Compare(x.ToString(), y.ToString());
             }
             catch (Exception ex)
             {

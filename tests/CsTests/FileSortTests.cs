@@ -34,9 +34,9 @@ public class FileSortTests
     }
 
     [Theory]
-    [InlineData("abcZ", "abcA", 0)]   // only the first three characters count
-    [InlineData("ab", "abc", -1)]        // shorter than three: the whole strings
-    public void ComparesTheFirstThreeCharacters(string x, string y, int sign)
+    [InlineData("abcZ", "abcA", 1)]   // past the first three characters
+    [InlineData("ab", "abc", -1)]        // shorter than three
+    public void ComparesTheWholeLines(string x, string y, int sign)
     {
         Assert.Equal(sign, Math.Sign(new FileSort.StringComparer().Compare(x, y)));
     }
