@@ -84,8 +84,8 @@ namespace ApplicationEvents
         /// Each instance attaches its own handlers to the static Application events, so two
         /// components on a form both raise their events for one notification. Attaching to
         /// Application.ThreadException makes Windows Forms pass unhandled UI-thread exceptions to
-        /// DoThreadException instead of showing its default error dialog, even when ThreadException
-        /// has no handlers.
+        /// DoThreadException, which shows the standard error dialog when ThreadException has no
+        /// handlers.
         /// </summary>
         public ApplicationEvents()
         {
@@ -131,6 +131,14 @@ namespace ApplicationEvents
         {
             if (ThreadExceptionEvent != null)
                 ThreadExceptionEvent(RuntimeHelpers.GetObjectValue(sender), e);
+            else
+            {
+                using (ThreadExceptionDialog dialog = new ThreadExceptionDialog(e.Exception))
+                {
+                    if (dialog.ShowDialog() == DialogResult.Abort)
+                        Application.Exit();
+                }
+            }
         }
 
         //Declares the procedure used to raise the ThreadExit event
@@ -139,6 +147,18 @@ namespace ApplicationEvents
         {
             if (ThreadExitEvent != null)
                 ThreadExitEvent(RuntimeHelpers.GetObjectValue(sender), e);
+        }
+
+        protected override void Dispose(bool disposing)
+        {
+            if (disposing)
+            {
+                Application.ApplicationExit -= DoApplicationExit;
+                Application.Idle -= DoIdle;
+                Application.ThreadException -= DoThreadException;
+                Application.ThreadExit -= DoThreadExit;
+            }
+            base.Dispose(disposing);
         }
     }
 }

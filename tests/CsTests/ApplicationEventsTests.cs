@@ -36,12 +36,18 @@ public class ApplicationEventsTests
         }
         finally
         {
-            // The component never lets go of Application's static events: detach it for the tests that follow.
-            foreach (var name in new[] { "ApplicationExit", "Idle", "ThreadException", "ThreadExit" })
-            {
-                var application = typeof(Application).GetEvent(name);
-                application.RemoveEventHandler(null, Delegate.CreateDelegate(application.EventHandlerType, events, "Do" + name));
-            }
+            events.Dispose();
         }
+    }
+
+    [Fact]
+    public void LetsGoOfApplicationsEventsWhenDisposed()
+    {
+        var events = new ApplicationEvents.ApplicationEvents();
+        var idles = 0;
+        events.Idle += (s, e) => idles++;
+        events.Dispose();
+        Application.RaiseIdle(EventArgs.Empty);
+        Assert.Equal(0, idles);
     }
 }
