@@ -84,7 +84,7 @@ namespace ADODB
                 {
                     // nItems is the count before removal. nItems == 1 therefore means the list has
                     // just become empty.
-                    Int32 nItems = m_aConnectionEventsHelpers.Count;
+                    Int32 nItems = (m_aConnectionEventsHelpers == null) ? 0 : m_aConnectionEventsHelpers.Count;
                     Int32 i = 0;
                     for (i = 0; i < nItems; i++)
                     {
@@ -148,7 +148,7 @@ namespace ADODB
                 System.Threading.Monitor.Enter(this);
                 try
                 {
-                    Int32 nItems = m_aConnectionEventsHelpers.Count;
+                    Int32 nItems = (m_aConnectionEventsHelpers == null) ? 0 : m_aConnectionEventsHelpers.Count;
                     Int32 i = 0;
                     for (i = 0; i < nItems; i++)
                     {
@@ -203,7 +203,7 @@ namespace ADODB
                 System.Threading.Monitor.Enter(this);
                 try
                 {
-                    Int32 nItems = m_aConnectionEventsHelpers.Count;
+                    Int32 nItems = (m_aConnectionEventsHelpers == null) ? 0 : m_aConnectionEventsHelpers.Count;
                     Int32 i = 0;
                     for (i = 0; i < nItems; i++)
                     {
@@ -258,7 +258,7 @@ namespace ADODB
                 System.Threading.Monitor.Enter(this);
                 try
                 {
-                    Int32 nItems = m_aConnectionEventsHelpers.Count;
+                    Int32 nItems = (m_aConnectionEventsHelpers == null) ? 0 : m_aConnectionEventsHelpers.Count;
                     Int32 i = 0;
                     for (i = 0; i < nItems; i++)
                     {
@@ -313,7 +313,7 @@ namespace ADODB
                 System.Threading.Monitor.Enter(this);
                 try
                 {
-                    Int32 nItems = m_aConnectionEventsHelpers.Count;
+                    Int32 nItems = (m_aConnectionEventsHelpers == null) ? 0 : m_aConnectionEventsHelpers.Count;
                     Int32 i = 0;
                     for (i = 0; i < nItems; i++)
                     {
@@ -368,7 +368,7 @@ namespace ADODB
                 System.Threading.Monitor.Enter(this);
                 try
                 {
-                    Int32 nItems = m_aConnectionEventsHelpers.Count;
+                    Int32 nItems = (m_aConnectionEventsHelpers == null) ? 0 : m_aConnectionEventsHelpers.Count;
                     Int32 i = 0;
                     for (i = 0; i < nItems; i++)
                     {
@@ -423,7 +423,7 @@ namespace ADODB
                 System.Threading.Monitor.Enter(this);
                 try
                 {
-                    Int32 nItems = m_aConnectionEventsHelpers.Count;
+                    Int32 nItems = (m_aConnectionEventsHelpers == null) ? 0 : m_aConnectionEventsHelpers.Count;
                     Int32 i = 0;
                     for (i = 0; i < nItems; i++)
                     {
@@ -478,7 +478,7 @@ namespace ADODB
                 System.Threading.Monitor.Enter(this);
                 try
                 {
-                    Int32 nItems = m_aConnectionEventsHelpers.Count;
+                    Int32 nItems = (m_aConnectionEventsHelpers == null) ? 0 : m_aConnectionEventsHelpers.Count;
                     Int32 i = 0;
                     for (i = 0; i < nItems; i++)
                     {
@@ -533,7 +533,7 @@ namespace ADODB
                 System.Threading.Monitor.Enter(this);
                 try
                 {
-                    Int32 nItems = m_aConnectionEventsHelpers.Count;
+                    Int32 nItems = (m_aConnectionEventsHelpers == null) ? 0 : m_aConnectionEventsHelpers.Count;
                     Int32 i = 0;
                     for (i = 0; i < nItems; i++)
                     {
