@@ -80,11 +80,10 @@ namespace ADODB
             {
                 // The count is taken once, before any removal. The loop breaks straight after
                 // RemoveAt, so the stale count is never used to index the list again.
-                int nCount = this.m_aRecordsetEventsHelpers.Count;
+                int nCount = (this.m_aRecordsetEventsHelpers == null) ? 0 : this.m_aRecordsetEventsHelpers.Count;
                 int nIndex = 0;
-                // If no handler was ever added, the list field is still null and reading Count
-                // throws a NullReferenceException. Only an empty list that is not null makes this
-                // guard apply.
+                // If no handler was ever added, or the last one was removed, the list field is
+                // null and the count is taken as zero, so this guard skips the loop.
                 if (0 < nCount)
                 {
                     for(;;)
@@ -106,8 +105,8 @@ namespace ADODB
                                 break;
                             }
                             // Dropping both fields makes the next add call InitRecordsetEvents
-                            // again. A later remove before any add would then dereference the null
-                            // list.
+                            // again. A later remove before any add then sees a null list and
+                            // counts zero helpers.
                             this.m_RecordsetEventsCP = null;
                             this.m_aRecordsetEventsHelpers = null;
                             break; // we just removed the last event, so leave
@@ -151,7 +150,7 @@ namespace ADODB
         {
             lock(this)
             {
-                int nCount = this.m_aRecordsetEventsHelpers.Count;
+                int nCount = (this.m_aRecordsetEventsHelpers == null) ? 0 : this.m_aRecordsetEventsHelpers.Count;
                 int nIndex = 0;
                 if (0 < nCount)
                 {
@@ -206,7 +205,7 @@ namespace ADODB
         {
             lock(this)
             {
-                int nCount = this.m_aRecordsetEventsHelpers.Count;
+                int nCount = (this.m_aRecordsetEventsHelpers == null) ? 0 : this.m_aRecordsetEventsHelpers.Count;
                 int nIndex = 0;
                 if (0 < nCount)
                 {
@@ -261,7 +260,7 @@ namespace ADODB
         {
             lock(this)
             {
-                int nCount = this.m_aRecordsetEventsHelpers.Count;
+                int nCount = (this.m_aRecordsetEventsHelpers == null) ? 0 : this.m_aRecordsetEventsHelpers.Count;
                 int nIndex = 0;
                 if (0 < nCount)
                 {
@@ -316,7 +315,7 @@ namespace ADODB
         {
             lock(this)
             {
-                int nCount = this.m_aRecordsetEventsHelpers.Count;
+                int nCount = (this.m_aRecordsetEventsHelpers == null) ? 0 : this.m_aRecordsetEventsHelpers.Count;
                 int nIndex = 0;
                 if (0 < nCount)
                 {
@@ -372,7 +371,7 @@ namespace ADODB
         {
             lock(this)
             {
-                int nCount = this.m_aRecordsetEventsHelpers.Count;
+                int nCount = (this.m_aRecordsetEventsHelpers == null) ? 0 : this.m_aRecordsetEventsHelpers.Count;
                 int nIndex = 0;
                 if (0 < nCount)
                 {
@@ -428,7 +427,7 @@ namespace ADODB
         {
             lock(this)
             {
-                int nCount = this.m_aRecordsetEventsHelpers.Count;
+                int nCount = (this.m_aRecordsetEventsHelpers == null) ? 0 : this.m_aRecordsetEventsHelpers.Count;
                 int nIndex = 0;
                 if (0 < nCount)
                 {
@@ -484,7 +483,7 @@ namespace ADODB
         {
             lock(this)
             {
-                int nCount = this.m_aRecordsetEventsHelpers.Count;
+                int nCount = (this.m_aRecordsetEventsHelpers == null) ? 0 : this.m_aRecordsetEventsHelpers.Count;
                 int nIndex = 0;
                 if (0 < nCount)
                 {
@@ -539,7 +538,7 @@ namespace ADODB
         {
             lock(this)
             {
-                int nCount = this.m_aRecordsetEventsHelpers.Count;
+                int nCount = (this.m_aRecordsetEventsHelpers == null) ? 0 : this.m_aRecordsetEventsHelpers.Count;
                 int nIndex = 0;
                 if (0 < nCount)
                 {
@@ -595,7 +594,7 @@ namespace ADODB
         {
             lock(this)
             {
-                int nCount = this.m_aRecordsetEventsHelpers.Count;
+                int nCount = (this.m_aRecordsetEventsHelpers == null) ? 0 : this.m_aRecordsetEventsHelpers.Count;
                 int nIndex = 0;
                 if (0 < nCount)
                 {
@@ -650,7 +649,7 @@ namespace ADODB
         {
             lock(this)
             {
-                int nCount = this.m_aRecordsetEventsHelpers.Count;
+                int nCount = (this.m_aRecordsetEventsHelpers == null) ? 0 : this.m_aRecordsetEventsHelpers.Count;
                 int nIndex = 0;
                 if (0 < nCount)
                 {
