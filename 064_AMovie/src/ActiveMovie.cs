@@ -97,6 +97,7 @@ namespace AMovie
         {
             lock (this)
             {
+                if ((this.m_aDActiveMovieEvents2Helpers == null)) return;
                 // The count is read before RemoveAt. A value of 1 therefore means the list has
                 // just become empty. The loop breaks right after removal, so the stale bound never
                 // indexes past the end.
@@ -157,6 +158,7 @@ namespace AMovie
         {
             lock (this)
             {
+                if ((this.m_aDActiveMovieEvents2Helpers == null)) return;
                 int helperCount = this.m_aDActiveMovieEvents2Helpers.Count;
                 for (int i = 0; (i < helperCount); i = (i + 1))
                 {
@@ -205,6 +207,7 @@ namespace AMovie
         {
             lock (this)
             {
+                if ((this.m_aDActiveMovieEvents2Helpers == null)) return;
                 int helperCount = this.m_aDActiveMovieEvents2Helpers.Count;
                 for (int i = 0; (i < helperCount); i = (i + 1))
                 {
@@ -254,6 +257,7 @@ namespace AMovie
         {
             lock (this)
             {
+                if ((this.m_aDActiveMovieEvents2Helpers == null)) return;
                 int helperCount = this.m_aDActiveMovieEvents2Helpers.Count;
                 for (int i = 0; (i < helperCount); i = (i + 1))
                 {
@@ -302,6 +306,7 @@ namespace AMovie
         {
             lock (this)
             {
+                if ((this.m_aDActiveMovieEvents2Helpers == null)) return;
                 int helperCount = this.m_aDActiveMovieEvents2Helpers.Count;
                 for (int i = 0; (i < helperCount); i = (i + 1))
                 {
@@ -349,6 +354,7 @@ namespace AMovie
         {
             lock (this)
             {
+                if ((this.m_aDActiveMovieEvents2Helpers == null)) return;
                 int helperCount = this.m_aDActiveMovieEvents2Helpers.Count;
                 for (int i = 0; (i < helperCount); i = (i + 1))
                 {
@@ -396,6 +402,7 @@ namespace AMovie
         {
             lock (this)
             {
+                if ((this.m_aDActiveMovieEvents2Helpers == null)) return;
                 int helperCount = this.m_aDActiveMovieEvents2Helpers.Count;
                 for (int i = 0; (i < helperCount); i = (i + 1))
                 {
@@ -443,6 +450,7 @@ namespace AMovie
         {
             lock (this)
             {
+                if ((this.m_aDActiveMovieEvents2Helpers == null)) return;
                 int helperCount = this.m_aDActiveMovieEvents2Helpers.Count;
                 for (int i = 0; (i < helperCount); i = (i + 1))
                 {
@@ -490,6 +498,7 @@ namespace AMovie
         {
             lock (this)
             {
+                if ((this.m_aDActiveMovieEvents2Helpers == null)) return;
                 int helperCount = this.m_aDActiveMovieEvents2Helpers.Count;
                 for (int i = 0; (i < helperCount); i = (i + 1))
                 {
@@ -537,6 +546,7 @@ namespace AMovie
         {
             lock (this)
             {
+                if ((this.m_aDActiveMovieEvents2Helpers == null)) return;
                 int helperCount = this.m_aDActiveMovieEvents2Helpers.Count;
                 for (int i = 0; (i < helperCount); i = (i + 1))
                 {
@@ -584,6 +594,7 @@ namespace AMovie
         {
             lock (this)
             {
+                if ((this.m_aDActiveMovieEvents2Helpers == null)) return;
                 int helperCount = this.m_aDActiveMovieEvents2Helpers.Count;
                 for (int i = 0; (i < helperCount); i = (i + 1))
                 {
@@ -631,6 +642,7 @@ namespace AMovie
         {
             lock (this)
             {
+                if ((this.m_aDActiveMovieEvents2Helpers == null)) return;
                 int helperCount = this.m_aDActiveMovieEvents2Helpers.Count;
                 for (int i = 0; (i < helperCount); i = (i + 1))
                 {
@@ -679,6 +691,7 @@ namespace AMovie
         {
             lock (this)
             {
+                if ((this.m_aDActiveMovieEvents2Helpers == null)) return;
                 int helperCount = this.m_aDActiveMovieEvents2Helpers.Count;
                 for (int i = 0; (i < helperCount); i = (i + 1))
                 {
@@ -726,6 +739,7 @@ namespace AMovie
         {
             lock (this)
             {
+                if ((this.m_aDActiveMovieEvents2Helpers == null)) return;
                 int helperCount = this.m_aDActiveMovieEvents2Helpers.Count;
                 for (int i = 0; (i < helperCount); i = (i + 1))
                 {
@@ -773,6 +787,7 @@ namespace AMovie
         {
             lock (this)
             {
+                if ((this.m_aDActiveMovieEvents2Helpers == null)) return;
                 int helperCount = this.m_aDActiveMovieEvents2Helpers.Count;
                 for (int i = 0; (i < helperCount); i = (i + 1))
                 {
@@ -821,6 +836,7 @@ namespace AMovie
         {
             lock (this)
             {
+                if ((this.m_aDActiveMovieEvents2Helpers == null)) return;
                 int helperCount = this.m_aDActiveMovieEvents2Helpers.Count;
                 for (int i = 0; (i < helperCount); i = (i + 1))
                 {
