@@ -62,7 +62,7 @@ namespace DirectAnimation
 				{
 					// Remove finds the first sink whose handler equals value; a handler that was
 					// never added matches nothing and the call does nothing.
-					int tmp_Count = m_a_IDAViewEventsHelpers.Count;
+					int tmp_Count = (m_a_IDAViewEventsHelpers == null) ? 0 : m_a_IDAViewEventsHelpers.Count;
 					for (int tmp_key = 0; tmp_key < tmp_Count; tmp_key++)
 					{
 						DirectAnimation._IDAViewEvents_SinkHelper tmp_SinkHelper = ((DirectAnimation._IDAViewEvents_SinkHelper)(m_a_IDAViewEventsHelpers[tmp_key]));
@@ -112,7 +112,7 @@ namespace DirectAnimation
 			{
 				lock(this)
 				{
-					int tmp_Count = m_a_IDAViewEventsHelpers.Count;
+					int tmp_Count = (m_a_IDAViewEventsHelpers == null) ? 0 : m_a_IDAViewEventsHelpers.Count;
 					for (int tmp_key = 0; tmp_key < tmp_Count; tmp_key++)
 					{
 						DirectAnimation._IDAViewEvents_SinkHelper tmp_SinkHelper = ((DirectAnimation._IDAViewEvents_SinkHelper)(m_a_IDAViewEventsHelpers[tmp_key]));
@@ -154,7 +154,7 @@ namespace DirectAnimation
 			{
 				lock(this)
 				{
-					int tmp_Count = m_a_IDAViewEventsHelpers.Count;
+					int tmp_Count = (m_a_IDAViewEventsHelpers == null) ? 0 : m_a_IDAViewEventsHelpers.Count;
 					for (int tmp_key = 0; tmp_key < tmp_Count; tmp_key++)
 					{
 						DirectAnimation._IDAViewEvents_SinkHelper tmp_SinkHelper = ((DirectAnimation._IDAViewEvents_SinkHelper)(m_a_IDAViewEventsHelpers[tmp_key]));
@@ -196,7 +196,7 @@ namespace DirectAnimation
 			{
 				lock(this)
 				{
-					int tmp_Count = m_a_IDAViewEventsHelpers.Count;
+					int tmp_Count = (m_a_IDAViewEventsHelpers == null) ? 0 : m_a_IDAViewEventsHelpers.Count;
 					for (int tmp_key = 0; tmp_key < tmp_Count; tmp_key++)
 					{
 						DirectAnimation._IDAViewEvents_SinkHelper tmp_SinkHelper = ((DirectAnimation._IDAViewEvents_SinkHelper)(m_a_IDAViewEventsHelpers[tmp_key]));
@@ -238,7 +238,7 @@ namespace DirectAnimation
 			{
 				lock(this)
 				{
-					int tmp_Count = m_a_IDAViewEventsHelpers.Count;
+					int tmp_Count = (m_a_IDAViewEventsHelpers == null) ? 0 : m_a_IDAViewEventsHelpers.Count;
 					for (int tmp_key = 0; tmp_key < tmp_Count; tmp_key++)
 					{
 						DirectAnimation._IDAViewEvents_SinkHelper tmp_SinkHelper = ((DirectAnimation._IDAViewEvents_SinkHelper)(m_a_IDAViewEventsHelpers[tmp_key]));
@@ -280,7 +280,7 @@ namespace DirectAnimation
 			{
 				lock(this)
 				{
-					int tmp_Count = m_a_IDAViewEventsHelpers.Count;
+					int tmp_Count = (m_a_IDAViewEventsHelpers == null) ? 0 : m_a_IDAViewEventsHelpers.Count;
 					for (int tmp_key = 0; tmp_key < tmp_Count; tmp_key++)
 					{
 						DirectAnimation._IDAViewEvents_SinkHelper tmp_SinkHelper = ((DirectAnimation._IDAViewEvents_SinkHelper)(m_a_IDAViewEventsHelpers[tmp_key]));
@@ -322,7 +322,7 @@ namespace DirectAnimation
 			{
 				lock(this)
 				{
-					int tmp_Count = m_a_IDAViewEventsHelpers.Count;
+					int tmp_Count = (m_a_IDAViewEventsHelpers == null) ? 0 : m_a_IDAViewEventsHelpers.Count;
 					for (int tmp_key = 0; tmp_key < tmp_Count; tmp_key++)
 					{
 						DirectAnimation._IDAViewEvents_SinkHelper tmp_SinkHelper = ((DirectAnimation._IDAViewEvents_SinkHelper)(m_a_IDAViewEventsHelpers[tmp_key]));
@@ -364,7 +364,7 @@ namespace DirectAnimation
 			{
 				lock(this)
 				{
-					int tmp_Count = m_a_IDAViewEventsHelpers.Count;
+					int tmp_Count = (m_a_IDAViewEventsHelpers == null) ? 0 : m_a_IDAViewEventsHelpers.Count;
 					for (int tmp_key = 0; tmp_key < tmp_Count; tmp_key++)
 					{
 						DirectAnimation._IDAViewEvents_SinkHelper tmp_SinkHelper = ((DirectAnimation._IDAViewEvents_SinkHelper)(m_a_IDAViewEventsHelpers[tmp_key]));
@@ -406,7 +406,7 @@ namespace DirectAnimation
 			{
 				lock(this)
 				{
-					int tmp_Count = m_a_IDAViewEventsHelpers.Count;
+					int tmp_Count = (m_a_IDAViewEventsHelpers == null) ? 0 : m_a_IDAViewEventsHelpers.Count;
 					for (int tmp_key = 0; tmp_key < tmp_Count; tmp_key++)
 					{
 						DirectAnimation._IDAViewEvents_SinkHelper tmp_SinkHelper = ((DirectAnimation._IDAViewEvents_SinkHelper)(m_a_IDAViewEventsHelpers[tmp_key]));
