@@ -108,6 +108,10 @@ namespace DirectAnimation
             System.Threading.Monitor.Enter(this);
             try
             {
+                if ((m_a_IDAViewerControlEventsHelpers == null))
+                {
+                    return;
+                }
                 // The count is taken once, before any removal. The loop breaks right after the
                 // first RemoveAt, so the shifted indices are never read.
                 int l_HelperCount = m_a_IDAViewerControlEventsHelpers.Count;
@@ -186,6 +190,10 @@ namespace DirectAnimation
             System.Threading.Monitor.Enter(this);
             try
             {
+                if ((m_a_IDAViewerControlEventsHelpers == null))
+                {
+                    return;
+                }
                 int l_HelperCount = m_a_IDAViewerControlEventsHelpers.Count;
                 for (int i = 0; (i < l_HelperCount); i = (i + 1))
                 {
@@ -250,6 +258,10 @@ namespace DirectAnimation
             System.Threading.Monitor.Enter(this);
             try
             {
+                if ((m_a_IDAViewerControlEventsHelpers == null))
+                {
+                    return;
+                }
                 int l_HelperCount = m_a_IDAViewerControlEventsHelpers.Count;
                 for (int i = 0; (i < l_HelperCount); i = (i + 1))
                 {
@@ -314,6 +326,10 @@ namespace DirectAnimation
             System.Threading.Monitor.Enter(this);
             try
             {
+                if ((m_a_IDAViewerControlEventsHelpers == null))
+                {
+                    return;
+                }
                 int l_HelperCount = m_a_IDAViewerControlEventsHelpers.Count;
                 for (int i = 0; (i < l_HelperCount); i = (i + 1))
                 {
@@ -378,6 +394,10 @@ namespace DirectAnimation
             System.Threading.Monitor.Enter(this);
             try
             {
+                if ((m_a_IDAViewerControlEventsHelpers == null))
+                {
+                    return;
+                }
                 int l_HelperCount = m_a_IDAViewerControlEventsHelpers.Count;
                 for (int i = 0; (i < l_HelperCount); i = (i + 1))
                 {
@@ -442,6 +462,10 @@ namespace DirectAnimation
             System.Threading.Monitor.Enter(this);
             try
             {
+                if ((m_a_IDAViewerControlEventsHelpers == null))
+                {
+                    return;
+                }
                 int l_HelperCount = m_a_IDAViewerControlEventsHelpers.Count;
                 for (int i = 0; (i < l_HelperCount); i = (i + 1))
                 {
@@ -506,6 +530,10 @@ namespace DirectAnimation
             System.Threading.Monitor.Enter(this);
             try
             {
+                if ((m_a_IDAViewerControlEventsHelpers == null))
+                {
+                    return;
+                }
                 int l_HelperCount = m_a_IDAViewerControlEventsHelpers.Count;
                 for (int i = 0; (i < l_HelperCount); i = (i + 1))
                 {
@@ -570,6 +598,10 @@ namespace DirectAnimation
             System.Threading.Monitor.Enter(this);
             try
             {
+                if ((m_a_IDAViewerControlEventsHelpers == null))
+                {
+                    return;
+                }
                 int l_HelperCount = m_a_IDAViewerControlEventsHelpers.Count;
                 for (int i = 0; (i < l_HelperCount); i = (i + 1))
                 {
@@ -634,6 +666,10 @@ namespace DirectAnimation
             System.Threading.Monitor.Enter(this);
             try
             {
+                if ((m_a_IDAViewerControlEventsHelpers == null))
+                {
+                    return;
+                }
                 int l_HelperCount = m_a_IDAViewerControlEventsHelpers.Count;
                 for (int i = 0; (i < l_HelperCount); i = (i + 1))
                 {
@@ -698,6 +734,10 @@ namespace DirectAnimation
             System.Threading.Monitor.Enter(this);
             try
             {
+                if ((m_a_IDAViewerControlEventsHelpers == null))
+                {
+                    return;
+                }
                 int l_HelperCount = m_a_IDAViewerControlEventsHelpers.Count;
                 for (int i = 0; (i < l_HelperCount); i = (i + 1))
                 {
@@ -762,6 +802,10 @@ namespace DirectAnimation
             System.Threading.Monitor.Enter(this);
             try
             {
+                if ((m_a_IDAViewerControlEventsHelpers == null))
+                {
+                    return;
+                }
                 int l_HelperCount = m_a_IDAViewerControlEventsHelpers.Count;
                 for (int i = 0; (i < l_HelperCount); i = (i + 1))
                 {
@@ -826,6 +870,10 @@ namespace DirectAnimation
             System.Threading.Monitor.Enter(this);
             try
             {
+                if ((m_a_IDAViewerControlEventsHelpers == null))
+                {
+                    return;
+                }
                 int l_HelperCount = m_a_IDAViewerControlEventsHelpers.Count;
                 for (int i = 0; (i < l_HelperCount); i = (i + 1))
                 {
