@@ -91,7 +91,7 @@ namespace MCI
             try {
                 // Count is read once before the loop. The loop breaks right after RemoveAt, so it
                 // never indexes the shortened list.
-                int count = m_aDmciEventsHelpers.Count;
+                int count = (m_aDmciEventsHelpers == null) ? 0 : m_aDmciEventsHelpers.Count;
                 int i;
                 DmciEvents_SinkHelper helper;
                 for (i = 0; (i < count); i = (i + 1)) {
@@ -157,7 +157,7 @@ namespace MCI
         public override void remove_OLEDragOver(DmciEvents_OLEDragOverEventHandler handler) {
             System.Threading.Monitor.Enter(this);
             try {
-                int count = m_aDmciEventsHelpers.Count;
+                int count = (m_aDmciEventsHelpers == null) ? 0 : m_aDmciEventsHelpers.Count;
                 int i;
                 DmciEvents_SinkHelper helper;
                 for (i = 0; (i < count); i = (i + 1)) {
@@ -208,7 +208,7 @@ namespace MCI
         public override void remove_OLECompleteDrag(DmciEvents_OLECompleteDragEventHandler handler) {
             System.Threading.Monitor.Enter(this);
             try {
-                int count = m_aDmciEventsHelpers.Count;
+                int count = (m_aDmciEventsHelpers == null) ? 0 : m_aDmciEventsHelpers.Count;
                 int i;
                 DmciEvents_SinkHelper helper;
                 for (i = 0; (i < count); i = (i + 1)) {
@@ -259,7 +259,7 @@ namespace MCI
         public override void remove_OLESetData(DmciEvents_OLESetDataEventHandler handler) {
             System.Threading.Monitor.Enter(this);
             try {
-                int count = m_aDmciEventsHelpers.Count;
+                int count = (m_aDmciEventsHelpers == null) ? 0 : m_aDmciEventsHelpers.Count;
                 int i;
                 DmciEvents_SinkHelper helper;
                 for (i = 0; (i < count); i = (i + 1)) {
@@ -310,7 +310,7 @@ namespace MCI
         public override void remove_OLEGiveFeedback(DmciEvents_OLEGiveFeedbackEventHandler handler) {
             System.Threading.Monitor.Enter(this);
             try {
-                int count = m_aDmciEventsHelpers.Count;
+                int count = (m_aDmciEventsHelpers == null) ? 0 : m_aDmciEventsHelpers.Count;
                 int i;
                 DmciEvents_SinkHelper helper;
                 for (i = 0; (i < count); i = (i + 1)) {
@@ -361,7 +361,7 @@ namespace MCI
         public override void remove_OLEStartDrag(DmciEvents_OLEStartDragEventHandler handler) {
             System.Threading.Monitor.Enter(this);
             try {
-                int count = m_aDmciEventsHelpers.Count;
+                int count = (m_aDmciEventsHelpers == null) ? 0 : m_aDmciEventsHelpers.Count;
                 int i;
                 DmciEvents_SinkHelper helper;
                 for (i = 0; (i < count); i = (i + 1)) {
@@ -412,7 +412,7 @@ namespace MCI
         public override void remove_PrevCompleted(DmciEvents_PrevCompletedEventHandler handler) {
             System.Threading.Monitor.Enter(this);
             try {
-                int count = m_aDmciEventsHelpers.Count;
+                int count = (m_aDmciEventsHelpers == null) ? 0 : m_aDmciEventsHelpers.Count;
                 int i;
                 DmciEvents_SinkHelper helper;
                 for (i = 0; (i < count); i = (i + 1)) {
@@ -463,7 +463,7 @@ namespace MCI
         public override void remove_EjectCompleted(DmciEvents_EjectCompletedEventHandler handler) {
             System.Threading.Monitor.Enter(this);
             try {
-                int count = m_aDmciEventsHelpers.Count;
+                int count = (m_aDmciEventsHelpers == null) ? 0 : m_aDmciEventsHelpers.Count;
                 int i;
                 DmciEvents_SinkHelper helper;
                 for (i = 0; (i < count); i = (i + 1)) {
@@ -514,7 +514,7 @@ namespace MCI
         public override void remove_RecordCompleted(DmciEvents_RecordCompletedEventHandler handler) {
             System.Threading.Monitor.Enter(this);
             try {
-                int count = m_aDmciEventsHelpers.Count;
+                int count = (m_aDmciEventsHelpers == null) ? 0 : m_aDmciEventsHelpers.Count;
                 int i;
                 DmciEvents_SinkHelper helper;
                 for (i = 0; (i < count); i = (i + 1)) {
@@ -565,7 +565,7 @@ namespace MCI
         public override void remove_StopCompleted(DmciEvents_StopCompletedEventHandler handler) {
             System.Threading.Monitor.Enter(this);
             try {
-                int count = m_aDmciEventsHelpers.Count;
+                int count = (m_aDmciEventsHelpers == null) ? 0 : m_aDmciEventsHelpers.Count;
                 int i;
                 DmciEvents_SinkHelper helper;
                 for (i = 0; (i < count); i = (i + 1)) {
@@ -616,7 +616,7 @@ namespace MCI
         public override void remove_StepCompleted(DmciEvents_StepCompletedEventHandler handler) {
             System.Threading.Monitor.Enter(this);
             try {
-                int count = m_aDmciEventsHelpers.Count;
+                int count = (m_aDmciEventsHelpers == null) ? 0 : m_aDmciEventsHelpers.Count;
                 int i;
                 DmciEvents_SinkHelper helper;
                 for (i = 0; (i < count); i = (i + 1)) {
@@ -667,7 +667,7 @@ namespace MCI
         public override void remove_BackCompleted(DmciEvents_BackCompletedEventHandler handler) {
             System.Threading.Monitor.Enter(this);
             try {
-                int count = m_aDmciEventsHelpers.Count;
+                int count = (m_aDmciEventsHelpers == null) ? 0 : m_aDmciEventsHelpers.Count;
                 int i;
                 DmciEvents_SinkHelper helper;
                 for (i = 0; (i < count); i = (i + 1)) {
@@ -718,7 +718,7 @@ namespace MCI
         public override void remove_PauseCompleted(DmciEvents_PauseCompletedEventHandler handler) {
             System.Threading.Monitor.Enter(this);
             try {
-                int count = m_aDmciEventsHelpers.Count;
+                int count = (m_aDmciEventsHelpers == null) ? 0 : m_aDmciEventsHelpers.Count;
                 int i;
                 DmciEvents_SinkHelper helper;
                 for (i = 0; (i < count); i = (i + 1)) {
@@ -768,7 +768,7 @@ namespace MCI
         public override void remove_PlayCompleted(DmciEvents_PlayCompletedEventHandler handler) {
             System.Threading.Monitor.Enter(this);
             try {
-                int count = m_aDmciEventsHelpers.Count;
+                int count = (m_aDmciEventsHelpers == null) ? 0 : m_aDmciEventsHelpers.Count;
                 int i;
                 DmciEvents_SinkHelper helper;
                 for (i = 0; (i < count); i = (i + 1)) {
@@ -819,7 +819,7 @@ namespace MCI
         public override void remove_NextCompleted(DmciEvents_NextCompletedEventHandler handler) {
             System.Threading.Monitor.Enter(this);
             try {
-                int count = m_aDmciEventsHelpers.Count;
+                int count = (m_aDmciEventsHelpers == null) ? 0 : m_aDmciEventsHelpers.Count;
                 int i;
                 DmciEvents_SinkHelper helper;
                 for (i = 0; (i < count); i = (i + 1)) {
@@ -870,7 +870,7 @@ namespace MCI
         public override void remove_StatusUpdate(DmciEvents_StatusUpdateEventHandler handler) {
             System.Threading.Monitor.Enter(this);
             try {
-                int count = m_aDmciEventsHelpers.Count;
+                int count = (m_aDmciEventsHelpers == null) ? 0 : m_aDmciEventsHelpers.Count;
                 int i;
                 DmciEvents_SinkHelper helper;
                 for (i = 0; (i < count); i = (i + 1)) {
@@ -920,7 +920,7 @@ namespace MCI
         public override void remove_EjectLostFocus(DmciEvents_EjectLostFocusEventHandler handler) {
             System.Threading.Monitor.Enter(this);
             try {
-                int count = m_aDmciEventsHelpers.Count;
+                int count = (m_aDmciEventsHelpers == null) ? 0 : m_aDmciEventsHelpers.Count;
                 int i;
                 DmciEvents_SinkHelper helper;
                 for (i = 0; (i < count); i = (i + 1)) {
@@ -970,7 +970,7 @@ namespace MCI
         public override void remove_EjectGotFocus(DmciEvents_EjectGotFocusEventHandler handler) {
             System.Threading.Monitor.Enter(this);
             try {
-                int count = m_aDmciEventsHelpers.Count;
+                int count = (m_aDmciEventsHelpers == null) ? 0 : m_aDmciEventsHelpers.Count;
                 int i;
                 DmciEvents_SinkHelper helper;
                 for (i = 0; (i < count); i = (i + 1)) {
@@ -1020,7 +1020,7 @@ namespace MCI
         public override void remove_RecordLostFocus(DmciEvents_RecordLostFocusEventHandler handler) {
             System.Threading.Monitor.Enter(this);
             try {
-                int count = m_aDmciEventsHelpers.Count;
+                int count = (m_aDmciEventsHelpers == null) ? 0 : m_aDmciEventsHelpers.Count;
                 int i;
                 DmciEvents_SinkHelper helper;
                 for (i = 0; (i < count); i = (i + 1)) {
@@ -1070,7 +1070,7 @@ namespace MCI
         public override void remove_RecordGotFocus(DmciEvents_RecordGotFocusEventHandler handler) {
             System.Threading.Monitor.Enter(this);
             try {
-                int count = m_aDmciEventsHelpers.Count;
+                int count = (m_aDmciEventsHelpers == null) ? 0 : m_aDmciEventsHelpers.Count;
                 int i;
                 DmciEvents_SinkHelper helper;
                 for (i = 0; (i < count); i = (i + 1)) {
@@ -1120,7 +1120,7 @@ namespace MCI
         public override void remove_StopGotFocus(DmciEvents_StopGotFocusEventHandler handler) {
             System.Threading.Monitor.Enter(this);
             try {
-                int count = m_aDmciEventsHelpers.Count;
+                int count = (m_aDmciEventsHelpers == null) ? 0 : m_aDmciEventsHelpers.Count;
                 int i;
                 DmciEvents_SinkHelper helper;
                 for (i = 0; (i < count); i = (i + 1)) {
@@ -1170,7 +1170,7 @@ namespace MCI
         public override void remove_StopLostFocus(DmciEvents_StopLostFocusEventHandler handler) {
             System.Threading.Monitor.Enter(this);
             try {
-                int count = m_aDmciEventsHelpers.Count;
+                int count = (m_aDmciEventsHelpers == null) ? 0 : m_aDmciEventsHelpers.Count;
                 int i;
                 DmciEvents_SinkHelper helper;
                 for (i = 0; (i < count); i = (i + 1)) {
@@ -1220,7 +1220,7 @@ namespace MCI
         public override void remove_StepLostFocus(DmciEvents_StepLostFocusEventHandler handler) {
             System.Threading.Monitor.Enter(this);
             try {
-                int count = m_aDmciEventsHelpers.Count;
+                int count = (m_aDmciEventsHelpers == null) ? 0 : m_aDmciEventsHelpers.Count;
                 int i;
                 DmciEvents_SinkHelper helper;
                 for (i = 0; (i < count); i = (i + 1)) {
@@ -1270,7 +1270,7 @@ namespace MCI
         public override void remove_StepGotFocus(DmciEvents_StepGotFocusEventHandler handler) {
             System.Threading.Monitor.Enter(this);
             try {
-                int count = m_aDmciEventsHelpers.Count;
+                int count = (m_aDmciEventsHelpers == null) ? 0 : m_aDmciEventsHelpers.Count;
                 int i;
                 DmciEvents_SinkHelper helper;
                 for (i = 0; (i < count); i = (i + 1)) {
@@ -1320,7 +1320,7 @@ namespace MCI
         public override void remove_BackLostFocus(DmciEvents_BackLostFocusEventHandler handler) {
             System.Threading.Monitor.Enter(this);
             try {
-                int count = m_aDmciEventsHelpers.Count;
+                int count = (m_aDmciEventsHelpers == null) ? 0 : m_aDmciEventsHelpers.Count;
                 int i;
                 DmciEvents_SinkHelper helper;
                 for (i = 0; (i < count); i = (i + 1)) {
@@ -1370,7 +1370,7 @@ namespace MCI
         public override void remove_BackGotFocus(DmciEvents_BackGotFocusEventHandler handler) {
             System.Threading.Monitor.Enter(this);
             try {
-                int count = m_aDmciEventsHelpers.Count;
+                int count = (m_aDmciEventsHelpers == null) ? 0 : m_aDmciEventsHelpers.Count;
                 int i;
                 DmciEvents_SinkHelper helper;
                 for (i = 0; (i < count); i = (i + 1)) {
@@ -1420,7 +1420,7 @@ namespace MCI
         public override void remove_PauseLostFocus(DmciEvents_PauseLostFocusEventHandler handler) {
             System.Threading.Monitor.Enter(this);
             try {
-                int count = m_aDmciEventsHelpers.Count;
+                int count = (m_aDmciEventsHelpers == null) ? 0 : m_aDmciEventsHelpers.Count;
                 int i;
                 DmciEvents_SinkHelper helper;
                 for (i = 0; (i < count); i = (i + 1)) {
@@ -1470,7 +1470,7 @@ namespace MCI
         public override void remove_PauseGotFocus(DmciEvents_PauseGotFocusEventHandler handler) {
             System.Threading.Monitor.Enter(this);
             try {
-                int count = m_aDmciEventsHelpers.Count;
+                int count = (m_aDmciEventsHelpers == null) ? 0 : m_aDmciEventsHelpers.Count;
                 int i;
                 DmciEvents_SinkHelper helper;
                 for (i = 0; (i < count); i = (i + 1)) {
@@ -1520,7 +1520,7 @@ namespace MCI
         public override void remove_PlayLostFocus(DmciEvents_PlayLostFocusEventHandler handler) {
             System.Threading.Monitor.Enter(this);
             try {
-                int count = m_aDmciEventsHelpers.Count;
+                int count = (m_aDmciEventsHelpers == null) ? 0 : m_aDmciEventsHelpers.Count;
                 int i;
                 DmciEvents_SinkHelper helper;
                 for (i = 0; (i < count); i = (i + 1)) {
@@ -1570,7 +1570,7 @@ namespace MCI
         public override void remove_PlayGotFocus(DmciEvents_PlayGotFocusEventHandler handler) {
             System.Threading.Monitor.Enter(this);
             try {
-                int count = m_aDmciEventsHelpers.Count;
+                int count = (m_aDmciEventsHelpers == null) ? 0 : m_aDmciEventsHelpers.Count;
                 int i;
                 DmciEvents_SinkHelper helper;
                 for (i = 0; (i < count); i = (i + 1)) {
@@ -1620,7 +1620,7 @@ namespace MCI
         public override void remove_NextLostFocus(DmciEvents_NextLostFocusEventHandler handler) {
             System.Threading.Monitor.Enter(this);
             try {
-                int count = m_aDmciEventsHelpers.Count;
+                int count = (m_aDmciEventsHelpers == null) ? 0 : m_aDmciEventsHelpers.Count;
                 int i;
                 DmciEvents_SinkHelper helper;
                 for (i = 0; (i < count); i = (i + 1)) {
@@ -1670,7 +1670,7 @@ namespace MCI
         public override void remove_NextGotFocus(DmciEvents_NextGotFocusEventHandler handler) {
             System.Threading.Monitor.Enter(this);
             try {
-                int count = m_aDmciEventsHelpers.Count;
+                int count = (m_aDmciEventsHelpers == null) ? 0 : m_aDmciEventsHelpers.Count;
                 int i;
                 DmciEvents_SinkHelper helper;
                 for (i = 0; (i < count); i = (i + 1)) {
@@ -1720,7 +1720,7 @@ namespace MCI
         public override void remove_PrevLostFocus(DmciEvents_PrevLostFocusEventHandler handler) {
             System.Threading.Monitor.Enter(this);
             try {
-                int count = m_aDmciEventsHelpers.Count;
+                int count = (m_aDmciEventsHelpers == null) ? 0 : m_aDmciEventsHelpers.Count;
                 int i;
                 DmciEvents_SinkHelper helper;
                 for (i = 0; (i < count); i = (i + 1)) {
@@ -1771,7 +1771,7 @@ namespace MCI
         public override void remove_PrevGotFocus(DmciEvents_PrevGotFocusEventHandler handler) {
             System.Threading.Monitor.Enter(this);
             try {
-                int count = m_aDmciEventsHelpers.Count;
+                int count = (m_aDmciEventsHelpers == null) ? 0 : m_aDmciEventsHelpers.Count;
                 int i;
                 DmciEvents_SinkHelper helper;
                 for (i = 0; (i < count); i = (i + 1)) {
@@ -1821,7 +1821,7 @@ namespace MCI
         public override void remove_EjectClick(DmciEvents_EjectClickEventHandler handler) {
             System.Threading.Monitor.Enter(this);
             try {
-                int count = m_aDmciEventsHelpers.Count;
+                int count = (m_aDmciEventsHelpers == null) ? 0 : m_aDmciEventsHelpers.Count;
                 int i;
                 DmciEvents_SinkHelper helper;
                 for (i = 0; (i < count); i = (i + 1)) {
@@ -1871,7 +1871,7 @@ namespace MCI
         public override void remove_RecordClick(DmciEvents_RecordClickEventHandler handler) {
             System.Threading.Monitor.Enter(this);
             try {
-                int count = m_aDmciEventsHelpers.Count;
+                int count = (m_aDmciEventsHelpers == null) ? 0 : m_aDmciEventsHelpers.Count;
                 int i;
                 DmciEvents_SinkHelper helper;
                 for (i = 0; (i < count); i = (i + 1)) {
@@ -1921,7 +1921,7 @@ namespace MCI
         public override void remove_StopClick(DmciEvents_StopClickEventHandler handler) {
             System.Threading.Monitor.Enter(this);
             try {
-                int count = m_aDmciEventsHelpers.Count;
+                int count = (m_aDmciEventsHelpers == null) ? 0 : m_aDmciEventsHelpers.Count;
                 int i;
                 DmciEvents_SinkHelper helper;
                 for (i = 0; (i < count); i = (i + 1)) {
@@ -1971,7 +1971,7 @@ namespace MCI
         public override void remove_StepClick(DmciEvents_StepClickEventHandler handler) {
             System.Threading.Monitor.Enter(this);
             try {
-                int count = m_aDmciEventsHelpers.Count;
+                int count = (m_aDmciEventsHelpers == null) ? 0 : m_aDmciEventsHelpers.Count;
                 int i;
                 DmciEvents_SinkHelper helper;
                 for (i = 0; (i < count); i = (i + 1)) {
@@ -2021,7 +2021,7 @@ namespace MCI
         public override void remove_PauseClick(DmciEvents_PauseClickEventHandler handler) {
             System.Threading.Monitor.Enter(this);
             try {
-                int count = m_aDmciEventsHelpers.Count;
+                int count = (m_aDmciEventsHelpers == null) ? 0 : m_aDmciEventsHelpers.Count;
                 int i;
                 DmciEvents_SinkHelper helper;
                 for (i = 0; (i < count); i = (i + 1)) {
@@ -2071,7 +2071,7 @@ namespace MCI
         public override void remove_PlayClick(DmciEvents_PlayClickEventHandler handler) {
             System.Threading.Monitor.Enter(this);
             try {
-                int count = m_aDmciEventsHelpers.Count;
+                int count = (m_aDmciEventsHelpers == null) ? 0 : m_aDmciEventsHelpers.Count;
                 int i;
                 DmciEvents_SinkHelper helper;
                 for (i = 0; (i < count); i = (i + 1)) {
@@ -2121,7 +2121,7 @@ namespace MCI
         public override void remove_NextClick(DmciEvents_NextClickEventHandler handler) {
             System.Threading.Monitor.Enter(this);
             try {
-                int count = m_aDmciEventsHelpers.Count;
+                int count = (m_aDmciEventsHelpers == null) ? 0 : m_aDmciEventsHelpers.Count;
                 int i;
                 DmciEvents_SinkHelper helper;
                 for (i = 0; (i < count); i = (i + 1)) {
@@ -2171,7 +2171,7 @@ namespace MCI
         public override void remove_PrevClick(DmciEvents_PrevClickEventHandler handler) {
             System.Threading.Monitor.Enter(this);
             try {
-                int count = m_aDmciEventsHelpers.Count;
+                int count = (m_aDmciEventsHelpers == null) ? 0 : m_aDmciEventsHelpers.Count;
                 int i;
                 DmciEvents_SinkHelper helper;
                 for (i = 0; (i < count); i = (i + 1)) {
@@ -2221,7 +2221,7 @@ namespace MCI
         public override void remove_BackClick(DmciEvents_BackClickEventHandler handler) {
             System.Threading.Monitor.Enter(this);
             try {
-                int count = m_aDmciEventsHelpers.Count;
+                int count = (m_aDmciEventsHelpers == null) ? 0 : m_aDmciEventsHelpers.Count;
                 int i;
                 DmciEvents_SinkHelper helper;
                 for (i = 0; (i < count); i = (i + 1)) {
@@ -2271,7 +2271,7 @@ namespace MCI
         public override void remove_Done(DmciEvents_DoneEventHandler handler) {
             System.Threading.Monitor.Enter(this);
             try {
-                int count = m_aDmciEventsHelpers.Count;
+                int count = (m_aDmciEventsHelpers == null) ? 0 : m_aDmciEventsHelpers.Count;
                 int i;
                 DmciEvents_SinkHelper helper;
                 for (i = 0; (i < count); i = (i + 1)) {
