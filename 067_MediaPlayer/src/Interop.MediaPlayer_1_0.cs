@@ -88,7 +88,7 @@ namespace MediaPlayer {
             remove {
                 lock(this) {
                     // The list is non-null only from the first add until the last sink is removed.
-                    System.Int32 tmpCount = this.m_a_MediaPlayerEventsHelpers.Count;
+                    System.Int32 tmpCount = ((this.m_a_MediaPlayerEventsHelpers == null) ? 0 : this.m_a_MediaPlayerEventsHelpers.Count);
                     for (System.Int32 tmpIndex = 0; (tmpIndex < tmpCount); tmpIndex = (tmpIndex + 1)) {
                         _MediaPlayerEvents_SinkHelper tmpSink = ((_MediaPlayerEvents_SinkHelper)(this.m_a_MediaPlayerEventsHelpers[tmpIndex]));
                         // Each sink holds a delegate for one event only, so the null check skips
@@ -143,7 +143,7 @@ namespace MediaPlayer {
             }
             remove {
                 lock(this) {
-                    System.Int32 tmpCount = this.m_a_MediaPlayerEventsHelpers.Count;
+                    System.Int32 tmpCount = ((this.m_a_MediaPlayerEventsHelpers == null) ? 0 : this.m_a_MediaPlayerEventsHelpers.Count);
                     for (System.Int32 tmpIndex = 0; (tmpIndex < tmpCount); tmpIndex = (tmpIndex + 1)) {
                         _MediaPlayerEvents_SinkHelper tmpSink = ((_MediaPlayerEvents_SinkHelper)(this.m_a_MediaPlayerEventsHelpers[tmpIndex]));
                         if (((tmpSink.m_DisplayModeChangeDelegate != null) 
@@ -186,7 +186,7 @@ namespace MediaPlayer {
             }
             remove {
                 lock(this) {
-                    System.Int32 tmpCount = this.m_a_MediaPlayerEventsHelpers.Count;
+                    System.Int32 tmpCount = ((this.m_a_MediaPlayerEventsHelpers == null) ? 0 : this.m_a_MediaPlayerEventsHelpers.Count);
                     for (System.Int32 tmpIndex = 0; (tmpIndex < tmpCount); tmpIndex = (tmpIndex + 1)) {
                         _MediaPlayerEvents_SinkHelper tmpSink = ((_MediaPlayerEvents_SinkHelper)(this.m_a_MediaPlayerEventsHelpers[tmpIndex]));
                         // Sinks from other events have a null position delegate and are skipped.
@@ -228,7 +228,7 @@ namespace MediaPlayer {
             }
             remove {
                 lock(this) {
-                    System.Int32 tmpCount = this.m_a_MediaPlayerEventsHelpers.Count;
+                    System.Int32 tmpCount = ((this.m_a_MediaPlayerEventsHelpers == null) ? 0 : this.m_a_MediaPlayerEventsHelpers.Count);
                     for (System.Int32 tmpIndex = 0; (tmpIndex < tmpCount); tmpIndex = (tmpIndex + 1)) {
                         _MediaPlayerEvents_SinkHelper tmpSink = ((_MediaPlayerEvents_SinkHelper)(this.m_a_MediaPlayerEventsHelpers[tmpIndex]));
                         if (((tmpSink.m_DisconnectDelegate != null) 
@@ -270,7 +270,7 @@ namespace MediaPlayer {
             }
             remove {
                 lock(this) {
-                    System.Int32 tmpCount = this.m_a_MediaPlayerEventsHelpers.Count;
+                    System.Int32 tmpCount = ((this.m_a_MediaPlayerEventsHelpers == null) ? 0 : this.m_a_MediaPlayerEventsHelpers.Count);
                     for (System.Int32 tmpIndex = 0; (tmpIndex < tmpCount); tmpIndex = (tmpIndex + 1)) {
                         _MediaPlayerEvents_SinkHelper tmpSink = ((_MediaPlayerEvents_SinkHelper)(this.m_a_MediaPlayerEventsHelpers[tmpIndex]));
                         if (((tmpSink.m_NewStreamDelegate != null) 
@@ -312,7 +312,7 @@ namespace MediaPlayer {
             }
             remove {
                 lock(this) {
-                    System.Int32 tmpCount = this.m_a_MediaPlayerEventsHelpers.Count;
+                    System.Int32 tmpCount = ((this.m_a_MediaPlayerEventsHelpers == null) ? 0 : this.m_a_MediaPlayerEventsHelpers.Count);
                     for (System.Int32 tmpIndex = 0; (tmpIndex < tmpCount); tmpIndex = (tmpIndex + 1)) {
                         _MediaPlayerEvents_SinkHelper tmpSink = ((_MediaPlayerEvents_SinkHelper)(this.m_a_MediaPlayerEventsHelpers[tmpIndex]));
                         if (((tmpSink.m_WarningDelegate != null) 
@@ -355,7 +355,7 @@ namespace MediaPlayer {
             }
             remove {
                 lock(this) {
-                    System.Int32 tmpCount = this.m_a_MediaPlayerEventsHelpers.Count;
+                    System.Int32 tmpCount = ((this.m_a_MediaPlayerEventsHelpers == null) ? 0 : this.m_a_MediaPlayerEventsHelpers.Count);
                     for (System.Int32 tmpIndex = 0; (tmpIndex < tmpCount); tmpIndex = (tmpIndex + 1)) {
                         _MediaPlayerEvents_SinkHelper tmpSink = ((_MediaPlayerEvents_SinkHelper)(this.m_a_MediaPlayerEventsHelpers[tmpIndex]));
                         // Equality here is delegate equality, so a different instance wrapping the
@@ -398,7 +398,7 @@ namespace MediaPlayer {
             }
             remove {
                 lock(this) {
-                    System.Int32 tmpCount = this.m_a_MediaPlayerEventsHelpers.Count;
+                    System.Int32 tmpCount = ((this.m_a_MediaPlayerEventsHelpers == null) ? 0 : this.m_a_MediaPlayerEventsHelpers.Count);
                     for (System.Int32 tmpIndex = 0; (tmpIndex < tmpCount); tmpIndex = (tmpIndex + 1)) {
                         _MediaPlayerEvents_SinkHelper tmpSink = ((_MediaPlayerEvents_SinkHelper)(this.m_a_MediaPlayerEventsHelpers[tmpIndex]));
                         if (((tmpSink.m_ErrorDelegate != null) 
@@ -439,7 +439,7 @@ namespace MediaPlayer {
             }
             remove {
                 lock(this) {
-                    System.Int32 tmpCount = this.m_a_MediaPlayerEventsHelpers.Count;
+                    System.Int32 tmpCount = ((this.m_a_MediaPlayerEventsHelpers == null) ? 0 : this.m_a_MediaPlayerEventsHelpers.Count);
                     for (System.Int32 tmpIndex = 0; (tmpIndex < tmpCount); tmpIndex = (tmpIndex + 1)) {
                         _MediaPlayerEvents_SinkHelper tmpSink = ((_MediaPlayerEvents_SinkHelper)(this.m_a_MediaPlayerEventsHelpers[tmpIndex]));
                         if (((tmpSink.m_BufferingDelegate != null) 
@@ -481,7 +481,7 @@ namespace MediaPlayer {
             }
             remove {
                 lock(this) {
-                    System.Int32 tmpCount = this.m_a_MediaPlayerEventsHelpers.Count;
+                    System.Int32 tmpCount = ((this.m_a_MediaPlayerEventsHelpers == null) ? 0 : this.m_a_MediaPlayerEventsHelpers.Count);
                     for (System.Int32 tmpIndex = 0; (tmpIndex < tmpCount); tmpIndex = (tmpIndex + 1)) {
                         _MediaPlayerEvents_SinkHelper tmpSink = ((_MediaPlayerEvents_SinkHelper)(this.m_a_MediaPlayerEventsHelpers[tmpIndex]));
                         if (((tmpSink.m_ScriptCommandDelegate != null) 
@@ -523,7 +523,7 @@ namespace MediaPlayer {
             }
             remove {
                 lock(this) {
-                    System.Int32 tmpCount = this.m_a_MediaPlayerEventsHelpers.Count;
+                    System.Int32 tmpCount = ((this.m_a_MediaPlayerEventsHelpers == null) ? 0 : this.m_a_MediaPlayerEventsHelpers.Count);
                     for (System.Int32 tmpIndex = 0; (tmpIndex < tmpCount); tmpIndex = (tmpIndex + 1)) {
                         _MediaPlayerEvents_SinkHelper tmpSink = ((_MediaPlayerEvents_SinkHelper)(this.m_a_MediaPlayerEventsHelpers[tmpIndex]));
                         // The null check skips sinks added for other events before Equals is
@@ -566,7 +566,7 @@ namespace MediaPlayer {
             }
             remove {
                 lock(this) {
-                    System.Int32 tmpCount = this.m_a_MediaPlayerEventsHelpers.Count;
+                    System.Int32 tmpCount = ((this.m_a_MediaPlayerEventsHelpers == null) ? 0 : this.m_a_MediaPlayerEventsHelpers.Count);
                     for (System.Int32 tmpIndex = 0; (tmpIndex < tmpCount); tmpIndex = (tmpIndex + 1)) {
                         _MediaPlayerEvents_SinkHelper tmpSink = ((_MediaPlayerEvents_SinkHelper)(this.m_a_MediaPlayerEventsHelpers[tmpIndex]));
                         if (((tmpSink.m_OpenStateChangeDelegate != null) 
@@ -608,7 +608,7 @@ namespace MediaPlayer {
             }
             remove {
                 lock(this) {
-                    System.Int32 tmpCount = this.m_a_MediaPlayerEventsHelpers.Count;
+                    System.Int32 tmpCount = ((this.m_a_MediaPlayerEventsHelpers == null) ? 0 : this.m_a_MediaPlayerEventsHelpers.Count);
                     for (System.Int32 tmpIndex = 0; (tmpIndex < tmpCount); tmpIndex = (tmpIndex + 1)) {
                         _MediaPlayerEvents_SinkHelper tmpSink = ((_MediaPlayerEvents_SinkHelper)(this.m_a_MediaPlayerEventsHelpers[tmpIndex]));
                         if (((tmpSink.m_DblClickDelegate != null) 
@@ -649,7 +649,7 @@ namespace MediaPlayer {
             }
             remove {
                 lock(this) {
-                    System.Int32 tmpCount = this.m_a_MediaPlayerEventsHelpers.Count;
+                    System.Int32 tmpCount = ((this.m_a_MediaPlayerEventsHelpers == null) ? 0 : this.m_a_MediaPlayerEventsHelpers.Count);
                     for (System.Int32 tmpIndex = 0; (tmpIndex < tmpCount); tmpIndex = (tmpIndex + 1)) {
                         _MediaPlayerEvents_SinkHelper tmpSink = ((_MediaPlayerEvents_SinkHelper)(this.m_a_MediaPlayerEventsHelpers[tmpIndex]));
                         if (((tmpSink.m_ClickDelegate != null) 
@@ -691,7 +691,7 @@ namespace MediaPlayer {
             }
             remove {
                 lock(this) {
-                    System.Int32 tmpCount = this.m_a_MediaPlayerEventsHelpers.Count;
+                    System.Int32 tmpCount = ((this.m_a_MediaPlayerEventsHelpers == null) ? 0 : this.m_a_MediaPlayerEventsHelpers.Count);
                     for (System.Int32 tmpIndex = 0; (tmpIndex < tmpCount); tmpIndex = (tmpIndex + 1)) {
                         _MediaPlayerEvents_SinkHelper tmpSink = ((_MediaPlayerEvents_SinkHelper)(this.m_a_MediaPlayerEventsHelpers[tmpIndex]));
                         if (((tmpSink.m_MouseUpDelegate != null) 
@@ -732,7 +732,7 @@ namespace MediaPlayer {
             }
             remove {
                 lock(this) {
-                    System.Int32 tmpCount = this.m_a_MediaPlayerEventsHelpers.Count;
+                    System.Int32 tmpCount = ((this.m_a_MediaPlayerEventsHelpers == null) ? 0 : this.m_a_MediaPlayerEventsHelpers.Count);
                     for (System.Int32 tmpIndex = 0; (tmpIndex < tmpCount); tmpIndex = (tmpIndex + 1)) {
                         _MediaPlayerEvents_SinkHelper tmpSink = ((_MediaPlayerEvents_SinkHelper)(this.m_a_MediaPlayerEventsHelpers[tmpIndex]));
                         if (((tmpSink.m_MouseDownDelegate != null) 
@@ -774,7 +774,7 @@ namespace MediaPlayer {
             }
             remove {
                 lock(this) {
-                    System.Int32 tmpCount = this.m_a_MediaPlayerEventsHelpers.Count;
+                    System.Int32 tmpCount = ((this.m_a_MediaPlayerEventsHelpers == null) ? 0 : this.m_a_MediaPlayerEventsHelpers.Count);
                     for (System.Int32 tmpIndex = 0; (tmpIndex < tmpCount); tmpIndex = (tmpIndex + 1)) {
                         _MediaPlayerEvents_SinkHelper tmpSink = ((_MediaPlayerEvents_SinkHelper)(this.m_a_MediaPlayerEventsHelpers[tmpIndex]));
                         // Sinks holding other events' delegates have this field null and are
@@ -816,7 +816,7 @@ namespace MediaPlayer {
             }
             remove {
                 lock(this) {
-                    System.Int32 tmpCount = this.m_a_MediaPlayerEventsHelpers.Count;
+                    System.Int32 tmpCount = ((this.m_a_MediaPlayerEventsHelpers == null) ? 0 : this.m_a_MediaPlayerEventsHelpers.Count);
                     for (System.Int32 tmpIndex = 0; (tmpIndex < tmpCount); tmpIndex = (tmpIndex + 1)) {
                         _MediaPlayerEvents_SinkHelper tmpSink = ((_MediaPlayerEvents_SinkHelper)(this.m_a_MediaPlayerEventsHelpers[tmpIndex]));
                         if (((tmpSink.m_KeyPressDelegate != null) 
@@ -857,7 +857,7 @@ namespace MediaPlayer {
             }
             remove {
                 lock(this) {
-                    System.Int32 tmpCount = this.m_a_MediaPlayerEventsHelpers.Count;
+                    System.Int32 tmpCount = ((this.m_a_MediaPlayerEventsHelpers == null) ? 0 : this.m_a_MediaPlayerEventsHelpers.Count);
                     for (System.Int32 tmpIndex = 0; (tmpIndex < tmpCount); tmpIndex = (tmpIndex + 1)) {
                         _MediaPlayerEvents_SinkHelper tmpSink = ((_MediaPlayerEvents_SinkHelper)(this.m_a_MediaPlayerEventsHelpers[tmpIndex]));
                         if (((tmpSink.m_KeyUpDelegate != null) 
@@ -899,7 +899,7 @@ namespace MediaPlayer {
             }
             remove {
                 lock(this) {
-                    System.Int32 tmpCount = this.m_a_MediaPlayerEventsHelpers.Count;
+                    System.Int32 tmpCount = ((this.m_a_MediaPlayerEventsHelpers == null) ? 0 : this.m_a_MediaPlayerEventsHelpers.Count);
                     for (System.Int32 tmpIndex = 0; (tmpIndex < tmpCount); tmpIndex = (tmpIndex + 1)) {
                         _MediaPlayerEvents_SinkHelper tmpSink = ((_MediaPlayerEvents_SinkHelper)(this.m_a_MediaPlayerEventsHelpers[tmpIndex]));
                         if (((tmpSink.m_KeyDownDelegate != null) 
@@ -941,7 +941,7 @@ namespace MediaPlayer {
             }
             remove {
                 lock(this) {
-                    System.Int32 tmpCount = this.m_a_MediaPlayerEventsHelpers.Count;
+                    System.Int32 tmpCount = ((this.m_a_MediaPlayerEventsHelpers == null) ? 0 : this.m_a_MediaPlayerEventsHelpers.Count);
                     for (System.Int32 tmpIndex = 0; (tmpIndex < tmpCount); tmpIndex = (tmpIndex + 1)) {
                         _MediaPlayerEvents_SinkHelper tmpSink = ((_MediaPlayerEvents_SinkHelper)(this.m_a_MediaPlayerEventsHelpers[tmpIndex]));
                         if (((tmpSink.m_EndOfStreamDelegate != null) 
@@ -983,7 +983,7 @@ namespace MediaPlayer {
             }
             remove {
                 lock(this) {
-                    System.Int32 tmpCount = this.m_a_MediaPlayerEventsHelpers.Count;
+                    System.Int32 tmpCount = ((this.m_a_MediaPlayerEventsHelpers == null) ? 0 : this.m_a_MediaPlayerEventsHelpers.Count);
                     for (System.Int32 tmpIndex = 0; (tmpIndex < tmpCount); tmpIndex = (tmpIndex + 1)) {
                         _MediaPlayerEvents_SinkHelper tmpSink = ((_MediaPlayerEvents_SinkHelper)(this.m_a_MediaPlayerEventsHelpers[tmpIndex]));
                         if (((tmpSink.m_DVDNotifyDelegate != null) 
