@@ -226,7 +226,7 @@ namespace MSComCtl2
 				{
 					// The count is taken before RemoveAt, so a count of 1 below means the list has
 					// just become empty.
-					int count = this.m_aDAnimationEventsHelpers.Count;
+					int count = this.m_aDAnimationEventsHelpers != null ? this.m_aDAnimationEventsHelpers.Count : 0;
 					int i = 0;
 					if (i < count)
 					{
@@ -293,7 +293,7 @@ namespace MSComCtl2
 			{
 				lock (this)
 				{
-					int count = this.m_aDAnimationEventsHelpers.Count;
+					int count = this.m_aDAnimationEventsHelpers != null ? this.m_aDAnimationEventsHelpers.Count : 0;
 					int i = 0;
 					if (i < count)
 					{
@@ -345,7 +345,7 @@ namespace MSComCtl2
 			{
 				lock (this)
 				{
-					int count = this.m_aDAnimationEventsHelpers.Count;
+					int count = this.m_aDAnimationEventsHelpers != null ? this.m_aDAnimationEventsHelpers.Count : 0;
 					int i = 0;
 					if (i < count)
 					{
@@ -393,7 +393,7 @@ namespace MSComCtl2
 			{
 				lock (this)
 				{
-					int count = this.m_aDAnimationEventsHelpers.Count;
+					int count = this.m_aDAnimationEventsHelpers != null ? this.m_aDAnimationEventsHelpers.Count : 0;
 					int i = 0;
 					if (i < count)
 					{
@@ -441,7 +441,7 @@ namespace MSComCtl2
 			{
 				lock (this)
 				{
-					int count = this.m_aDAnimationEventsHelpers.Count;
+					int count = this.m_aDAnimationEventsHelpers != null ? this.m_aDAnimationEventsHelpers.Count : 0;
 					int i = 0;
 					if (i < count)
 					{
@@ -489,7 +489,7 @@ namespace MSComCtl2
 			{
 				lock (this)
 				{
-					int count = this.m_aDAnimationEventsHelpers.Count;
+					int count = this.m_aDAnimationEventsHelpers != null ? this.m_aDAnimationEventsHelpers.Count : 0;
 					int i = 0;
 					if (i < count)
 					{
@@ -541,7 +541,7 @@ namespace MSComCtl2
 			{
 				lock (this)
 				{
-					int count = this.m_aDAnimationEventsHelpers.Count;
+					int count = this.m_aDAnimationEventsHelpers != null ? this.m_aDAnimationEventsHelpers.Count : 0;
 					int i = 0;
 					if (i < count)
 					{
@@ -589,7 +589,7 @@ namespace MSComCtl2
 			{
 				lock (this)
 				{
-					int count = this.m_aDAnimationEventsHelpers.Count;
+					int count = this.m_aDAnimationEventsHelpers != null ? this.m_aDAnimationEventsHelpers.Count : 0;
 					int i = 0;
 					if (i < count)
 					{
@@ -637,7 +637,7 @@ namespace MSComCtl2
 			{
 				lock (this)
 				{
-					int count = this.m_aDAnimationEventsHelpers.Count;
+					int count = this.m_aDAnimationEventsHelpers != null ? this.m_aDAnimationEventsHelpers.Count : 0;
 					int i = 0;
 					if (i < count)
 					{
@@ -685,7 +685,7 @@ namespace MSComCtl2
 			{
 				lock (this)
 				{
-					int count = this.m_aDAnimationEventsHelpers.Count;
+					int count = this.m_aDAnimationEventsHelpers != null ? this.m_aDAnimationEventsHelpers.Count : 0;
 					int i = 0;
 					if (i < count)
 					{
@@ -737,7 +737,7 @@ namespace MSComCtl2
 			{
 				lock (this)
 				{
-					int count = this.m_aDAnimationEventsHelpers.Count;
+					int count = this.m_aDAnimationEventsHelpers != null ? this.m_aDAnimationEventsHelpers.Count : 0;
 					int i = 0;
 					if (i < count)
 					{
