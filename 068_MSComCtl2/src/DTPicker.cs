@@ -91,7 +91,7 @@ namespace MSComCtl2
 			{
 				// The count is read before any removal. Because the loop breaks right after the
 				// single RemoveAt, the shrunken list is never indexed with the old count.
-				int count = m_aDDTPickerEventsHelpers.Count;
+				int count = m_aDDTPickerEventsHelpers == null ? 0 : m_aDDTPickerEventsHelpers.Count;
 				for(int index = 0; index < count; index++)
 				{
 					MSComCtl2.DDTPickerEvents_SinkHelper sinkHelper = ((MSComCtl2.DDTPickerEvents_SinkHelper)(m_aDDTPickerEventsHelpers[index]));
@@ -157,7 +157,7 @@ namespace MSComCtl2
 			{
 				// Read before removal, as in the other remove methods. The break after the match
 				// keeps the loop within range.
-				int count = m_aDDTPickerEventsHelpers.Count;
+				int count = m_aDDTPickerEventsHelpers == null ? 0 : m_aDDTPickerEventsHelpers.Count;
 				for(int index = 0; index < count; index++)
 				{
 					MSComCtl2.DDTPickerEvents_SinkHelper sinkHelper = ((MSComCtl2.DDTPickerEvents_SinkHelper)(m_aDDTPickerEventsHelpers[index]));
@@ -209,7 +209,7 @@ namespace MSComCtl2
 			System.Threading.Monitor.Enter(this);
 			try
 			{
-				int count = m_aDDTPickerEventsHelpers.Count;
+				int count = m_aDDTPickerEventsHelpers == null ? 0 : m_aDDTPickerEventsHelpers.Count;
 				for(int index = 0; index < count; index++)
 				{
 					MSComCtl2.DDTPickerEvents_SinkHelper sinkHelper = ((MSComCtl2.DDTPickerEvents_SinkHelper)(m_aDDTPickerEventsHelpers[index]));
@@ -257,7 +257,7 @@ namespace MSComCtl2
 			System.Threading.Monitor.Enter(this);
 			try
 			{
-				int count = m_aDDTPickerEventsHelpers.Count;
+				int count = m_aDDTPickerEventsHelpers == null ? 0 : m_aDDTPickerEventsHelpers.Count;
 				for(int index = 0; index < count; index++)
 				{
 					MSComCtl2.DDTPickerEvents_SinkHelper sinkHelper = ((MSComCtl2.DDTPickerEvents_SinkHelper)(m_aDDTPickerEventsHelpers[index]));
@@ -305,7 +305,7 @@ namespace MSComCtl2
 			System.Threading.Monitor.Enter(this);
 			try
 			{
-				int count = m_aDDTPickerEventsHelpers.Count;
+				int count = m_aDDTPickerEventsHelpers == null ? 0 : m_aDDTPickerEventsHelpers.Count;
 				for(int index = 0; index < count; index++)
 				{
 					MSComCtl2.DDTPickerEvents_SinkHelper sinkHelper = ((MSComCtl2.DDTPickerEvents_SinkHelper)(m_aDDTPickerEventsHelpers[index]));
@@ -355,7 +355,7 @@ namespace MSComCtl2
 			System.Threading.Monitor.Enter(this);
 			try
 			{
-				int count = m_aDDTPickerEventsHelpers.Count;
+				int count = m_aDDTPickerEventsHelpers == null ? 0 : m_aDDTPickerEventsHelpers.Count;
 				for(int index = 0; index < count; index++)
 				{
 					MSComCtl2.DDTPickerEvents_SinkHelper sinkHelper = ((MSComCtl2.DDTPickerEvents_SinkHelper)(m_aDDTPickerEventsHelpers[index]));
@@ -405,7 +405,7 @@ namespace MSComCtl2
 			System.Threading.Monitor.Enter(this);
 			try
 			{
-				int count = m_aDDTPickerEventsHelpers.Count;
+				int count = m_aDDTPickerEventsHelpers == null ? 0 : m_aDDTPickerEventsHelpers.Count;
 				for(int index = 0; index < count; index++)
 				{
 					MSComCtl2.DDTPickerEvents_SinkHelper sinkHelper = ((MSComCtl2.DDTPickerEvents_SinkHelper)(m_aDDTPickerEventsHelpers[index]));
@@ -453,7 +453,7 @@ namespace MSComCtl2
 			System.Threading.Monitor.Enter(this);
 			try
 			{
-				int count = m_aDDTPickerEventsHelpers.Count;
+				int count = m_aDDTPickerEventsHelpers == null ? 0 : m_aDDTPickerEventsHelpers.Count;
 				for(int index = 0; index < count; index++)
 				{
 					MSComCtl2.DDTPickerEvents_SinkHelper sinkHelper = ((MSComCtl2.DDTPickerEvents_SinkHelper)(m_aDDTPickerEventsHelpers[index]));
@@ -503,7 +503,7 @@ namespace MSComCtl2
 			System.Threading.Monitor.Enter(this);
 			try
 			{
-				int count = m_aDDTPickerEventsHelpers.Count;
+				int count = m_aDDTPickerEventsHelpers == null ? 0 : m_aDDTPickerEventsHelpers.Count;
 				for(int index = 0; index < count; index++)
 				{
 					MSComCtl2.DDTPickerEvents_SinkHelper sinkHelper = ((MSComCtl2.DDTPickerEvents_SinkHelper)(m_aDDTPickerEventsHelpers[index]));
@@ -553,7 +553,7 @@ namespace MSComCtl2
 			System.Threading.Monitor.Enter(this);
 			try
 			{
-				int count = m_aDDTPickerEventsHelpers.Count;
+				int count = m_aDDTPickerEventsHelpers == null ? 0 : m_aDDTPickerEventsHelpers.Count;
 				for(int index = 0; index < count; index++)
 				{
 					MSComCtl2.DDTPickerEvents_SinkHelper sinkHelper = ((MSComCtl2.DDTPickerEvents_SinkHelper)(m_aDDTPickerEventsHelpers[index]));
@@ -601,7 +601,7 @@ namespace MSComCtl2
 			System.Threading.Monitor.Enter(this);
 			try
 			{
-				int count = m_aDDTPickerEventsHelpers.Count;
+				int count = m_aDDTPickerEventsHelpers == null ? 0 : m_aDDTPickerEventsHelpers.Count;
 				for(int index = 0; index < count; index++)
 				{
 					MSComCtl2.DDTPickerEvents_SinkHelper sinkHelper = ((MSComCtl2.DDTPickerEvents_SinkHelper)(m_aDDTPickerEventsHelpers[index]));
@@ -649,7 +649,7 @@ namespace MSComCtl2
 			System.Threading.Monitor.Enter(this);
 			try
 			{
-				int count = m_aDDTPickerEventsHelpers.Count;
+				int count = m_aDDTPickerEventsHelpers == null ? 0 : m_aDDTPickerEventsHelpers.Count;
 				for(int index = 0; index < count; index++)
 				{
 					MSComCtl2.DDTPickerEvents_SinkHelper sinkHelper = ((MSComCtl2.DDTPickerEvents_SinkHelper)(m_aDDTPickerEventsHelpers[index]));
@@ -699,7 +699,7 @@ namespace MSComCtl2
 			System.Threading.Monitor.Enter(this);
 			try
 			{
-				int count = m_aDDTPickerEventsHelpers.Count;
+				int count = m_aDDTPickerEventsHelpers == null ? 0 : m_aDDTPickerEventsHelpers.Count;
 				for(int index = 0; index < count; index++)
 				{
 					MSComCtl2.DDTPickerEvents_SinkHelper sinkHelper = ((MSComCtl2.DDTPickerEvents_SinkHelper)(m_aDDTPickerEventsHelpers[index]));
@@ -749,7 +749,7 @@ namespace MSComCtl2
 			System.Threading.Monitor.Enter(this);
 			try
 			{
-				int count = m_aDDTPickerEventsHelpers.Count;
+				int count = m_aDDTPickerEventsHelpers == null ? 0 : m_aDDTPickerEventsHelpers.Count;
 				for(int index = 0; index < count; index++)
 				{
 					MSComCtl2.DDTPickerEvents_SinkHelper sinkHelper = ((MSComCtl2.DDTPickerEvents_SinkHelper)(m_aDDTPickerEventsHelpers[index]));
@@ -799,7 +799,7 @@ namespace MSComCtl2
 			System.Threading.Monitor.Enter(this);
 			try
 			{
-				int count = m_aDDTPickerEventsHelpers.Count;
+				int count = m_aDDTPickerEventsHelpers == null ? 0 : m_aDDTPickerEventsHelpers.Count;
 				for(int index = 0; index < count; index++)
 				{
 					MSComCtl2.DDTPickerEvents_SinkHelper sinkHelper = ((MSComCtl2.DDTPickerEvents_SinkHelper)(m_aDDTPickerEventsHelpers[index]));
@@ -848,7 +848,7 @@ namespace MSComCtl2
 			System.Threading.Monitor.Enter(this);
 			try
 			{
-				int count = m_aDDTPickerEventsHelpers.Count;
+				int count = m_aDDTPickerEventsHelpers == null ? 0 : m_aDDTPickerEventsHelpers.Count;
 				for(int index = 0; index < count; index++)
 				{
 					MSComCtl2.DDTPickerEvents_SinkHelper sinkHelper = ((MSComCtl2.DDTPickerEvents_SinkHelper)(m_aDDTPickerEventsHelpers[index]));
@@ -896,7 +896,7 @@ namespace MSComCtl2
 			System.Threading.Monitor.Enter(this);
 			try
 			{
-				int count = m_aDDTPickerEventsHelpers.Count;
+				int count = m_aDDTPickerEventsHelpers == null ? 0 : m_aDDTPickerEventsHelpers.Count;
 				for(int index = 0; index < count; index++)
 				{
 					MSComCtl2.DDTPickerEvents_SinkHelper sinkHelper = ((MSComCtl2.DDTPickerEvents_SinkHelper)(m_aDDTPickerEventsHelpers[index]));
@@ -944,7 +944,7 @@ namespace MSComCtl2
 			System.Threading.Monitor.Enter(this);
 			try
 			{
-				int count = m_aDDTPickerEventsHelpers.Count;
+				int count = m_aDDTPickerEventsHelpers == null ? 0 : m_aDDTPickerEventsHelpers.Count;
 				for(int index = 0; index < count; index++)
 				{
 					MSComCtl2.DDTPickerEvents_SinkHelper sinkHelper = ((MSComCtl2.DDTPickerEvents_SinkHelper)(m_aDDTPickerEventsHelpers[index]));
@@ -992,7 +992,7 @@ namespace MSComCtl2
 			System.Threading.Monitor.Enter(this);
 			try
 			{
-				int count = m_aDDTPickerEventsHelpers.Count;
+				int count = m_aDDTPickerEventsHelpers == null ? 0 : m_aDDTPickerEventsHelpers.Count;
 				for(int index = 0; index < count; index++)
 				{
 					MSComCtl2.DDTPickerEvents_SinkHelper sinkHelper = ((MSComCtl2.DDTPickerEvents_SinkHelper)(m_aDDTPickerEventsHelpers[index]));
@@ -1044,7 +1044,7 @@ namespace MSComCtl2
 			System.Threading.Monitor.Enter(this);
 			try
 			{
-				int count = m_aDDTPickerEventsHelpers.Count;
+				int count = m_aDDTPickerEventsHelpers == null ? 0 : m_aDDTPickerEventsHelpers.Count;
 				for(int index = 0; index < count; index++)
 				{
 					MSComCtl2.DDTPickerEvents_SinkHelper sinkHelper = ((MSComCtl2.DDTPickerEvents_SinkHelper)(m_aDDTPickerEventsHelpers[index]));
