@@ -49,7 +49,7 @@ namespace MSComCtl2
                 Monitor.Enter(this);
                 try
                 {
-                    int count = this.m_aDFlatSBEventsHelpers.Count;
+                    int count = (this.m_aDFlatSBEventsHelpers == null) ? 0 : this.m_aDFlatSBEventsHelpers.Count;
                     for (int i = 0; i < count; i++)
                     {
                         DFlatSBEvents_SinkHelper helper = (DFlatSBEvents_SinkHelper)this.m_aDFlatSBEventsHelpers[i];
@@ -101,7 +101,7 @@ namespace MSComCtl2
                 Monitor.Enter(this);
                 try
                 {
-                    int count = this.m_aDFlatSBEventsHelpers.Count;
+                    int count = (this.m_aDFlatSBEventsHelpers == null) ? 0 : this.m_aDFlatSBEventsHelpers.Count;
                     for (int i = 0; i < count; i++)
                     {
                         DFlatSBEvents_SinkHelper helper = (DFlatSBEvents_SinkHelper)this.m_aDFlatSBEventsHelpers[i];
