@@ -78,7 +78,7 @@ namespace MSComCtl2
 					// lastElement is taken before any removal. A value of 0 means the list held
 					// exactly one helper. For example, with one helper lastElement is 0 and the
 					// connection state is reset. With three helpers it is 2 and the state is kept.
-					int lastElement = m_aDMonthViewEventsHelpers.Count - 1;
+					int lastElement = (m_aDMonthViewEventsHelpers == null) ? -1 : m_aDMonthViewEventsHelpers.Count - 1;
 					for(int i = 0; i <= lastElement; i++)
 					{
 						DMonthViewEvents_SinkHelper tmpSinkHelper = (DMonthViewEvents_SinkHelper) m_aDMonthViewEventsHelpers[i];
@@ -139,7 +139,7 @@ namespace MSComCtl2
 			{
 				lock(this)
 				{
-					int lastElement = m_aDMonthViewEventsHelpers.Count - 1;
+					int lastElement = (m_aDMonthViewEventsHelpers == null) ? -1 : m_aDMonthViewEventsHelpers.Count - 1;
 					for(int i = 0; i <= lastElement; i++)
 					{
 						DMonthViewEvents_SinkHelper tmpSinkHelper = (DMonthViewEvents_SinkHelper) m_aDMonthViewEventsHelpers[i];
@@ -184,7 +184,7 @@ namespace MSComCtl2
 			{
 				lock(this)
 				{
-					int lastElement = m_aDMonthViewEventsHelpers.Count - 1;
+					int lastElement = (m_aDMonthViewEventsHelpers == null) ? -1 : m_aDMonthViewEventsHelpers.Count - 1;
 					for(int i = 0; i <= lastElement; i++)
 					{
 						DMonthViewEvents_SinkHelper tmpSinkHelper = (DMonthViewEvents_SinkHelper) m_aDMonthViewEventsHelpers[i];
@@ -229,7 +229,7 @@ namespace MSComCtl2
 			{
 				lock(this)
 				{
-					int lastElement = m_aDMonthViewEventsHelpers.Count - 1;
+					int lastElement = (m_aDMonthViewEventsHelpers == null) ? -1 : m_aDMonthViewEventsHelpers.Count - 1;
 					for(int i = 0; i <= lastElement; i++)
 					{
 						DMonthViewEvents_SinkHelper tmpSinkHelper = (DMonthViewEvents_SinkHelper) m_aDMonthViewEventsHelpers[i];
@@ -274,7 +274,7 @@ namespace MSComCtl2
 			{
 				lock(this)
 				{
-					int lastElement = m_aDMonthViewEventsHelpers.Count - 1;
+					int lastElement = (m_aDMonthViewEventsHelpers == null) ? -1 : m_aDMonthViewEventsHelpers.Count - 1;
 					for(int i = 0; i <= lastElement; i++)
 					{
 						DMonthViewEvents_SinkHelper tmpSinkHelper = (DMonthViewEvents_SinkHelper) m_aDMonthViewEventsHelpers[i];
@@ -319,7 +319,7 @@ namespace MSComCtl2
 			{
 				lock(this)
 				{
-					int lastElement = m_aDMonthViewEventsHelpers.Count - 1;
+					int lastElement = (m_aDMonthViewEventsHelpers == null) ? -1 : m_aDMonthViewEventsHelpers.Count - 1;
 					for(int i = 0; i <= lastElement; i++)
 					{
 						DMonthViewEvents_SinkHelper tmpSinkHelper = (DMonthViewEvents_SinkHelper) m_aDMonthViewEventsHelpers[i];
@@ -364,7 +364,7 @@ namespace MSComCtl2
 			{
 				lock(this)
 				{
-					int lastElement = m_aDMonthViewEventsHelpers.Count - 1;
+					int lastElement = (m_aDMonthViewEventsHelpers == null) ? -1 : m_aDMonthViewEventsHelpers.Count - 1;
 					for(int i = 0; i <= lastElement; i++)
 					{
 						DMonthViewEvents_SinkHelper tmpSinkHelper = (DMonthViewEvents_SinkHelper) m_aDMonthViewEventsHelpers[i];
@@ -409,7 +409,7 @@ namespace MSComCtl2
 			{
 				lock(this)
 				{
-					int lastElement = m_aDMonthViewEventsHelpers.Count - 1;
+					int lastElement = (m_aDMonthViewEventsHelpers == null) ? -1 : m_aDMonthViewEventsHelpers.Count - 1;
 					for(int i = 0; i <= lastElement; i++)
 					{
 						DMonthViewEvents_SinkHelper tmpSinkHelper = (DMonthViewEvents_SinkHelper) m_aDMonthViewEventsHelpers[i];
@@ -454,7 +454,7 @@ namespace MSComCtl2
 			{
 				lock(this)
 				{
-					int lastElement = m_aDMonthViewEventsHelpers.Count - 1;
+					int lastElement = (m_aDMonthViewEventsHelpers == null) ? -1 : m_aDMonthViewEventsHelpers.Count - 1;
 					for(int i = 0; i <= lastElement; i++)
 					{
 						DMonthViewEvents_SinkHelper tmpSinkHelper = (DMonthViewEvents_SinkHelper) m_aDMonthViewEventsHelpers[i];
@@ -499,7 +499,7 @@ namespace MSComCtl2
 			{
 				lock(this)
 				{
-					int lastElement = m_aDMonthViewEventsHelpers.Count - 1;
+					int lastElement = (m_aDMonthViewEventsHelpers == null) ? -1 : m_aDMonthViewEventsHelpers.Count - 1;
 					for(int i = 0; i <= lastElement; i++)
 					{
 						DMonthViewEvents_SinkHelper tmpSinkHelper = (DMonthViewEvents_SinkHelper) m_aDMonthViewEventsHelpers[i];
@@ -544,7 +544,7 @@ namespace MSComCtl2
 			{
 				lock(this)
 				{
-					int lastElement = m_aDMonthViewEventsHelpers.Count - 1;
+					int lastElement = (m_aDMonthViewEventsHelpers == null) ? -1 : m_aDMonthViewEventsHelpers.Count - 1;
 					for(int i = 0; i <= lastElement; i++)
 					{
 						DMonthViewEvents_SinkHelper tmpSinkHelper = (DMonthViewEvents_SinkHelper) m_aDMonthViewEventsHelpers[i];
@@ -589,7 +589,7 @@ namespace MSComCtl2
 			{
 				lock(this)
 				{
-					int lastElement = m_aDMonthViewEventsHelpers.Count - 1;
+					int lastElement = (m_aDMonthViewEventsHelpers == null) ? -1 : m_aDMonthViewEventsHelpers.Count - 1;
 					for(int i = 0; i <= lastElement; i++)
 					{
 						DMonthViewEvents_SinkHelper tmpSinkHelper = (DMonthViewEvents_SinkHelper) m_aDMonthViewEventsHelpers[i];
@@ -634,7 +634,7 @@ namespace MSComCtl2
 			{
 				lock(this)
 				{
-					int lastElement = m_aDMonthViewEventsHelpers.Count - 1;
+					int lastElement = (m_aDMonthViewEventsHelpers == null) ? -1 : m_aDMonthViewEventsHelpers.Count - 1;
 					for(int i = 0; i <= lastElement; i++)
 					{
 						DMonthViewEvents_SinkHelper tmpSinkHelper = (DMonthViewEvents_SinkHelper) m_aDMonthViewEventsHelpers[i];
@@ -679,7 +679,7 @@ namespace MSComCtl2
 			{
 				lock(this)
 				{
-					int lastElement = m_aDMonthViewEventsHelpers.Count - 1;
+					int lastElement = (m_aDMonthViewEventsHelpers == null) ? -1 : m_aDMonthViewEventsHelpers.Count - 1;
 					for(int i = 0; i <= lastElement; i++)
 					{
 						DMonthViewEvents_SinkHelper tmpSinkHelper = (DMonthViewEvents_SinkHelper) m_aDMonthViewEventsHelpers[i];
@@ -724,7 +724,7 @@ namespace MSComCtl2
 			{
 				lock(this)
 				{
-					int lastElement = m_aDMonthViewEventsHelpers.Count - 1;
+					int lastElement = (m_aDMonthViewEventsHelpers == null) ? -1 : m_aDMonthViewEventsHelpers.Count - 1;
 					for(int i = 0; i <= lastElement; i++)
 					{
 						DMonthViewEvents_SinkHelper tmpSinkHelper = (DMonthViewEvents_SinkHelper) m_aDMonthViewEventsHelpers[i];
@@ -769,7 +769,7 @@ namespace MSComCtl2
 			{
 				lock(this)
 				{
-					int lastElement = m_aDMonthViewEventsHelpers.Count - 1;
+					int lastElement = (m_aDMonthViewEventsHelpers == null) ? -1 : m_aDMonthViewEventsHelpers.Count - 1;
 					for(int i = 0; i <= lastElement; i++)
 					{
 						DMonthViewEvents_SinkHelper tmpSinkHelper = (DMonthViewEvents_SinkHelper) m_aDMonthViewEventsHelpers[i];
@@ -814,7 +814,7 @@ namespace MSComCtl2
 			{
 				lock(this)
 				{
-					int lastElement = m_aDMonthViewEventsHelpers.Count - 1;
+					int lastElement = (m_aDMonthViewEventsHelpers == null) ? -1 : m_aDMonthViewEventsHelpers.Count - 1;
 					for(int i = 0; i <= lastElement; i++)
 					{
 						DMonthViewEvents_SinkHelper tmpSinkHelper = (DMonthViewEvents_SinkHelper) m_aDMonthViewEventsHelpers[i];
@@ -859,7 +859,7 @@ namespace MSComCtl2
 			{
 				lock(this)
 				{
-					int lastElement = m_aDMonthViewEventsHelpers.Count - 1;
+					int lastElement = (m_aDMonthViewEventsHelpers == null) ? -1 : m_aDMonthViewEventsHelpers.Count - 1;
 					for(int i = 0; i <= lastElement; i++)
 					{
 						DMonthViewEvents_SinkHelper tmpSinkHelper = (DMonthViewEvents_SinkHelper) m_aDMonthViewEventsHelpers[i];
