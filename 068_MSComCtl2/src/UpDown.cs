@@ -82,7 +82,7 @@ namespace MSComCtl2
 				{
 					// The count is taken before removal. It also tells whether this helper was the
 					// only one left.
-					int nHelperCount = m_aDUpDownEventsHelpers.Count;
+					int nHelperCount = (null == m_aDUpDownEventsHelpers) ? 0 : m_aDUpDownEventsHelpers.Count;
 					// Find the helper with the specified delegate and unadvise it.
 					for (int iHelper = 0; iHelper < nHelperCount; iHelper++)
 					{
@@ -148,7 +148,7 @@ namespace MSComCtl2
 				// To assure thread safety, lock this object while unsubscribing.
 				lock(this)
 				{
-					int nHelperCount = m_aDUpDownEventsHelpers.Count;
+					int nHelperCount = (null == m_aDUpDownEventsHelpers) ? 0 : m_aDUpDownEventsHelpers.Count;
 					// Find the helper with the specified delegate and unadvise it.
 					for (int iHelper = 0; iHelper < nHelperCount; iHelper++)
 					{
@@ -204,7 +204,7 @@ namespace MSComCtl2
 				// To assure thread safety, lock this object while unsubscribing.
 				lock(this)
 				{
-					int nHelperCount = m_aDUpDownEventsHelpers.Count;
+					int nHelperCount = (null == m_aDUpDownEventsHelpers) ? 0 : m_aDUpDownEventsHelpers.Count;
 					// Find the helper with the specified delegate and unadvise it.
 					for (int iHelper = 0; iHelper < nHelperCount; iHelper++)
 					{
@@ -260,7 +260,7 @@ namespace MSComCtl2
 				// To assure thread safety, lock this object while unsubscribing.
 				lock(this)
 				{
-					int nHelperCount = m_aDUpDownEventsHelpers.Count;
+					int nHelperCount = (null == m_aDUpDownEventsHelpers) ? 0 : m_aDUpDownEventsHelpers.Count;
 					// Find the helper with the specified delegate and unadvise it.
 					for (int iHelper = 0; iHelper < nHelperCount; iHelper++)
 					{
@@ -316,7 +316,7 @@ namespace MSComCtl2
 				// To assure thread safety, lock this object while unsubscribing.
 				lock(this)
 				{
-					int nHelperCount = m_aDUpDownEventsHelpers.Count;
+					int nHelperCount = (null == m_aDUpDownEventsHelpers) ? 0 : m_aDUpDownEventsHelpers.Count;
 					// Find the helper with the specified delegate and unadvise it.
 					for (int iHelper = 0; iHelper < nHelperCount; iHelper++)
 					{
@@ -372,7 +372,7 @@ namespace MSComCtl2
 				// To assure thread safety, lock this object while unsubscribing.
 				lock(this)
 				{
-					int nHelperCount = m_aDUpDownEventsHelpers.Count;
+					int nHelperCount = (null == m_aDUpDownEventsHelpers) ? 0 : m_aDUpDownEventsHelpers.Count;
 					// Find the helper with the specified delegate and unadvise it.
 					for (int iHelper = 0; iHelper < nHelperCount; iHelper++)
 					{
@@ -428,7 +428,7 @@ namespace MSComCtl2
 				// To assure thread safety, lock this object while unsubscribing.
 				lock(this)
 				{
-					int nHelperCount = m_aDUpDownEventsHelpers.Count;
+					int nHelperCount = (null == m_aDUpDownEventsHelpers) ? 0 : m_aDUpDownEventsHelpers.Count;
 					// Find the helper with the specified delegate and unadvise it.
 					for (int iHelper = 0; iHelper < nHelperCount; iHelper++)
 					{
@@ -484,7 +484,7 @@ namespace MSComCtl2
 				// To assure thread safety, lock this object while unsubscribing.
 				lock(this)
 				{
-					int nHelperCount = m_aDUpDownEventsHelpers.Count;
+					int nHelperCount = (null == m_aDUpDownEventsHelpers) ? 0 : m_aDUpDownEventsHelpers.Count;
 					// Find the helper with the specified delegate and unadvise it.
 					for (int iHelper = 0; iHelper < nHelperCount; iHelper++)
 					{
@@ -540,7 +540,7 @@ namespace MSComCtl2
 				// To assure thread safety, lock this object while unsubscribing.
 				lock(this)
 				{
-					int nHelperCount = m_aDUpDownEventsHelpers.Count;
+					int nHelperCount = (null == m_aDUpDownEventsHelpers) ? 0 : m_aDUpDownEventsHelpers.Count;
 					// Find the helper with the specified delegate and unadvise it.
 					for (int iHelper = 0; iHelper < nHelperCount; iHelper++)
 					{
@@ -596,7 +596,7 @@ namespace MSComCtl2
 				// To assure thread safety, lock this object while unsubscribing.
 				lock(this)
 				{
-					int nHelperCount = m_aDUpDownEventsHelpers.Count;
+					int nHelperCount = (null == m_aDUpDownEventsHelpers) ? 0 : m_aDUpDownEventsHelpers.Count;
 					// Find the helper with the specified delegate and unadvise it.
 					for (int iHelper = 0; iHelper < nHelperCount; iHelper++)
 					{
@@ -652,7 +652,7 @@ namespace MSComCtl2
 				// To assure thread safety, lock this object while unsubscribing.
 				lock(this)
 				{
-					int nHelperCount = m_aDUpDownEventsHelpers.Count;
+					int nHelperCount = (null == m_aDUpDownEventsHelpers) ? 0 : m_aDUpDownEventsHelpers.Count;
 					// Find the helper with the specified delegate and unadvise it.
 					for (int iHelper = 0; iHelper < nHelperCount; iHelper++)
 					{
@@ -708,7 +708,7 @@ namespace MSComCtl2
 				// To assure thread safety, lock this object while unsubscribing.
 				lock(this)
 				{
-					int nHelperCount = m_aDUpDownEventsHelpers.Count;
+					int nHelperCount = (null == m_aDUpDownEventsHelpers) ? 0 : m_aDUpDownEventsHelpers.Count;
 					// Find the helper with the specified delegate and unadvise it.
 					for (int iHelper = 0; iHelper < nHelperCount; iHelper++)
 					{
