@@ -97,7 +97,7 @@ namespace DirectAnimation {
                     int len;
                     // The count is captured before RemoveAt. It still holds the count from before
                     // the removal, so "len > 1" means other helpers remain.
-                    len = this.m_a_IDAViewerControlEventsHelpers.Count;
+                    len = (this.m_a_IDAViewerControlEventsHelpers == null) ? 0 : this.m_a_IDAViewerControlEventsHelpers.Count;
                     for (int i = 0; (i < len); i = (i + 1)) {
                         _IDAViewerControlEvents_SinkHelper helper;
                         helper = ((_IDAViewerControlEvents_SinkHelper)(this.m_a_IDAViewerControlEventsHelpers[i]));
@@ -167,7 +167,7 @@ namespace DirectAnimation {
                 System.Threading.Monitor.Enter(this);
                 try {
                     int len;
-                    len = this.m_a_IDAViewerControlEventsHelpers.Count;
+                    len = (this.m_a_IDAViewerControlEventsHelpers == null) ? 0 : this.m_a_IDAViewerControlEventsHelpers.Count;
                     for (int i = 0; (i < len); i = (i + 1)) {
                         _IDAViewerControlEvents_SinkHelper helper;
                         helper = ((_IDAViewerControlEvents_SinkHelper)(this.m_a_IDAViewerControlEventsHelpers[i]));
@@ -225,7 +225,7 @@ namespace DirectAnimation {
                 System.Threading.Monitor.Enter(this);
                 try {
                     int len;
-                    len = this.m_a_IDAViewerControlEventsHelpers.Count;
+                    len = (this.m_a_IDAViewerControlEventsHelpers == null) ? 0 : this.m_a_IDAViewerControlEventsHelpers.Count;
                     for (int i = 0; (i < len); i = (i + 1)) {
                         _IDAViewerControlEvents_SinkHelper helper;
                         helper = ((_IDAViewerControlEvents_SinkHelper)(this.m_a_IDAViewerControlEventsHelpers[i]));
@@ -283,7 +283,7 @@ namespace DirectAnimation {
                 System.Threading.Monitor.Enter(this);
                 try {
                     int len;
-                    len = this.m_a_IDAViewerControlEventsHelpers.Count;
+                    len = (this.m_a_IDAViewerControlEventsHelpers == null) ? 0 : this.m_a_IDAViewerControlEventsHelpers.Count;
                     for (int i = 0; (i < len); i = (i + 1)) {
                         _IDAViewerControlEvents_SinkHelper helper;
                         helper = ((_IDAViewerControlEvents_SinkHelper)(this.m_a_IDAViewerControlEventsHelpers[i]));
@@ -341,7 +341,7 @@ namespace DirectAnimation {
                 System.Threading.Monitor.Enter(this);
                 try {
                     int len;
-                    len = this.m_a_IDAViewerControlEventsHelpers.Count;
+                    len = (this.m_a_IDAViewerControlEventsHelpers == null) ? 0 : this.m_a_IDAViewerControlEventsHelpers.Count;
                     for (int i = 0; (i < len); i = (i + 1)) {
                         _IDAViewerControlEvents_SinkHelper helper;
                         helper = ((_IDAViewerControlEvents_SinkHelper)(this.m_a_IDAViewerControlEventsHelpers[i]));
@@ -399,7 +399,7 @@ namespace DirectAnimation {
                 System.Threading.Monitor.Enter(this);
                 try {
                     int len;
-                    len = this.m_a_IDAViewerControlEventsHelpers.Count;
+                    len = (this.m_a_IDAViewerControlEventsHelpers == null) ? 0 : this.m_a_IDAViewerControlEventsHelpers.Count;
                     for (int i = 0; (i < len); i = (i + 1)) {
                         _IDAViewerControlEvents_SinkHelper helper;
                         helper = ((_IDAViewerControlEvents_SinkHelper)(this.m_a_IDAViewerControlEventsHelpers[i]));
@@ -457,7 +457,7 @@ namespace DirectAnimation {
                 System.Threading.Monitor.Enter(this);
                 try {
                     int len;
-                    len = this.m_a_IDAViewerControlEventsHelpers.Count;
+                    len = (this.m_a_IDAViewerControlEventsHelpers == null) ? 0 : this.m_a_IDAViewerControlEventsHelpers.Count;
                     for (int i = 0; (i < len); i = (i + 1)) {
                         _IDAViewerControlEvents_SinkHelper helper;
                         helper = ((_IDAViewerControlEvents_SinkHelper)(this.m_a_IDAViewerControlEventsHelpers[i]));
@@ -515,7 +515,7 @@ namespace DirectAnimation {
                 System.Threading.Monitor.Enter(this);
                 try {
                     int len;
-                    len = this.m_a_IDAViewerControlEventsHelpers.Count;
+                    len = (this.m_a_IDAViewerControlEventsHelpers == null) ? 0 : this.m_a_IDAViewerControlEventsHelpers.Count;
                     for (int i = 0; (i < len); i = (i + 1)) {
                         _IDAViewerControlEvents_SinkHelper helper;
                         helper = ((_IDAViewerControlEvents_SinkHelper)(this.m_a_IDAViewerControlEventsHelpers[i]));
@@ -573,7 +573,7 @@ namespace DirectAnimation {
                 System.Threading.Monitor.Enter(this);
                 try {
                     int len;
-                    len = this.m_a_IDAViewerControlEventsHelpers.Count;
+                    len = (this.m_a_IDAViewerControlEventsHelpers == null) ? 0 : this.m_a_IDAViewerControlEventsHelpers.Count;
                     for (int i = 0; (i < len); i = (i + 1)) {
                         _IDAViewerControlEvents_SinkHelper helper;
                         helper = ((_IDAViewerControlEvents_SinkHelper)(this.m_a_IDAViewerControlEventsHelpers[i]));
@@ -631,7 +631,7 @@ namespace DirectAnimation {
                 System.Threading.Monitor.Enter(this);
                 try {
                     int len;
-                    len = this.m_a_IDAViewerControlEventsHelpers.Count;
+                    len = (this.m_a_IDAViewerControlEventsHelpers == null) ? 0 : this.m_a_IDAViewerControlEventsHelpers.Count;
                     for (int i = 0; (i < len); i = (i + 1)) {
                         _IDAViewerControlEvents_SinkHelper helper;
                         helper = ((_IDAViewerControlEvents_SinkHelper)(this.m_a_IDAViewerControlEventsHelpers[i]));
@@ -689,7 +689,7 @@ namespace DirectAnimation {
                 System.Threading.Monitor.Enter(this);
                 try {
                     int len;
-                    len = this.m_a_IDAViewerControlEventsHelpers.Count;
+                    len = (this.m_a_IDAViewerControlEventsHelpers == null) ? 0 : this.m_a_IDAViewerControlEventsHelpers.Count;
                     for (int i = 0; (i < len); i = (i + 1)) {
                         _IDAViewerControlEvents_SinkHelper helper;
                         helper = ((_IDAViewerControlEvents_SinkHelper)(this.m_a_IDAViewerControlEventsHelpers[i]));
@@ -747,7 +747,7 @@ namespace DirectAnimation {
                 System.Threading.Monitor.Enter(this);
                 try {
                     int len;
-                    len = this.m_a_IDAViewerControlEventsHelpers.Count;
+                    len = (this.m_a_IDAViewerControlEventsHelpers == null) ? 0 : this.m_a_IDAViewerControlEventsHelpers.Count;
                     for (int i = 0; (i < len); i = (i + 1)) {
                         _IDAViewerControlEvents_SinkHelper helper;
                         helper = ((_IDAViewerControlEvents_SinkHelper)(this.m_a_IDAViewerControlEventsHelpers[i]));
