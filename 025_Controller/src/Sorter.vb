@@ -111,9 +111,7 @@ End Class
 Public Class StringComparer
   Implements IComparer
   Public Function Compare(ByVal x As Object, ByVal y As Object) As Integer Implements IComparer.Compare
-    ' Only the first three characters are compared, and Left returns shorter lines whole. Lines
-    ' sharing a prefix compare equal, and ArrayList.Sort is not stable, so their order may
-    ' change.
-    Return String.Compare(Left(x.ToString, 3), Left(y.ToString, 3))
+    ' Compares the whole lines.
+    Return String.Compare(x.ToString, y.ToString)
   End Function
 End Class

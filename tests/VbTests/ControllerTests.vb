@@ -19,10 +19,8 @@ Public Class ControllerTests
         Return text.Split(New String() {vbCrLf, vbLf}, StringSplitOptions.RemoveEmptyEntries)
     End Function
 
-    ' Lines sharing their first three characters may come in either order.
-    Private Shared Sub AssertSortedByPrefix(ByVal expected As String(), ByVal actual As String())
-        Assert.Equal(expected.OrderBy(Function(l) l, StringComparer.Ordinal), actual.OrderBy(Function(l) l, StringComparer.Ordinal))
-        Assert.Equal(expected.Select(Function(l) Left(l, 3)).OrderBy(Function(l) l, StringComparer.CurrentCulture), actual.Select(Function(l) Left(l, 3)))
+    Private Shared Sub AssertSorted(ByVal expected As String(), ByVal actual As String())
+        Assert.Equal(expected.OrderBy(Function(l) l, StringComparer.CurrentCulture), actual)
     End Sub
 
     <Fact>
@@ -35,7 +33,7 @@ Public Class ControllerTests
             Dim poemLines = File.ReadAllLines(Poem)
             Assert.Equal(poemLines, Lines(form.TextBox1.Text))
             form.Button1.PerformClick()
-            AssertSortedByPrefix(poemLines, Lines(form.TextBox2.Text))
+            AssertSorted(poemLines, Lines(form.TextBox2.Text))
         End Using
     End Sub
 
@@ -62,7 +60,7 @@ Public Class ControllerTests
         Dim written = Path.Combine(root, "Herrick.txt")
         Assert.Equal(sorts, File.Exists(written))
         Assert.Equal(Not sorts, output.ToString().StartsWith("Usage: filesort filename.txt"))
-        If sorts Then AssertSortedByPrefix(File.ReadAllLines(Poem), File.ReadAllLines(written))
+        If sorts Then AssertSorted(File.ReadAllLines(Poem), File.ReadAllLines(written))
         Directory.Delete(root, True)
     End Sub
 
