@@ -85,12 +85,10 @@ namespace Loader
         private bool FDisposed;
         private bool Reading()
         {
-            bool ReadingRet = default;
             if (this.FDisposed || !this.Add(this.FReader.ReadLine()))
-                ReadingRet = false;
+                return false;
             else
-                ReadingRet = true;
-            return ReadingRet;
+                return true;
         }
 
         public void Load()
