@@ -178,19 +178,8 @@ namespace FileSort
     {
         public int Compare(object x, object y)
         {
-            int TempCompare = 0;
-            try
-            {
-                // Compares the whole strings.
-                TempCompare = string.Compare(x.ToString(), y.ToString());
-            }
-            catch (Exception ex)
-            {
-                ProjectData.SetProjectError(ex);
-                TempCompare = string.Compare(x.ToString(), y.ToString());
-                ProjectData.ClearProjectError();
-            }
-            return TempCompare;
+            // Compares the whole strings.
+            return string.Compare(x.ToString(), y.ToString());
         }
     }
 }
