@@ -238,9 +238,9 @@ namespace ParameterExample
         /// </summary>
         private void Button1_Click(object sender, EventArgs e)
         {
-            long Str = Conversions.ToLong(this.TextBox1.Text);
-            this.Increment(ref Str, 1L);
-            this.TextBox1.Text = Conversions.ToString(Str);
+            long Value = Conversions.ToLong(this.TextBox1.Text);
+            this.Increment(ref Value, 1L);
+            this.TextBox1.Text = Conversions.ToString(Value);
         }
 
         /// <summary>
