@@ -149,7 +149,7 @@ Public Class Signal
  
     Private Function GetRect(ByVal Index As Integer) As Rectangle
         Dim Left As Integer
-        Dim X As Integer
+        Dim Top As Integer
         Dim Y As Integer
         Dim Width As Integer
         Dim Height As Integer
@@ -157,10 +157,10 @@ Public Class Signal
         Y = Rect.Top + 10
         ' Index 2 (red) sits at the top and index 0 (green) at the bottom; for Rect (10, 10, 100,
         ' 300) green lands at (20, 220), sized 80 by 80.
-        X = Y + CInt((2 - Index) / 3 * Rect.Height)
+        Top = Y + CInt((2 - Index) / 3 * Rect.Height)
         Width = Rect.Width - 20
         Height = CInt(Rect.Height / 3) - 20
-        Return New Rectangle(Left, X, Width, Height)
+        Return New Rectangle(Left, Top, Width, Height)
     End Function
 
     Private Sub ChangeState()
