@@ -15,10 +15,10 @@ Public Sub Verbose()
     Dim Solution As EnvDTE.Solution = DTE.Solution
     Dim Project As EnvDTE.Project = Solution.Projects.Item(1)
     If Project.Kind = "{F184B08F-C81C-45F6-A57F-5ABD9991F28F}" Then
-        Dim CSProject As VSLangProj.VSProject = Project.Object
+        Dim VBProject As VSLangProj.VSProject = Project.Object
         MsgBox(String.Format("Project {0}'s first namespace is {1}", _
-          CSProject.Project.Name, CSProject.Imports.Item(1).ToString))
-        MsgBox(CSProject.Project.ProjectItems.Item(1).Document.FullName)
+          VBProject.Project.Name, VBProject.Imports.Item(1).ToString))
+        MsgBox(VBProject.Project.ProjectItems.Item(1).Document.FullName)
     End If
 End Sub
 
