@@ -20,26 +20,25 @@ namespace Console
 		{
 			int a;
 			int b;
-			object c;
-			int d;
+			object swap;
+			int upper;
 			// Compares every pair (a, b) with b after a, swapping when Data[a] sorts after
-			// Data[b]. With a single element, e is -1, so the outer loop never runs.
-			int e = checked(Data.GetUpperBound(0) - 1);
-			int f = Data.GetLowerBound(0);
-			int i = Conversions.ToInteger(e);
-			for (a = f; a <= i; a += 1)
+			// Data[b]. With a single element, last is -1, so the outer loop never runs.
+			int last = checked(Data.GetUpperBound(0) - 1);
+			int lower = Data.GetLowerBound(0);
+			for (a = lower; a <= last; a += 1)
 			{
-				int g = a + 1;
-				d = Data.GetUpperBound(0);
-				for (b = g; b <= d; b += 1)
+				int start = a + 1;
+				upper = Data.GetUpperBound(0);
+				for (b = start; b <= upper; b += 1)
 				{
 					// CompareString with false is a case-sensitive ordinal comparison, so "B"
 					// sorts before "a".
-					if (Conversions.ToInteger(Operators.CompareString(Data[a], Data[b], false)) > 0)
+					if (Operators.CompareString(Data[a], Data[b], false) > 0)
 					{
-						c = Data[a];
+						swap = Data[a];
 						Data[a] = Data[b];
-						Data[b] = Conversions.ToString(c);
+						Data[b] = Conversions.ToString(swap);
 					}
 				}
 			}
