@@ -38,14 +38,12 @@ namespace Drawing
 			// throws OverflowException before the division.
 			Point RightTip = checked(new Point((int)System.Math.Round(Rect.X + Rect.Width * 3 / 4.0), Rect.Y + Rect.Height));
 			Point Right = checked(new Point(Rect.X + Rect.Width, (int)System.Math.Round(Rect.Y + Rect.Height / 3.0)));
-			Point[] nPoints = new[] { Tip, Left, LeftTip, RightTip, Right };
-			return nPoints;
+			return new[] { Tip, Left, LeftTip, RightTip, Right };
 		}
 		
 		public void Draw(Graphics Graphics, Rectangle Rect)
 		{
-			var vScene = this;
-			Graphics.DrawPolygon(Pens.Red, vScene.GetPoints(Rect));
+			Graphics.DrawPolygon(Pens.Red, GetPoints(Rect));
 		}
 		#endregion
 	}
