@@ -18,20 +18,18 @@ public partial class EffectsLabel : Label {
     }
 
     protected override void OnPaint(PaintEventArgs e) {
-        var label = this;
         var rect = new RectangleF(-2, -2, this.Width, this.Height);
         // The shadow is drawn before base.OnPaint so the normal text lands on top of it; the
         // rectangle starts at -2,-2, so the shadow sits two pixels up and to the left of the label
         // text.
-        e.Graphics.DrawString(this.Text, this.Font, label.ShadowBrush(), rect, label.FormatObject());
+        e.Graphics.DrawString(this.Text, this.Font, this.ShadowBrush(), rect, this.FormatObject());
         base.OnPaint(e);
     }
 
     private StringFormat FormatObject() {
-        var label = this;
         var fmt = new StringFormat();
-        label.SetLineAlignment(fmt);
-        label.SetAlignment(fmt);
+        this.SetLineAlignment(fmt);
+        this.SetAlignment(fmt);
         // Any RightToLeft value other than No, including Inherit, sets right-to-left drawing.
         if (this.RightToLeft != RightToLeft.No)
             fmt.FormatFlags |= StringFormatFlags.DirectionRightToLeft;
