@@ -106,10 +106,9 @@ namespace Loader
             [MethodImpl(MethodImplOptions.Synchronized)]
             set
             {
-                var value3 = value;
                 if (_MenuItem2 != null)
                     _MenuItem2.Click -= this.MenuItem2_Click;
-                _MenuItem2 = value3;
+                _MenuItem2 = value;
                 if (_MenuItem2 != null)
                     _MenuItem2.Click += this.MenuItem2_Click;
             }
@@ -121,12 +120,11 @@ namespace Loader
             [MethodImpl(MethodImplOptions.Synchronized)]
             set
             {
-                var value2 = value;
                 if (_MenuItem3 != null)
                 {
                 }
 
-                _MenuItem3 = value2;
+                _MenuItem3 = value;
                 if (_MenuItem3 != null)
                 {
                 }
@@ -139,10 +137,9 @@ namespace Loader
             [MethodImpl(MethodImplOptions.Synchronized)]
             set
             {
-                var value2 = value;
                 if (_MenuItem4 != null)
                     _MenuItem4.Click -= this.MenuItem4_Click;
-                _MenuItem4 = value2;
+                _MenuItem4 = value;
                 if (_MenuItem4 != null)
                     _MenuItem4.Click += this.MenuItem4_Click;
             }
