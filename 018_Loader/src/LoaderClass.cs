@@ -121,11 +121,11 @@ namespace Loader
 
         public static LoaderClass Load(string AFileName)
         {
-            LoaderClass Load = new LoaderClass(AFileName);
+            LoaderClass loader = new LoaderClass(AFileName);
             {
-                Load.Open();
-                Load.Load();
-                return Load;
+                loader.Open();
+                loader.Load();
+                return loader;
             }
         }
     }
