@@ -72,7 +72,7 @@ Public Class CodeDatabase
             While VReader.Read()
                 ' Only the language name is used as item text, and that text is what gets sent as
                 ' the @Language parameter.
-                DropDownList1.Items.Add(VReader.GetString(0).ToString())
+                DropDownList1.Items.Add(VReader.GetString(0))
             End While
         Finally
             VReader.Close()
