@@ -47,11 +47,11 @@ End Sub
 Private Sub DrawArc(ByVal G As Graphics)
    Dim I As Integer
    For I = 1 To 36
-      G.DrawArc(Pens.Red, RandomRect(36), 0, 180)
+      G.DrawArc(Pens.Red, NextRect(36), 0, 180)
    Next I
 End Sub
 
-Private Function GetRandomRect(ByVal Count As Integer) As RectangleF
+Private Function GetCenteredRect(ByVal Count As Integer) As RectangleF
    ' Centres the rectangle horizontally. With a client width of 536 and Count 36, X = (536 -
    ' 360) / 2 = 88.
    Return New RectangleF( _
@@ -61,13 +61,13 @@ Private Function GetRandomRect(ByVal Count As Integer) As RectangleF
       300)
 End Function
 
-Private Function RandomRect(Optional ByVal Max As Integer = 36) As RectangleF
+Private Function NextRect(Optional ByVal Max As Integer = 36) As RectangleF
    Static I As Integer = 0
    If I >= Max Then
       I = 0
    End If
    I += 1
-   Return GetRandomRect(I)
+   Return GetCenteredRect(I)
 End Function
 
 Private Sub MenuItem6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem6.Click
