@@ -21,13 +21,11 @@ Public Class Form1
     End Function
 
     Private Sub Form1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim [mds] As Integer = 100000
-
-        Dim invokeArgs() As Object = {[mds]}
+        Dim Count As Integer = 100000
 
         ' Queued to this form's own UI thread, so LoadListBox may touch ListBox1 directly;
         ' EndInvoke below returns its result once it has run.
-        Dim result As IAsyncResult = Me.BeginInvoke(New Invoker(AddressOf LoadListBox), [mds])
+        Dim result As IAsyncResult = Me.BeginInvoke(New Invoker(AddressOf LoadListBox), Count)
         'Do Some other work 
         Application.DoEvents() ' Mono's EndInvoke on the UI thread does not run the queued call itself
         MsgBox(EndInvoke(result).ToString)
