@@ -108,15 +108,15 @@ namespace ImagingDemo
         private void Form1_Load(object sender, System.EventArgs e)
         {
             ComboBox1.Text = null;
-            FileInfo[] aFile;
+            FileInfo[] Files;
             // The folder is taken relative to the working directory, so it depends on where the
             // program is started from.
-            DirectoryInfo aFileInfo = new DirectoryInfo(Environment.CurrentDirectory + "\\..\\Images\\");
+            DirectoryInfo ImagesFolder = new DirectoryInfo(Environment.CurrentDirectory + "\\..\\Images\\");
             // Every file is listed, not only pictures, so non-image files can be picked.
-            aFile = aFileInfo.GetFiles("*.*");
-            foreach (var aFile_loopVariable in aFile)
+            Files = ImagesFolder.GetFiles("*.*");
+            foreach (var aFile in Files)
             {
-                ComboBox1.Items.Add(aFile_loopVariable.FullName);
+                ComboBox1.Items.Add(aFile.FullName);
             }
         }
         private void ComboBox1_SelectedIndexChanged(object sender, System.EventArgs e)
