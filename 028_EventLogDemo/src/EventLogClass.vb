@@ -61,14 +61,14 @@ Public Class EventLogClass
         Return String.Format("Warning deleting {0} is not recommended. Are you sure?", Log)
     End Function
 
-    Private Shared Function DeleteLog(ByVal Log As String) As Boolean
+    Private Shared Function ConfirmDelete(ByVal Log As String) As Boolean
         Return MsgBox(Prompt(Log), MsgBoxStyle.YesNo Or MsgBoxStyle.Question, "Delete Event Log") = MsgBoxResult.Yes
     End Function
 
     Private Shared Function Deletable(ByVal Log As String) As Boolean
         ' OrElse asks for confirmation only for the three system logs; other names pass without a
         ' prompt.
-        Return Not IsSystemLog(Log) OrElse DeleteLog(Log)
+        Return Not IsSystemLog(Log) OrElse ConfirmDelete(Log)
     End Function
 
     Private Shared Function Message(ByVal Log As String) As String
