@@ -28,7 +28,7 @@ Public Class Form1
 
     Dim AFuelSystem As FuelSystem = New FuelSystem
     Private Sub SetThrottle(ByVal Value As FuelSystem.ThrottleSetting)
-        AFuelSystem.Throtte = Value
+        AFuelSystem.Throttle = Value
     End Sub
     ''' <summary>
     ''' Track bar positions 0 to 2 convert straight to Idle, Cruise and Accelerate.

@@ -13,7 +13,7 @@ Public Class FuelSystem
     ''' <summary>
     ''' The setter has no range check.
     ''' </summary>
-    Property Throtte() As ThrottleSetting
+    Property Throttle() As ThrottleSetting
         Set(ByVal Value As ThrottleSetting)
             FThrottle = Value
             Debug.WriteLine(Value)

@@ -25,7 +25,7 @@ Public Class FieldsAndPropertiesTests
             f.Show()
             f.Throttle.Value = 2
             GetType(TrackBar).GetMethod("OnScroll", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f.Throttle, {EventArgs.Empty})
-            Assert.Equal(FuelSystem.ThrottleSetting.Accelerate, Field(Of FuelSystem)(f, "AFuelSystem").Throtte)
+            Assert.Equal(FuelSystem.ThrottleSetting.Accelerate, Field(Of FuelSystem)(f, "AFuelSystem").Throttle)
         End Using
     End Sub
 
