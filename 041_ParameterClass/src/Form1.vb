@@ -27,7 +27,7 @@ Public Class Form1
 		Dim ARange As New Range(0, 100)
 		' CInt throws when the box holds non-numeric text, including its starting text.
 		MsgBox("0 <= " & TextBox1.Text & " <= 100 is " & _
-		ARange.WithingRange(CInt(TextBox1.Text)).ToString)
+		ARange.WithinRange(CInt(TextBox1.Text)).ToString)
 	End Sub
 
 	Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load

@@ -29,7 +29,7 @@ FLow = ALow
 FHigh = AHigh
 End Sub
 
-Public Function WithingRange(ByVal Target As Integer) As Boolean
+Public Function WithinRange(ByVal Target As Integer) As Boolean
 ' Uses the current Low and High, so later changes apply.
 Return (Low <= Target) And (Target <= High)
 End Function
