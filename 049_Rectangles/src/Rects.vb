@@ -28,18 +28,16 @@ Public Class Rects
     Public Shared Function VerticalRectangle(ByVal Rect As System.Drawing.Rectangle, _
         ByVal Index As Integer, _
         ByVal Segments As Integer) As System.Drawing.Rectangle
-        Dim V As Rectangle = Rectangle.FromLTRB(Rect.Left, _
+        Return Rectangle.FromLTRB(Rect.Left, _
             NewTop(Rect, Index, Segments), _
             Rect.Right, NewBottom(Rect, Index, Segments))
-        Return V
     End Function
 
     Public Shared Function HorizontalRectangle(ByVal Rect As System.Drawing.Rectangle, _
         ByVal Index As Integer, _
         ByVal Segments As Integer) As System.Drawing.Rectangle
-        Dim H As Rectangle = Rectangle.FromLTRB(NewLeft(Rect, Index, Segments), _
+        Return Rectangle.FromLTRB(NewLeft(Rect, Index, Segments), _
            Rect.Top, NewRight(Rect, Index, Segments), Rect.Bottom)
-        Return H
     End Function
 
     Public Shared Function NewTop(ByVal Rect As System.Drawing.Rectangle, _
