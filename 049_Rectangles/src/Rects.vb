@@ -3,7 +3,7 @@ Public Class Rects
            ByVal Index As Integer, _
            ByVal Segments As Integer) As System.Drawing.Rectangle
         ' Indexes divisible by 3 give a cell. Other even indexes give a row, and the odd ones give
-        ' a column. For example, Index 4 gives 4 Mod 3 = 1, which is even, so it gives a row.
+        ' a column. For example, Index 4 gives 4 Mod 3 = 1, so no cell, and 4 is even, so it gives a row.
         Select Case (Index Mod 3)
             Case 0
                 Return RectangleSector(Rect, Index, Index / 2, Segments)
