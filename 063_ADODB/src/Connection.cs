@@ -33,7 +33,7 @@ namespace ADODB
             // If no connection point exists for this GUID, FindConnectionPoint fails and the
             // exception leaves m_ConnectionEventsCP null.
             CPContainer.FindConnectionPoint(ref tmpGUID, out pCP);
-            this.m_ConnectionEventsCP = (UCOMIConnectionPoint)pCP;
+            this.m_ConnectionEventsCP = pCP;
             m_aConnectionEventsHelpers = new ArrayList();
         }
 

@@ -31,9 +31,9 @@ namespace ADODB
             // requested.
             System.Guid tmpGuid = new System.Guid(0x00000266,0x0000,0x0010,0x80,0x00,0x00,0xaa,0x00,0x6d,0x2e,0xa4);
             pCPC.FindConnectionPoint(ref tmpGuid, out pCP);
-            // The cast is redundant but harmless. The connection point is kept so every later
-            // Advise and Unadvise goes through the same one.
-            this.m_RecordsetEventsCP = (System.Runtime.InteropServices.UCOMIConnectionPoint)pCP;
+            // The connection point is kept so every later Advise and Unadvise goes through the
+            // same one.
+            this.m_RecordsetEventsCP = pCP;
             // This replaces any previous list. That is only sound because it runs when the
             // connection point is null, and a null connection point means every helper was already
             // removed.

@@ -52,7 +52,7 @@ namespace AMovie
                     (byte)(156), 
                     (byte)(160)});
             connectionPointContainer.FindConnectionPoint(ref g, out connectionPoint);
-            this.m_DActiveMovieEvents2CP = ((System.Runtime.InteropServices.UCOMIConnectionPoint)(connectionPoint));
+            this.m_DActiveMovieEvents2CP = connectionPoint;
             this.m_aDActiveMovieEvents2Helpers = new System.Collections.ArrayList();
         }
         

@@ -25,7 +25,7 @@ namespace DirectAnimation
 			tmp_cpc.FindConnectionPoint(ref tmp_g, out tmp_cp);
 			// A non-null connection point is the marker that initialisation has happened; the
 			// remove accessors reset it to null so the next add starts over.
-			m__IDAViewEventsCP = (System.Runtime.InteropServices.UCOMIConnectionPoint)tmp_cp;
+			m__IDAViewEventsCP = tmp_cp;
 			m_a_IDAViewEventsHelpers = new System.Collections.ArrayList();
 		}
 		/// <summary>

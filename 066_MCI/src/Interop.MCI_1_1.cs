@@ -41,7 +41,7 @@ namespace MCI
             // If the source has no connection point for this interface, this throws. Neither field
             // is then assigned, and the next subscription tries again.
             pCPC.FindConnectionPoint(ref g, out pCP);
-            m_DmciEventsCP = ((System.Runtime.InteropServices.UCOMIConnectionPoint)(pCP));
+            m_DmciEventsCP = pCP;
             // The list is created only after the connection point is found, so both fields become
             // non-null together.
             m_aDmciEventsHelpers = new System.Collections.ArrayList();

@@ -50,7 +50,7 @@ namespace MediaPlayer {
             // A failing HRESULT from FindConnectionPoint surfaces as an exception, so neither
             // field below is assigned.
             tmpContainer.FindConnectionPoint(ref tmpIID, out tmpCP);
-            this.m__MediaPlayerEventsCP = ((System.Runtime.InteropServices.UCOMIConnectionPoint)(tmpCP));
+            this.m__MediaPlayerEventsCP = tmpCP;
             // The list is created here rather than in the constructor, so it exists exactly as
             // long as the connection point does.
             this.m_a_MediaPlayerEventsHelpers = new System.Collections.ArrayList();

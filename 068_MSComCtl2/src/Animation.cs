@@ -193,7 +193,7 @@ namespace MSComCtl2
 			Guid g = new Guid(new byte[] { 20, 231, 157, 176, 193, 135, 209, 17, 139, 227, 0, 0, 248, 117, 77, 161 });
 			cpC.FindConnectionPoint(ref g, out cp);
 
-			this.m_DAnimationEventsCP = (UCOMIConnectionPoint)cp;
+			this.m_DAnimationEventsCP = cp;
 			this.m_aDAnimationEventsHelpers = new ArrayList();
 		}
 

@@ -25,7 +25,7 @@ namespace MSComCtl2
 			// FindConnectionPoint reports failure as an exception through interop, so a control
 			// without this event source stops the add call before any helper is created.
 			container.FindConnectionPoint(ref eventsGuid, out connectionPoint);
-			m_DDTPickerEventsCP = ((System.Runtime.InteropServices.UCOMIConnectionPoint)(connectionPoint));
+			m_DDTPickerEventsCP = connectionPoint;
 			m_aDDTPickerEventsHelpers = new System.Collections.ArrayList();
 		}
 		/// <summary>

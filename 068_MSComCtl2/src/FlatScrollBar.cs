@@ -13,7 +13,7 @@ namespace MSComCtl2
 
         private void InitDFlatSBEvents()
         {
-            UCOMIConnectionPointContainer container = (UCOMIConnectionPointContainer)(object)this;
+            UCOMIConnectionPointContainer container = (UCOMIConnectionPointContainer)this;
             UCOMIConnectionPoint ppCP = null;
             Guid eventsIid = new Guid(new byte[] { 0x39, 0x75, 0x38, 0xfe, 0xa3, 0x44, 0xd1, 0x11, 0xb5, 0xb7, 0, 0, 0xc0, 0x90, 0, 0xc4 });
             container.FindConnectionPoint(ref eventsIid, out ppCP);
