@@ -748,7 +748,7 @@ namespace AxMCI {
                 // AxHost's GetPictureFromIPicture turns the COM picture into an Image. The result
                 // is a new managed object, so changing it does not reach the control until it is
                 // assigned back.
-                return ((System.Drawing.Image)(GetPictureFromIPicture(this.ocx.MouseIcon)));
+                return GetPictureFromIPicture(this.ocx.MouseIcon);
             }
             set {
                 // GetIPictureFromPicture wraps the Image as an IPictureDisp for the control. The

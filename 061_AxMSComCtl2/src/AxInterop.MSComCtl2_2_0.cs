@@ -213,7 +213,7 @@ namespace AxMSComCtl2
                 // The hosted control's font comes back as a COM font object and is converted to a
                 // managed Font by the AxHost helper. Before attachment the base font is used.
                 if ((ocx != null) && this.PropsValid())
-                    return GetFontFromIFont((stdole.IFontDisp)ocx.Font);
+                    return GetFontFromIFont(ocx.Font);
                 else
                     return base.Font;
             }
