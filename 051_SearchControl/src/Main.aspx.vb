@@ -27,7 +27,7 @@ Public Class Main
             ' HtmlForm found there.
             For i = 0 To Me.Controls.Count - 1
                 If Me.Controls(i).GetType Is GetType(System.Web.UI.HtmlControls.HtmlForm) Then
-                    CType(CType(Me.Controls(i), System.Web.UI.HtmlControls.HtmlForm), System.Web.UI.Control).Controls.Add(WebControl)
+                    Me.Controls(i).Controls.Add(WebControl)
                 End If
             Next
 
