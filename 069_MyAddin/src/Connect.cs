@@ -62,9 +62,7 @@ namespace MyAddin
 			{
 				if(cmdName == "MyAddIn.Connect.MyAddIn") 
 				{
-					// The cast binds to Supported alone before the OR, which still yields both
-					// flags.
-					statusOption = (vsCommandStatus) vsCommandStatus.vsCommandStatusSupported|vsCommandStatus.vsCommandStatusEnabled;
+					statusOption = vsCommandStatus.vsCommandStatusSupported|vsCommandStatus.vsCommandStatusEnabled;
 					return;
 				}
 				statusOption = vsCommandStatus.vsCommandStatusUnsupported;
