@@ -16,20 +16,19 @@ Public Class Form1
         ' Add outer outline region.
         Dim OutlinePath As New System.Drawing.Drawing2D.GraphicsPath
         OutlinePath.AddEllipse(5, 90, 195, 230)
-        Dim OutLineRegion1 As New System.Drawing.Region(OutlinePath)
+        Dim OuterRegion As New System.Drawing.Region(OutlinePath)
         ' Add inner outline region.
         OutlinePath = New System.Drawing.Drawing2D.GraphicsPath
         OutlinePath.AddEllipse(10, 95, 185, 220)
-        Dim OutlineRegion As New System.Drawing.Region(OutlinePath)
+        Dim InnerRegion As New System.Drawing.Region(OutlinePath)
 
         ' Create the exclusive union of both regions.
-        Dim ExclusiveRegion As New System.Drawing.Region
-        ' Xor changes OutLineRegion1 in place, leaving a ring 5 pixels thick, e.g. outer x 5 to
+        ' Xor changes OuterRegion in place, leaving a ring 5 pixels thick, e.g. outer x 5 to
         ' 200, inner x 10 to 195.
-        OutLineRegion1.Xor(OutlineRegion)
+        OuterRegion.Xor(InnerRegion)
 
         ' Limit the existing region to the exclusive union.
-        Face.Intersect(OutLineRegion1)
+        Face.Intersect(OuterRegion)
     End Sub
 
     Private Sub AddEyes(ByVal Face As System.Drawing.Region)
