@@ -101,7 +101,7 @@ Public Class Form1
     End Sub
 
 
-    Private Function RandomRect( _
+    Private Function NextRect( _
                             Optional ByVal Max As Integer = 36 _
                             ) As RectangleF
         ' Static keeps X across calls, so it runs 1 to Max-1 and then wraps to 0.
@@ -122,7 +122,7 @@ Public Class Form1
         For Y = 1 To 36
             e.Graphics.DrawEllipse( _
                 System.Drawing.Pens.Blue, _
-                RandomRect(36))
+                NextRect(36))
         Next
     End Sub
 
