@@ -14,7 +14,7 @@ Public Module VSProjectDemo
 Public Sub Verbose()
     Dim Solution As EnvDTE.Solution = DTE.Solution
     Dim Project As EnvDTE.Project = Solution.Projects.Item(1)
-    If Project.Kind = "{F184B08F-C81C-45F6-A57F-5ABD9991F28F}" Then
+    If Project.Kind = VSLangProj.PrjKind.prjKindVBProject Then
         Dim VBProject As VSLangProj.VSProject = Project.Object
         MsgBox(String.Format("Project {0}'s first namespace is {1}", _
           VBProject.Project.Name, VBProject.Imports.Item(1).ToString))
@@ -42,7 +42,7 @@ End Sub
 Private Function VSProject() As VSLangProj.VSProject
     ' Project.Object is returned as a VSProject only when Kind equals this GUID, and the same
     ' check guards the cast in Verbose.
-    If Project(1).Kind <> "{F184B08F-C81C-45F6-A57F-5ABD9991F28F}" Then
+    If Project(1).Kind <> VSLangProj.PrjKind.prjKindVBProject Then
         Throw New Exception("Project is not a Visual Basic project.")
     End If
     Return Project(1).Object

@@ -8,7 +8,7 @@ Public Module VSProjectDemo
         ' Automation collections are one-based; this fails on an empty solution, and the Imports
         ' and ProjectItems lookups need at least one entry.
         Dim P As Project = DTE.Solution.Projects.Item(1)
-        If P.Kind = "{F184B08F-C81C-45F6-A57F-5ABD9991F28F}" Then
+        If P.Kind = PrjKind.prjKindVBProject Then
             Dim VBP As VSProject = CType(P.Object, VSProject)
             MsgBox(String.Format("Project {0}'s first namespace is {1}", _
                 VBP.Project.Name, VBP.Imports.Item(1).ToString))
@@ -41,7 +41,7 @@ Public Module VSProjectDemo
     ''' Only projects whose Kind equals this GUID are cast; any other project throws.
     ''' </summary>
     Private Function VSProject() As VSProject
-        If Project(1).Kind = "{F184B08F-C81C-45F6-A57F-5ABD9991F28F}" Then
+        If Project(1).Kind = PrjKind.prjKindVBProject Then
             Return CType(Project(1).Object, VSProject)
         Else
             Throw New Exception("Project is not a Visual Basic project.")
@@ -98,7 +98,7 @@ Public Module VSProjectDemo
     End Function
 
     Private Function GetOutputWindow() As OutputWindow
-        Return CType(DTE.Windows.Item("{34E76E81-EE4A-11D0-AE2E-00A0C90FFFC3}").Object, OutputWindow)
+        Return CType(DTE.Windows.Item(Constants.vsWindowKindOutput).Object, OutputWindow)
     End Function
 
     ''' <summary>
