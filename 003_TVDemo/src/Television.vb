@@ -65,7 +65,12 @@ Public Class Television
 
 	Public Sub Display(ByVal Value As String)
 		' This draws once on the player's surface and is not repainted.
-		FDisplay.CreateGraphics.DrawString(Value, FDisplay.Font, Brushes.GreenYellow, 10, 10)
+		Dim G As System.Drawing.Graphics = FDisplay.CreateGraphics()
+		Try
+			G.DrawString(Value, FDisplay.Font, Brushes.GreenYellow, 10, 10)
+		Finally
+			G.Dispose()
+		End Try
 	End Sub
 
 	Public Sub Display() Implements Control.Display
@@ -82,7 +87,7 @@ Public Class Television
 		Set(ByVal Value As String)
 			FChannel = Value
 
-			NewChannel()
+			If IsOn Then NewChannel()
 		End Set
 	End Property
 

@@ -81,10 +81,12 @@ Public Class TVDemoTests
 
     <Fact>
     Public Sub ChannelAndVolumeButtonsDoNothingWhileOff()
+        ' A channel chosen while off is only kept: the player is not started.
+        FRemote.Channel = "05"
         FRemote.ChannelUp()
         FRemote.ChannelDown()
         FRemote.VolumeUp()
-        Assert.Equal("02", FRemote.Channel)
+        Assert.Equal("05", FRemote.Channel)
         Assert.Equal(0, FPlayer.Volume)
         Assert.Equal(0, FPlayer.Stops)
     End Sub
