@@ -10,8 +10,8 @@ Public Class Form1
         ''' names.
         ''' </summary>
         Private Sub Assign()
-            ' Index 0, 1, 2 maps to Blue, Brown, Green; with no pick, -1 is stored.
-            FDescription.EyeColor = CType(ComboBoxEyeColor.SelectedIndex, EyeColor)
+            ' Index 0, 1, 2 maps to Blue, Brown, Green; with no pick, the eye colour is left as it is.
+            If ComboBoxEyeColor.SelectedIndex >= 0 Then FDescription.EyeColor = CType(ComboBoxEyeColor.SelectedIndex, EyeColor)
             FDescription.FirstName = TextBoxFirstName.Text
             FDescription.LastName = TextBoxLastName.Text
         End Sub
