@@ -101,9 +101,10 @@ Public Class Service1
     <WebMethod(EnableSession:=True)> _
     Public Function AverageRoll() As Integer
         Try
+            If Count = 0 Then Return 0
             Return Sum \ Count
         Catch ex As Exception
-            Throw ex
+            Throw
         End Try
     End Function
 

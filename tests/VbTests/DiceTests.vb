@@ -1,4 +1,3 @@
-Imports System.Web.Services.Protocols
 Imports Xunit
 
 ''' <summary>Part 007's dice service, served by xsp4, through part 045's proxy.</summary>
@@ -41,9 +40,9 @@ Public Class DiceTests
     End Sub
 
     <Fact>
-    Public Sub AverageBeforeAnyRollFailsAndRollingNoDiceCountsAsARoll()
+    Public Sub AverageBeforeAnyRollIsZeroAndRollingNoDiceCountsAsARoll()
         Dim Dice = NewSession()
-        Assert.Throws(Of SoapException)(Function() Dice.AverageRoll())
+        Assert.Equal(0, Dice.AverageRoll())
         Assert.Empty(Dice.Roll(0))
         Assert.Equal(1, Dice.GetCount())
         Assert.Equal(0, Dice.GetSum())
