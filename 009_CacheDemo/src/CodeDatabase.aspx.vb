@@ -1,6 +1,6 @@
 ''' <summary>
 ''' Fills the language filter and runs a description search; each matching row goes out as ID and
-''' name straight into the response.
+''' name, HTML-encoded, into the response.
 ''' </summary>
 Public Class CodeDatabase
     Inherits System.Web.UI.Page
@@ -98,9 +98,9 @@ Public Class CodeDatabase
     Private ReadOnly Property Language() As String
         Get
             If DropDownList1.SelectedItem.Text = "All" Then
-                ' Jet's '*' wildcard lets every language through without a placeholder, so no
+                ' The OLE DB '%' wildcard lets every language through without a placeholder, so no
                 ' language parameter is added for "All".
-                Return "LIKE '*'"
+                Return "LIKE '%'"
             Else
                 Return "= ?"
             End If
@@ -126,9 +126,9 @@ Public Class CodeDatabase
         If DropDownList1.SelectedItem.Text <> "All" Then
             VCommand.Parameters.Add(New OleDb.OleDbParameter("@Language", DropDownList1.SelectedItem.Text))
         End If
-        ' Wrapping in '*' makes this a contains match, e.g. "sort" becomes "*sort*"; an empty box
-        ' gives "**", matching any description text.
-        VCommand.Parameters.Add(New OleDb.OleDbParameter("@Description", "*" & TextBox1.Text & "*"))
+        ' Wrapping in '%' makes this a contains match, e.g. "sort" becomes "%sort%"; an empty box
+        ' gives "%%", matching any description text.
+        VCommand.Parameters.Add(New OleDb.OleDbParameter("@Description", "%" & TextBox1.Text & "%"))
         ' The connection was closed at the end of Page_Init, so it is reopened here and closed in
         ' Finally even if the reader throws.
         OpenConnection()
@@ -137,7 +137,7 @@ Public Class CodeDatabase
 
             While VReader.Read()
                 With Response
-                    .Write(VReader.GetValue(0).ToString() & " " & VReader.GetValue(1).ToString() & "<br>")
+                    .Write(Server.HtmlEncode(VReader.GetValue(0).ToString()) & " " & Server.HtmlEncode(VReader.GetValue(1).ToString()) & "<br>")
                 End With
             End While
         Finally
