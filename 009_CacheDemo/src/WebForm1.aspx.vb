@@ -4,8 +4,8 @@ Partial Public Class WebForm1
     Protected WithEvents DataGrid1 As System.Web.UI.WebControls.DataGrid
     Protected WithEvents Label1 As System.Web.UI.WebControls.Label
     ''' <summary>
-    ''' A plain field, so it starts empty on every request; only a sort in the same postback sets
-    ''' it.
+    ''' A plain field, so it starts empty on every request; a sort sets it and paging restores it
+    ''' from view state.
     ''' </summary>
     Private FSortColumn As String = ""
 
@@ -57,6 +57,7 @@ Partial Public Class WebForm1
 
     Private Sub DataGrid1_PageIndexChanged(ByVal source As Object, ByVal e As System.Web.UI.WebControls.DataGridPageChangedEventArgs) Handles DataGrid1.PageIndexChanged
         DataGrid1.CurrentPageIndex = e.NewPageIndex
+        FSortColumn = Convert.ToString(ViewState("SortColumn"))
         BindData(Query(FSortColumn))
     End Sub
 
@@ -66,6 +67,7 @@ Partial Public Class WebForm1
         End Get
         Set(ByVal Value As String)
             FSortColumn = Value
+            ViewState("SortColumn") = Value
             ' Every assignment rebinds, even when the value is unchanged.
             Changed()
         End Set
