@@ -27,7 +27,11 @@ Public Class Form1
 
         Module2.Test()
 
-        TestStrictMode()
+        Try
+            TestStrictMode()
+        Catch ex As System.OverflowException
+            MsgBox(ex.Message)
+        End Try
     End Sub
 
     Private Sub button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles button2.Click

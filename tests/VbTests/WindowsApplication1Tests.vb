@@ -31,11 +31,9 @@ Public Class WindowsApplication1Tests
 
     <Fact>
     Public Sub CallTestShowsBothTestsThenTheStrictModeOverflow()
-        ' TestStrictMode narrows a Long beyond the Integer range, which throws.
-        Dim failure As Exception = Nothing
-        Messages = Dialogs.Answer(Sub() failure = Record.Exception(Sub() CType(Form.Controls("button1"), Button).PerformClick()))
-        Assert.Equal({"String", "Module2"}, Messages)
-        Assert.IsType(Of OverflowException)(failure)
+        ' TestStrictMode narrows a Long beyond the Integer range, which throws; the click shows the overflow.
+        Click("button1")
+        Assert.Equal({"String", "Module2", New OverflowException().Message}, Messages)
     End Sub
 
     <Theory>
