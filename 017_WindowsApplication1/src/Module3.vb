@@ -5,7 +5,7 @@ Module Module3
         ' ... Assign the variables the literal value 5.
         Dim value1 As Integer = 5
 
-        Dim value2 As Integer = CInt("Ooops!")
+        Dim value2 As Integer = 5
 
         ' ... Assign the variables the same value.
         Dim value3 As Integer = 15
