@@ -38,7 +38,9 @@ Public Class Form1
     End Sub
 
     Private Sub MenuItemRectangle_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItemRectangle.Click
-        CreateGraphics.DrawRectangle(System.Drawing.Pens.Black, New System.Drawing.Rectangle(50, 50, 50, 100))
+        Using G As Graphics = CreateGraphics()
+            G.DrawRectangle(System.Drawing.Pens.Black, New System.Drawing.Rectangle(50, 50, 50, 100))
+        End Using
     End Sub
     ''' <summary>
     ''' Owner-drawn items need a size from MeasureItem. 60x20 is the area the DrawItem shapes are
@@ -82,7 +84,9 @@ Public Class Form1
 #End Region
 
     Private Sub MenuItemEllipse_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItemEllipse.Click
-        CreateGraphics.DrawEllipse(Pens.Blue, New System.Drawing.Rectangle(50, 50, 50, 100))
+        Using G As Graphics = CreateGraphics()
+            G.DrawEllipse(Pens.Blue, New System.Drawing.Rectangle(50, 50, 50, 100))
+        End Using
     End Sub
 
     Private Sub MenuItemTriangle_DrawItem(ByVal sender As Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles MenuItemTriangle.DrawItem
@@ -105,7 +109,9 @@ Public Class Form1
     End Sub
 
     Private Sub MenuItemTriangle_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItemTriangle.Click
-        DrawTriangle(CreateGraphics, New Rectangle(50, 50, 50, 100))
+        Using G As Graphics = CreateGraphics()
+            DrawTriangle(G, New Rectangle(50, 50, 50, 100))
+        End Using
     End Sub
 
     Private FPlug As PluggableShape
@@ -113,7 +119,9 @@ Public Class Form1
     Private Sub DoClick(ByVal sender As Object, ByVal e As System.EventArgs)
         ' FPlug is Nothing when Plugin failed.
         If FPlug Is Nothing Then Exit Sub
-        FPlug.Draw(CreateGraphics(), New Rectangle(100, 100, 50, 100))
+        Using G As Graphics = CreateGraphics()
+            FPlug.Draw(G, New Rectangle(100, 100, 50, 100))
+        End Using
     End Sub
 
     Private Sub Plugin(ByVal Plug As PluggableShape)
