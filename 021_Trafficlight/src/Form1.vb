@@ -47,7 +47,9 @@ Partial Public Class Form1
 
         ' Only the signal that raised the event is redrawn; this runs on that signal's timer
         ' thread.
-        CType(sender, Signal).Draw(CreateGraphics)
+        Using g As Graphics = CreateGraphics()
+            CType(sender, Signal).Draw(g)
+        End Using
 
     End Sub
 
