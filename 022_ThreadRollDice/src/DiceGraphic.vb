@@ -3,7 +3,9 @@ Imports System.Drawing.Drawing2D
 Public Class DiceGraphic
     Public Shared Sub Draw(ByVal Graphic As Graphics, ByVal Value As Integer, _
         ByVal Rect As Rectangle, ByVal Color As Color)
-        Graphic.FillRectangle(New SolidBrush(Color), Rect)
+        Using FillBrush As New SolidBrush(Color)
+            Graphic.FillRectangle(FillBrush, Rect)
+        End Using
         Graphic.DrawRectangle(Pens.Black, Rect)
         DrawDots(Graphic, GetRects(Value, Rect))
     End Sub
@@ -49,7 +51,7 @@ Public Class DiceGraphic
         ' Rect is a structure passed ByVal, so shrinking it leaves the caller's copy alone. A
         ' 17 by 17 cell becomes an 11 by 11 dot.
         Rect.Inflate(-3, -3)
-        Graphic.FillEllipse(New SolidBrush(Color.Black), Rect)
+        Graphic.FillEllipse(Brushes.Black, Rect)
     End Sub
 
     Private Shared Sub DrawDots(ByVal Graphic As Graphics, ByVal Rects As Rectangle())
