@@ -35,14 +35,15 @@ Public Class Dice
     Public Shared Done As New AutoResetEvent(False)
 
     ''' <summary>
-    ''' State must be a Graphics. The count goes up before the Try, so the Finally decrement
-    ''' always pairs with it, even if drawing throws.
+    ''' State must be a Graphics, which is disposed when the roll ends. The count goes up before
+    ''' the Try, so the Finally decrement always pairs with it, even if drawing throws.
     ''' </summary>
     Public Sub Roll(ByVal State As Object)
         System.Threading.Interlocked.Increment(FRolling)
         Try
             DoRoll(CType(State, Graphics))
         Finally
+            CType(State, Graphics).Dispose()
             If System.Threading.Interlocked.Decrement(FRolling) = 0 Then
                 Done.Set()
             End If

@@ -61,7 +61,7 @@ Partial Public Class Form1
     Private Sub Form1_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles MyBase.Paint
         Dim i As Integer
         For i = 0 To FDice.Length - 1
-            FDice(i).Draw(Me.CreateGraphics())
+            FDice(i).Draw(e.Graphics)
         Next
     End Sub
 End Class
