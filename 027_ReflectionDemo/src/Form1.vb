@@ -95,6 +95,7 @@ Public Class Form1
         ' gives an empty array and an empty Contents.
         Dim buffer(fs.Length - 1) As Byte
         fs.Read(buffer, 0, fs.Length)
+        fs.Close()
 
         SyncLock GetType(Form1)
             Contents = ""
