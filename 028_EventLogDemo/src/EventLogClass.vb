@@ -11,8 +11,8 @@ Public Class EventLogClass
 
     Public Shared Sub CreateEventSource()
         If Not SourceExists() Then
-            ' Registers MyLog against the Security log, so entries from WriteEntry go there.
-            EventLog.CreateEventSource(SourceName, "Security")
+            ' Registers MyLog against the Application log, so entries from WriteEntry go there.
+            EventLog.CreateEventSource(SourceName, "Application")
         Else
             MsgBox("Source exists", MsgBoxStyle.Exclamation, "Event Log Demo")
         End If

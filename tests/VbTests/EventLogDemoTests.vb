@@ -41,7 +41,7 @@ Public Class EventLogDemoTests
             Assert.True(EventLog.SourceExists("EventLogDemo"))
             Assert.Equal("Created Source", LastMessage("Application"))
             Assert.Empty(Dialogs.Answer(Sub() Click(form, "MenuItem6")))
-            Assert.Equal("Security", EventLog.LogNameFromSourceName("MyLog", "."))
+            Assert.Equal("Application", EventLog.LogNameFromSourceName("MyLog", "."))
             Assert.Equal(New String() {"Source exists"}, Dialogs.Answer(Sub() Click(form, "MenuItem6")))
             Assert.Empty(Dialogs.Answer(Sub() Click(form, "MenuItem7")))
             Assert.False(EventLog.SourceExists("MyLog"))
@@ -50,12 +50,12 @@ Public Class EventLogDemoTests
     End Sub
 
     <Fact>
-    Public Sub WriteEntryWritesTheTypedTextToTheSecurityLogAndViewLogShowsIt()
+    Public Sub WriteEntryWritesTheTypedTextToTheApplicationLogAndViewLogShowsIt()
         Using form = NewForm(), watcher = form.EventLog1
             Dim text = "entry " & Guid.NewGuid().ToString()
             Assert.Equal(New String() {"Write to EventLog"}, Dialogs.Answer(Sub() Click(form, "MenuItem9"), Typing(text)))
-            Assert.Equal(text, LastMessage("Security"))
-            Click(form, "MenuItem20")
+            Assert.Equal(text, LastMessage("Application"))
+            Click(form, "MenuItem16")
             Assert.Equal(text, form.TextBox1.Lines.Reverse().First(Function(l) l <> ""))
         End Using
     End Sub
