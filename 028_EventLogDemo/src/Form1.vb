@@ -101,7 +101,7 @@ Partial Public Class Form1
                 Me.TextBox1.Text &= i.Message & vbCrLf
             Next
         Finally
-            el = Nothing
+            el.Dispose()
         End Try
     End Sub
 
