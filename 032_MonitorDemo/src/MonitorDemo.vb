@@ -8,6 +8,8 @@ Friend Class MonitorDemo
     Dim MAX As Integer = 1000
     ' these represnt the items that we are comparing
     Dim I, J As Integer
+    ' signalled once SortArray holds the lock on Integers
+    Dim SortHasLock As New ManualResetEvent(False)
 
     Public Sub FillArray()
         ' An upper bound of MAX gives MAX + 1 elements, indexes 0 to 1000.
@@ -32,6 +34,7 @@ Friend Class MonitorDemo
         ' insure that the thread has exclusive cccess 
         ' the the object
         Monitor.Enter(Integers)
+        SortHasLock.Set()
 
         Dim TempData As Integer
         ' the first time thru I will =0
@@ -76,6 +79,7 @@ Friend Class MonitorDemo
         Static PrintIndex As Integer = 0
 
         ' request acces to the Integer object and obtain an object lock
+        SortHasLock.WaitOne()
         Monitor.Enter(Integers)
 
         ' allow the other thread to get an object lock, since this thread

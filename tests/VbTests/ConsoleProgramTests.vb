@@ -5,11 +5,13 @@ Imports Xunit
 Public Class ConsoleProgramTests
 
     ''' <summary>
-    ''' Main queues both on the pool, where the printer may come first and, finding no sorter to
-    ''' pulse it, give up after its one-second wait: the test starts the sorter first.
+    ''' Main queues both on the pool, where either may come first: the printer waits for the
+    ''' sorter to hold the array.
     ''' </summary>
-    <Fact>
-    Public Sub MonitorDemoPrintsTheArrayAsItIsSorted()
+    <Theory>
+    <InlineData(True)>
+    <InlineData(False)>
+    Public Sub MonitorDemoPrintsTheArrayAsItIsSorted(ByVal sorterFirst As Boolean)
         Dim demo As New MonitorDemo.MonitorDemo
         demo.FillArray()
         Dim console = System.Console.Out
@@ -17,10 +19,13 @@ Public Class ConsoleProgramTests
         System.Console.SetOut(output)
         Try
             Dim sorter As New Thread(AddressOf demo.SortArray) With {.IsBackground = True}
-            sorter.Start(Nothing)
+            Dim printer As New Thread(AddressOf demo.PrintArray) With {.IsBackground = True}
+            Dim first = If(sorterFirst, sorter, printer), second = If(sorterFirst, printer, sorter)
+            first.Start(Nothing)
             Thread.Sleep(200)
-            demo.PrintArray(Nothing)
+            second.Start(Nothing)
             Assert.True(sorter.Join(5000))
+            Assert.True(printer.Join(5000))
         Finally
             System.Console.SetOut(console)
         End Try
