@@ -47,14 +47,21 @@ Public Class Form1
 
     Private Sub DoAddOption(ByVal R As ADODB.Recordset, _
         ByVal C As ADODB.Connection, ByVal Key As String, ByVal Value As String)
-        R.AddNew()
-        R.Fields("Key").Value = Key
-        R.Fields("Value").Value = Value
-        R.Update()
-        R.Close()
-        ' This also closes the caller's connection, so a connection passed to AddOption cannot be
-        ' used afterwards.
-        C.Close()
+        Try
+            R.AddNew()
+            R.Fields("Key").Value = Key
+            R.Fields("Value").Value = Value
+            R.Update()
+        Finally
+            Try
+                If R.EditMode <> EditModeEnum.adEditNone Then R.CancelUpdate()
+                R.Close()
+            Finally
+                ' This also closes the caller's connection, so a connection passed to AddOption cannot be
+                ' used afterwards.
+                C.Close()
+            End Try
+        End Try
     End Sub
 
     Private Sub AddOption(ByVal C As ADODB.Connection, _

@@ -50,6 +50,22 @@ namespace ADODB
             m_Connection.Database.Update(Rows);
         }
 
+        public EditModeEnum EditMode
+        {
+            get
+            {
+                return Rows.GetChanges(DataRowState.Added) == null ? EditModeEnum.adEditNone : EditModeEnum.adEditAdd;
+            }
+        }
+
+        /// <summary>
+        /// Drops the rows added since the recordset was opened or last updated.
+        /// </summary>
+        public void CancelUpdate()
+        {
+            Rows.RejectChanges();
+        }
+
         /// <summary>
         /// Rows added and not updated are dropped.
         /// </summary>
