@@ -68,6 +68,7 @@ Public Class Form1
             Gr.DrawRectangle(RandomPens(), Rects.RandomRectangle( _
               ClientRectangle, CInt(Rnd() * J), J + 1))
         Next I
+        Gr.Dispose()
 
     End Sub
 End Class
