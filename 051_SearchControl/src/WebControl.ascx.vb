@@ -81,20 +81,21 @@ Public Class SearchControl
 
     Private Sub Initialize()
         SqlConnection1.Open()
+        Try
+            ' Retrieve the data from the database.
+            Dim DS As New DataSet()
+            ' The "Table" mapping renames the filled table to Customers.
+            Adapter.Fill(DS)
 
-        ' Retrieve the data from the database.
-        Dim DS As New DataSet()
-        ' The "Table" mapping renames the filled table to Customers.
-        Adapter.Fill(DS)
-
-        ' Bind the DropDownList to the Customers list.
-        DropDownList1.DataSource = DS
-        DropDownList1.DataTextField = "CompanyName"
-        ' Each item's value is the CustomerID that ShowOrders passes to the stored procedure.
-        DropDownList1.DataValueField = "CustomerID"
-        DropDownList1.DataBind()
-
-        SqlConnection1.Close()
+            ' Bind the DropDownList to the Customers list.
+            DropDownList1.DataSource = DS
+            DropDownList1.DataTextField = "CompanyName"
+            ' Each item's value is the CustomerID that ShowOrders passes to the stored procedure.
+            DropDownList1.DataValueField = "CustomerID"
+            DropDownList1.DataBind()
+        Finally
+            SqlConnection1.Close()
+        End Try
     End Sub
 
     Private Function GetQuery(ByVal Key As String)
@@ -108,16 +109,19 @@ Public Class SearchControl
         Command.Parameters.Add(New SqlClient.SqlParameter("@CustomerID", Key))
 
         SqlConnection1.Open()
-        ' Take the results into a DataReader source for the DataGrid control.
-        Dim DataReader As SqlClient.SqlDataReader = Command.ExecuteReader(CommandBehavior.Default)
+        Try
+            ' Take the results into a DataReader source for the DataGrid control.
+            Dim DataReader As SqlClient.SqlDataReader = Command.ExecuteReader(CommandBehavior.Default)
 
-        ' Bind the DataGrid to the customer's order history.
-        DataGrid1.DataSource = DataReader
-        ' Binding pulls rows from the open reader, so it must finish before the connection
-        ' closes.
-        DataGrid1.DataBind()
-
-        SqlConnection1.Close()
+            ' Bind the DataGrid to the customer's order history.
+            DataGrid1.DataSource = DataReader
+            ' Binding pulls rows from the open reader, so it must finish before the connection
+            ' closes.
+            DataGrid1.DataBind()
+        Finally
+            SqlConnection1.Close()
+            Command.Dispose()
+        End Try
     End Sub
 
     Private Sub DropDownList1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DropDownList1.SelectedIndexChanged
