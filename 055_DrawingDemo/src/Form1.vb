@@ -64,12 +64,15 @@ Public Class Form1
     End Sub
 
     Private Sub DrawBrush(ByVal Graphic As Graphics)
-        Graphic.DrawString( _
-            GetText(), _
-            New Font("Garamond", 16, FontStyle.Italic Or FontStyle.Bold), _
-            GetBrush(), _
-            GetLeft(), _
-            GetTop())
+        Using TextFont As New Font("Garamond", 16, FontStyle.Italic Or FontStyle.Bold), _
+              TextBrush As System.Drawing.Brush = GetBrush()
+            Graphic.DrawString( _
+                GetText(), _
+                TextFont, _
+                TextBrush, _
+                GetLeft(), _
+                GetTop())
+        End Using
     End Sub
 
 
@@ -78,10 +81,12 @@ Public Class Form1
     End Function
 
     Private Sub DrawPen(ByVal Graphic As Graphics)
-        Graphic.DrawEllipse( _
-                     GetPen(), _
-                     New RectangleF(ComboBox2.Left + ComboBox2.Width + 10, _
-                                    ComboBox2.Top, 200, 60))
+        Using EllipsePen As System.Drawing.Pen = GetPen()
+            Graphic.DrawEllipse( _
+                         EllipsePen, _
+                         New RectangleF(ComboBox2.Left + ComboBox2.Width + 10, _
+                                        ComboBox2.Top, 200, 60))
+        End Using
     End Sub
 
     Private Sub Form1_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles MyBase.Paint
