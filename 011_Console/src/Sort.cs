@@ -20,7 +20,7 @@ namespace Console
 		{
 			int a;
 			int b;
-			object swap;
+			string swap;
 			int upper;
 			// Compares every pair (a, b) with b after a, swapping when Data[a] sorts after
 			// Data[b]. With a single element, last is -1, so the outer loop never runs.
@@ -38,7 +38,7 @@ namespace Console
 					{
 						swap = Data[a];
 						Data[a] = Data[b];
-						Data[b] = Conversions.ToString(swap);
+						Data[b] = swap;
 					}
 				}
 			}
@@ -56,15 +56,14 @@ namespace Console
 		}
 		void Process()
 		{
-			Sort _with1 = this;
-			_with1.BubbleSort();
-			_with1.Display();
+			BubbleSort();
+			Display();
 		}
 		void Display()
 		{
 			IEnumerator enumerator = Data.GetEnumerator();
 			while (enumerator.MoveNext())
-				System.Console.WriteLine(RuntimeHelpers.GetObjectValue(enumerator.Current));
+				System.Console.WriteLine(enumerator.Current);
 		}
 		static void Prompt()
 		{
