@@ -130,7 +130,7 @@ namespace FileSort
             try
             {
                 while (en.MoveNext())
-                    Writer.WriteLine(RuntimeHelpers.GetObjectValue(en.Current));
+                    Writer.WriteLine(en.Current);
             }
             finally
             {

@@ -114,7 +114,7 @@ namespace ApplicationEvents
         {
             // Handlers receive the sender passed by Application, not this component.
             if (ApplicationExitEvent != null)
-                ApplicationExitEvent(RuntimeHelpers.GetObjectValue(sender), e);
+                ApplicationExitEvent(sender, e);
         }
 
         //Declares the procedure used to raise the Idle event
@@ -122,7 +122,7 @@ namespace ApplicationEvents
         private void DoIdle(object sender, EventArgs e)
         {
             if (IdleEvent != null)
-                IdleEvent(RuntimeHelpers.GetObjectValue(sender), e);
+                IdleEvent(sender, e);
         }
 
         //Declares the procedure used to raise the ThreadException event
@@ -130,7 +130,7 @@ namespace ApplicationEvents
         private void DoThreadException(object sender, ThreadExceptionEventArgs e)
         {
             if (ThreadExceptionEvent != null)
-                ThreadExceptionEvent(RuntimeHelpers.GetObjectValue(sender), e);
+                ThreadExceptionEvent(sender, e);
             else
             {
                 using (ThreadExceptionDialog dialog = new ThreadExceptionDialog(e.Exception))
@@ -146,7 +146,7 @@ namespace ApplicationEvents
         public void DoThreadExit(object sender, EventArgs e)
         {
             if (ThreadExitEvent != null)
-                ThreadExitEvent(RuntimeHelpers.GetObjectValue(sender), e);
+                ThreadExitEvent(sender, e);
         }
 
         protected override void Dispose(bool disposing)

@@ -480,7 +480,7 @@ namespace AxMSComCtl2
                 this.eventMulticaster = new AxUpDownEventMulticaster(this);
                 // Errors here are swallowed, leaving the wrapper without events and cookie
                 // possibly null.
-                this.cookie = new ConnectionPointCookie(RuntimeHelpers.GetObjectValue(this.ocx), this.eventMulticaster, typeof(MSComCtl2.DUpDownEvents));
+                this.cookie = new ConnectionPointCookie(this.ocx, this.eventMulticaster, typeof(MSComCtl2.DUpDownEvents));
             }
             catch (Exception)
             {
