@@ -75,14 +75,14 @@ namespace MediaPlayer {
                     // Every add makes its own sink and gets its own cookie, so three handlers mean
                     // three connections on the same point. The sink joins the list only after
                     // Advise returns; if Advise throws, no list entry is left behind.
-                    this.m__MediaPlayerEventsCP.Advise(((System.Object)(tmpSink)), out tmpCookie);
+                    this.m__MediaPlayerEventsCP.Advise(tmpSink, out tmpCookie);
                     // Unadvise needs this cookie later, and the remove accessor reads it back from
                     // the sink.
                     tmpSink.m_dwCookie = tmpCookie;
                     // A null handler is still advised and listed, but because of the null check in
                     // the remove accessor, no remove call ever matches that sink.
                     tmpSink.m_ReadyStateChangeDelegate = value;
-                    this.m_a_MediaPlayerEventsHelpers.Add(((System.Object)(tmpSink)));
+                    this.m_a_MediaPlayerEventsHelpers.Add(tmpSink);
                 }
             }
             remove {
@@ -135,10 +135,10 @@ namespace MediaPlayer {
                     }
                     _MediaPlayerEvents_SinkHelper tmpSink = new _MediaPlayerEvents_SinkHelper();
                     System.Int32 tmpCookie;
-                    this.m__MediaPlayerEventsCP.Advise(((System.Object)(tmpSink)), out tmpCookie);
+                    this.m__MediaPlayerEventsCP.Advise(tmpSink, out tmpCookie);
                     tmpSink.m_dwCookie = tmpCookie;
                     tmpSink.m_DisplayModeChangeDelegate = value;
-                    this.m_a_MediaPlayerEventsHelpers.Add(((System.Object)(tmpSink)));
+                    this.m_a_MediaPlayerEventsHelpers.Add(tmpSink);
                 }
             }
             remove {
@@ -178,10 +178,10 @@ namespace MediaPlayer {
                     }
                     _MediaPlayerEvents_SinkHelper tmpSink = new _MediaPlayerEvents_SinkHelper();
                     System.Int32 tmpCookie;
-                    this.m__MediaPlayerEventsCP.Advise(((System.Object)(tmpSink)), out tmpCookie);
+                    this.m__MediaPlayerEventsCP.Advise(tmpSink, out tmpCookie);
                     tmpSink.m_dwCookie = tmpCookie;
                     tmpSink.m_PositionChangeDelegate = value;
-                    this.m_a_MediaPlayerEventsHelpers.Add(((System.Object)(tmpSink)));
+                    this.m_a_MediaPlayerEventsHelpers.Add(tmpSink);
                 }
             }
             remove {
@@ -220,10 +220,10 @@ namespace MediaPlayer {
                     }
                     _MediaPlayerEvents_SinkHelper tmpSink = new _MediaPlayerEvents_SinkHelper();
                     System.Int32 tmpCookie;
-                    this.m__MediaPlayerEventsCP.Advise(((System.Object)(tmpSink)), out tmpCookie);
+                    this.m__MediaPlayerEventsCP.Advise(tmpSink, out tmpCookie);
                     tmpSink.m_dwCookie = tmpCookie;
                     tmpSink.m_DisconnectDelegate = value;
-                    this.m_a_MediaPlayerEventsHelpers.Add(((System.Object)(tmpSink)));
+                    this.m_a_MediaPlayerEventsHelpers.Add(tmpSink);
                 }
             }
             remove {
@@ -262,10 +262,10 @@ namespace MediaPlayer {
                     }
                     _MediaPlayerEvents_SinkHelper tmpSink = new _MediaPlayerEvents_SinkHelper();
                     System.Int32 tmpCookie;
-                    this.m__MediaPlayerEventsCP.Advise(((System.Object)(tmpSink)), out tmpCookie);
+                    this.m__MediaPlayerEventsCP.Advise(tmpSink, out tmpCookie);
                     tmpSink.m_dwCookie = tmpCookie;
                     tmpSink.m_NewStreamDelegate = value;
-                    this.m_a_MediaPlayerEventsHelpers.Add(((System.Object)(tmpSink)));
+                    this.m_a_MediaPlayerEventsHelpers.Add(tmpSink);
                 }
             }
             remove {
@@ -304,10 +304,10 @@ namespace MediaPlayer {
                     }
                     _MediaPlayerEvents_SinkHelper tmpSink = new _MediaPlayerEvents_SinkHelper();
                     System.Int32 tmpCookie;
-                    this.m__MediaPlayerEventsCP.Advise(((System.Object)(tmpSink)), out tmpCookie);
+                    this.m__MediaPlayerEventsCP.Advise(tmpSink, out tmpCookie);
                     tmpSink.m_dwCookie = tmpCookie;
                     tmpSink.m_WarningDelegate = value;
-                    this.m_a_MediaPlayerEventsHelpers.Add(((System.Object)(tmpSink)));
+                    this.m_a_MediaPlayerEventsHelpers.Add(tmpSink);
                 }
             }
             remove {
@@ -347,10 +347,10 @@ namespace MediaPlayer {
                     }
                     _MediaPlayerEvents_SinkHelper tmpSink = new _MediaPlayerEvents_SinkHelper();
                     System.Int32 tmpCookie;
-                    this.m__MediaPlayerEventsCP.Advise(((System.Object)(tmpSink)), out tmpCookie);
+                    this.m__MediaPlayerEventsCP.Advise(tmpSink, out tmpCookie);
                     tmpSink.m_dwCookie = tmpCookie;
                     tmpSink.m_MarkerHitDelegate = value;
-                    this.m_a_MediaPlayerEventsHelpers.Add(((System.Object)(tmpSink)));
+                    this.m_a_MediaPlayerEventsHelpers.Add(tmpSink);
                 }
             }
             remove {
@@ -390,10 +390,10 @@ namespace MediaPlayer {
                     }
                     _MediaPlayerEvents_SinkHelper tmpSink = new _MediaPlayerEvents_SinkHelper();
                     System.Int32 tmpCookie;
-                    this.m__MediaPlayerEventsCP.Advise(((System.Object)(tmpSink)), out tmpCookie);
+                    this.m__MediaPlayerEventsCP.Advise(tmpSink, out tmpCookie);
                     tmpSink.m_dwCookie = tmpCookie;
                     tmpSink.m_ErrorDelegate = value;
-                    this.m_a_MediaPlayerEventsHelpers.Add(((System.Object)(tmpSink)));
+                    this.m_a_MediaPlayerEventsHelpers.Add(tmpSink);
                 }
             }
             remove {
@@ -431,10 +431,10 @@ namespace MediaPlayer {
                     }
                     _MediaPlayerEvents_SinkHelper tmpSink = new _MediaPlayerEvents_SinkHelper();
                     System.Int32 tmpCookie;
-                    this.m__MediaPlayerEventsCP.Advise(((System.Object)(tmpSink)), out tmpCookie);
+                    this.m__MediaPlayerEventsCP.Advise(tmpSink, out tmpCookie);
                     tmpSink.m_dwCookie = tmpCookie;
                     tmpSink.m_BufferingDelegate = value;
-                    this.m_a_MediaPlayerEventsHelpers.Add(((System.Object)(tmpSink)));
+                    this.m_a_MediaPlayerEventsHelpers.Add(tmpSink);
                 }
             }
             remove {
@@ -473,10 +473,10 @@ namespace MediaPlayer {
                     }
                     _MediaPlayerEvents_SinkHelper tmpSink = new _MediaPlayerEvents_SinkHelper();
                     System.Int32 tmpCookie;
-                    this.m__MediaPlayerEventsCP.Advise(((System.Object)(tmpSink)), out tmpCookie);
+                    this.m__MediaPlayerEventsCP.Advise(tmpSink, out tmpCookie);
                     tmpSink.m_dwCookie = tmpCookie;
                     tmpSink.m_ScriptCommandDelegate = value;
-                    this.m_a_MediaPlayerEventsHelpers.Add(((System.Object)(tmpSink)));
+                    this.m_a_MediaPlayerEventsHelpers.Add(tmpSink);
                 }
             }
             remove {
@@ -515,10 +515,10 @@ namespace MediaPlayer {
                     }
                     _MediaPlayerEvents_SinkHelper tmpSink = new _MediaPlayerEvents_SinkHelper();
                     System.Int32 tmpCookie;
-                    this.m__MediaPlayerEventsCP.Advise(((System.Object)(tmpSink)), out tmpCookie);
+                    this.m__MediaPlayerEventsCP.Advise(tmpSink, out tmpCookie);
                     tmpSink.m_dwCookie = tmpCookie;
                     tmpSink.m_PlayStateChangeDelegate = value;
-                    this.m_a_MediaPlayerEventsHelpers.Add(((System.Object)(tmpSink)));
+                    this.m_a_MediaPlayerEventsHelpers.Add(tmpSink);
                 }
             }
             remove {
@@ -558,10 +558,10 @@ namespace MediaPlayer {
                     }
                     _MediaPlayerEvents_SinkHelper tmpSink = new _MediaPlayerEvents_SinkHelper();
                     System.Int32 tmpCookie;
-                    this.m__MediaPlayerEventsCP.Advise(((System.Object)(tmpSink)), out tmpCookie);
+                    this.m__MediaPlayerEventsCP.Advise(tmpSink, out tmpCookie);
                     tmpSink.m_dwCookie = tmpCookie;
                     tmpSink.m_OpenStateChangeDelegate = value;
-                    this.m_a_MediaPlayerEventsHelpers.Add(((System.Object)(tmpSink)));
+                    this.m_a_MediaPlayerEventsHelpers.Add(tmpSink);
                 }
             }
             remove {
@@ -600,10 +600,10 @@ namespace MediaPlayer {
                     }
                     _MediaPlayerEvents_SinkHelper tmpSink = new _MediaPlayerEvents_SinkHelper();
                     System.Int32 tmpCookie;
-                    this.m__MediaPlayerEventsCP.Advise(((System.Object)(tmpSink)), out tmpCookie);
+                    this.m__MediaPlayerEventsCP.Advise(tmpSink, out tmpCookie);
                     tmpSink.m_dwCookie = tmpCookie;
                     tmpSink.m_DblClickDelegate = value;
-                    this.m_a_MediaPlayerEventsHelpers.Add(((System.Object)(tmpSink)));
+                    this.m_a_MediaPlayerEventsHelpers.Add(tmpSink);
                 }
             }
             remove {
@@ -641,10 +641,10 @@ namespace MediaPlayer {
                     }
                     _MediaPlayerEvents_SinkHelper tmpSink = new _MediaPlayerEvents_SinkHelper();
                     System.Int32 tmpCookie;
-                    this.m__MediaPlayerEventsCP.Advise(((System.Object)(tmpSink)), out tmpCookie);
+                    this.m__MediaPlayerEventsCP.Advise(tmpSink, out tmpCookie);
                     tmpSink.m_dwCookie = tmpCookie;
                     tmpSink.m_ClickDelegate = value;
-                    this.m_a_MediaPlayerEventsHelpers.Add(((System.Object)(tmpSink)));
+                    this.m_a_MediaPlayerEventsHelpers.Add(tmpSink);
                 }
             }
             remove {
@@ -683,10 +683,10 @@ namespace MediaPlayer {
                     }
                     _MediaPlayerEvents_SinkHelper tmpSink = new _MediaPlayerEvents_SinkHelper();
                     System.Int32 tmpCookie;
-                    this.m__MediaPlayerEventsCP.Advise(((System.Object)(tmpSink)), out tmpCookie);
+                    this.m__MediaPlayerEventsCP.Advise(tmpSink, out tmpCookie);
                     tmpSink.m_dwCookie = tmpCookie;
                     tmpSink.m_MouseUpDelegate = value;
-                    this.m_a_MediaPlayerEventsHelpers.Add(((System.Object)(tmpSink)));
+                    this.m_a_MediaPlayerEventsHelpers.Add(tmpSink);
                 }
             }
             remove {
@@ -724,10 +724,10 @@ namespace MediaPlayer {
                     }
                     _MediaPlayerEvents_SinkHelper tmpSink = new _MediaPlayerEvents_SinkHelper();
                     System.Int32 tmpCookie;
-                    this.m__MediaPlayerEventsCP.Advise(((System.Object)(tmpSink)), out tmpCookie);
+                    this.m__MediaPlayerEventsCP.Advise(tmpSink, out tmpCookie);
                     tmpSink.m_dwCookie = tmpCookie;
                     tmpSink.m_MouseDownDelegate = value;
-                    this.m_a_MediaPlayerEventsHelpers.Add(((System.Object)(tmpSink)));
+                    this.m_a_MediaPlayerEventsHelpers.Add(tmpSink);
                 }
             }
             remove {
@@ -766,10 +766,10 @@ namespace MediaPlayer {
                     }
                     _MediaPlayerEvents_SinkHelper tmpSink = new _MediaPlayerEvents_SinkHelper();
                     System.Int32 tmpCookie;
-                    this.m__MediaPlayerEventsCP.Advise(((System.Object)(tmpSink)), out tmpCookie);
+                    this.m__MediaPlayerEventsCP.Advise(tmpSink, out tmpCookie);
                     tmpSink.m_dwCookie = tmpCookie;
                     tmpSink.m_MouseMoveDelegate = value;
-                    this.m_a_MediaPlayerEventsHelpers.Add(((System.Object)(tmpSink)));
+                    this.m_a_MediaPlayerEventsHelpers.Add(tmpSink);
                 }
             }
             remove {
@@ -808,10 +808,10 @@ namespace MediaPlayer {
                     }
                     _MediaPlayerEvents_SinkHelper tmpSink = new _MediaPlayerEvents_SinkHelper();
                     System.Int32 tmpCookie;
-                    this.m__MediaPlayerEventsCP.Advise(((System.Object)(tmpSink)), out tmpCookie);
+                    this.m__MediaPlayerEventsCP.Advise(tmpSink, out tmpCookie);
                     tmpSink.m_dwCookie = tmpCookie;
                     tmpSink.m_KeyPressDelegate = value;
-                    this.m_a_MediaPlayerEventsHelpers.Add(((System.Object)(tmpSink)));
+                    this.m_a_MediaPlayerEventsHelpers.Add(tmpSink);
                 }
             }
             remove {
@@ -849,10 +849,10 @@ namespace MediaPlayer {
                     }
                     _MediaPlayerEvents_SinkHelper tmpSink = new _MediaPlayerEvents_SinkHelper();
                     System.Int32 tmpCookie;
-                    this.m__MediaPlayerEventsCP.Advise(((System.Object)(tmpSink)), out tmpCookie);
+                    this.m__MediaPlayerEventsCP.Advise(tmpSink, out tmpCookie);
                     tmpSink.m_dwCookie = tmpCookie;
                     tmpSink.m_KeyUpDelegate = value;
-                    this.m_a_MediaPlayerEventsHelpers.Add(((System.Object)(tmpSink)));
+                    this.m_a_MediaPlayerEventsHelpers.Add(tmpSink);
                 }
             }
             remove {
@@ -891,10 +891,10 @@ namespace MediaPlayer {
                     }
                     _MediaPlayerEvents_SinkHelper tmpSink = new _MediaPlayerEvents_SinkHelper();
                     System.Int32 tmpCookie;
-                    this.m__MediaPlayerEventsCP.Advise(((System.Object)(tmpSink)), out tmpCookie);
+                    this.m__MediaPlayerEventsCP.Advise(tmpSink, out tmpCookie);
                     tmpSink.m_dwCookie = tmpCookie;
                     tmpSink.m_KeyDownDelegate = value;
-                    this.m_a_MediaPlayerEventsHelpers.Add(((System.Object)(tmpSink)));
+                    this.m_a_MediaPlayerEventsHelpers.Add(tmpSink);
                 }
             }
             remove {
@@ -933,10 +933,10 @@ namespace MediaPlayer {
                     }
                     _MediaPlayerEvents_SinkHelper tmpSink = new _MediaPlayerEvents_SinkHelper();
                     System.Int32 tmpCookie;
-                    this.m__MediaPlayerEventsCP.Advise(((System.Object)(tmpSink)), out tmpCookie);
+                    this.m__MediaPlayerEventsCP.Advise(tmpSink, out tmpCookie);
                     tmpSink.m_dwCookie = tmpCookie;
                     tmpSink.m_EndOfStreamDelegate = value;
-                    this.m_a_MediaPlayerEventsHelpers.Add(((System.Object)(tmpSink)));
+                    this.m_a_MediaPlayerEventsHelpers.Add(tmpSink);
                 }
             }
             remove {
@@ -975,10 +975,10 @@ namespace MediaPlayer {
                     }
                     _MediaPlayerEvents_SinkHelper tmpSink = new _MediaPlayerEvents_SinkHelper();
                     System.Int32 tmpCookie;
-                    this.m__MediaPlayerEventsCP.Advise(((System.Object)(tmpSink)), out tmpCookie);
+                    this.m__MediaPlayerEventsCP.Advise(tmpSink, out tmpCookie);
                     tmpSink.m_dwCookie = tmpCookie;
                     tmpSink.m_DVDNotifyDelegate = value;
-                    this.m_a_MediaPlayerEventsHelpers.Add(((System.Object)(tmpSink)));
+                    this.m_a_MediaPlayerEventsHelpers.Add(tmpSink);
                 }
             }
             remove {
