@@ -28,13 +28,13 @@ namespace Loader
         private MenuItem _MenuItem1;
         private System.ComponentModel.Container components;
         private LoaderClass FLoader;
-        private long ncount;
-        private Microsoft.VisualBasic.CompilerServices.StaticLocalInitFlag static_runtime_file_main_init;
+        private long lineCount;
+        private Microsoft.VisualBasic.CompilerServices.StaticLocalInitFlag lineCountInit;
 
         public Form1()
         {
             Closing += this.Form1_Closing;
-            static_runtime_file_main_init = new Microsoft.VisualBasic.CompilerServices.StaticLocalInitFlag();
+            lineCountInit = new Microsoft.VisualBasic.CompilerServices.StaticLocalInitFlag();
             InitializeComponent();
         }
 
@@ -195,30 +195,30 @@ namespace Loader
 
         private void OnText(string Text)
         {
-            if (this.static_runtime_file_main_init.State != 1)
+            if (this.lineCountInit.State != 1)
             {
-                Monitor.Enter(this.static_runtime_file_main_init);
+                Monitor.Enter(this.lineCountInit);
                 try
                 {
-                    if (this.static_runtime_file_main_init.State == 0)
+                    if (this.lineCountInit.State == 0)
                     {
-                        this.static_runtime_file_main_init.State = 2;
-                        this.ncount = 0L;
+                        this.lineCountInit.State = 2;
+                        this.lineCount = 0L;
                     }
-                    else if (this.static_runtime_file_main_init.State == 2)
+                    else if (this.lineCountInit.State == 2)
                     {
                         throw new IncompleteInitialization();
                     }
                 }
                 finally
                 {
-                    this.static_runtime_file_main_init.State = 1;
-                    Monitor.Exit(this.static_runtime_file_main_init);
+                    this.lineCountInit.State = 1;
+                    Monitor.Exit(this.lineCountInit);
                 }
             }
 
-            checked { this.ncount++; }
-            TextBox1.Text = $"{Microsoft.VisualBasic.CompilerServices.StringType.FromLong(this.ncount)}: {Text}\r\n{TextBox1.Text}";
+            checked { this.lineCount++; }
+            TextBox1.Text = $"{this.lineCount}: {Text}\r\n{TextBox1.Text}";
         }
 
         private void MenuItem4_Click(object sender, EventArgs e)
