@@ -29,11 +29,10 @@ namespace MyAddin
 			if (connectMode == ext_ConnectMode.ext_cm_UISetup) 
 			{
 				Command command = null;
-				AddIn addin = (AddIn)addInInst;
 				object[] contextGuids = null;
 
 				try {
-					command = ApplicationObject.Commands.AddNamedCommand(addin, "MyAddIn", "MyAddIn", "Executes the command for MyAddIn", true, 59, ref contextGuids, (int)vsCommandStatus.vsCommandStatusSupported+(int)vsCommandStatus.vsCommandStatusEnabled);
+					command = ApplicationObject.Commands.AddNamedCommand(Instance, "MyAddIn", "MyAddIn", "Executes the command for MyAddIn", true, 59, ref contextGuids, (int)vsCommandStatus.vsCommandStatusSupported+(int)vsCommandStatus.vsCommandStatusEnabled);
 					command.AddControl(((Microsoft.VisualStudio.CommandBars.CommandBars)ApplicationObject.CommandBars)["Tools"], 1);
 				} 
 				catch (System.Exception) {}
