@@ -59,41 +59,32 @@ set {
             // 
             // TextBox1
             // 
-            System.Drawing.Size size;
-            System.Drawing.Point point = new System.Drawing.Point(120, 48);
-            this.TextBox1.Location = point;
+            this.TextBox1.Location = new System.Drawing.Point(120, 48);
             this.TextBox1.Name = "TextBox1";
-            size = new System.Drawing.Size(272, 22);
-            this.TextBox1.Size = size;
+            this.TextBox1.Size = new System.Drawing.Size(272, 22);
             this.TextBox1.TabIndex = 1;
             this.TextBox1.Text = "TextBox1";
             // 
             // Label1
             // 
-            point = new System.Drawing.Point(16, 48);
-            this.Label1.Location = point;
+            this.Label1.Location = new System.Drawing.Point(16, 48);
             this.Label1.Name = "Label1";
-            size = new System.Drawing.Size(88, 23);
-            this.Label1.Size = size;
+            this.Label1.Size = new System.Drawing.Size(88, 23);
             this.Label1.TabIndex = 2;
             this.Label1.Text = "Total";
             // 
             // Button1
             // 
-            point = new System.Drawing.Point(432, 40);
-            this.Button1.Location = point;
+            this.Button1.Location = new System.Drawing.Point(432, 40);
             this.Button1.Name = "Button1";
-            size = new System.Drawing.Size(80, 32);
-            this.Button1.Size = size;
+            this.Button1.Size = new System.Drawing.Size(80, 32);
             this.Button1.TabIndex = 0;
             this.Button1.Text = "Add One";
             // 
             // Form1
             // 
-            size = new System.Drawing.Size(6, 15);
-            this.AutoScaleBaseSize = size;
-            size = new System.Drawing.Size(584, 184);
-            this.ClientSize = size;
+            this.AutoScaleBaseSize = new System.Drawing.Size(6, 15);
+            this.ClientSize = new System.Drawing.Size(584, 184);
             this.Controls.AddRange(new System.Windows.Forms.Control[] {
                         this.Label1,
                         this.TextBox1,
