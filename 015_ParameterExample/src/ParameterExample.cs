@@ -193,8 +193,7 @@ namespace ParameterExample
             this.Button4.Text = "By Name";
             this.AutoScaleBaseSize = new Size(6, 15);
             this.ClientSize = new Size(0x124, 0x10c);
-            Control[] controls = new Control[] { this.Button4, this.Button3, this.Button2, this.TextBox1, this.Button1 };
-            this.Controls.AddRange(controls);
+            this.Controls.AddRange(new Control[] { this.Button4, this.Button3, this.Button2, this.TextBox1, this.Button1 });
             this.Name = "Form1";
             this.Text = "Form1";
             this.ResumeLayout(false);
