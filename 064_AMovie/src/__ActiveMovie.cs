@@ -9,7 +9,7 @@ namespace AMovie
     /// The add_ and remove_ members are the event accessors that ActiveMovie overrides with its
     /// own sink bookkeeping.
     /// </summary>
-    [ComImport, Guid("05589FA1-C356-11CE-BF01-00AA0055595A"), TypeLibType((short) 2), ClassInterface((short) 0), ComSourceInterfaces("AMovie.DActiveMovieEvents2\0\0")]
+    [ComImport, Guid("05589FA1-C356-11CE-BF01-00AA0055595A"), TypeLibType(TypeLibTypeFlags.FCanCreate), ClassInterface(ClassInterfaceType.None), ComSourceInterfaces("AMovie.DActiveMovieEvents2\0\0")]
     public class __ActiveMovie
     {
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]

@@ -793,7 +793,7 @@ namespace DirectAnimation {
     /// ComImport marks this as a managed view of an existing COM class. Instances are created
     /// through COM, and every member is an extern call into that object.
     /// </summary>
-    [System.Runtime.InteropServices.TypeLibTypeAttribute((System.Int16)(2))]
+    [System.Runtime.InteropServices.TypeLibTypeAttribute(System.Runtime.InteropServices.TypeLibTypeFlags.FCanCreate)]
     [System.Runtime.InteropServices.ComImportAttribute()]
     [System.Runtime.InteropServices.GuidAttribute("D17506C3-6B26-11D0-8914-00C04FC2A0CA")]
     [System.Runtime.InteropServices.ClassInterfaceAttribute(System.Runtime.InteropServices.ClassInterfaceType.None)]

@@ -6,12 +6,12 @@ namespace DirectAnimation {
     /// DATuple wraps a COM coclass. The GUID is the class ID that "new DATuple()" passes to COM
     /// activation, so construction throws COMException unless that class is registered on the
     /// machine. Members have no managed bodies; each call is forwarded to the COM object.
-    /// TypeLibType 2 is TypeLibTypeFlags.FCanCreate, which marks the class as creatable.
+    /// TypeLibTypeFlags.FCanCreate marks the class as creatable.
     /// ClassInterfaceType.None generates no class interface, so reach members through IDATuple.
     /// </summary>
     [System.Runtime.InteropServices.ComImportAttribute]
     [System.Runtime.InteropServices.GuidAttribute("5DFB2651-9668-11D0-B17B-00C04FC2A0CA")]
-    [System.Runtime.InteropServices.TypeLibTypeAttribute((short)2)]
+    [System.Runtime.InteropServices.TypeLibTypeAttribute(System.Runtime.InteropServices.TypeLibTypeFlags.FCanCreate)]
     [System.Runtime.InteropServices.ClassInterfaceAttribute(System.Runtime.InteropServices.ClassInterfaceType.None)]
     public class DATuple : object, IDATuple {    
         /// <summary>
@@ -146,7 +146,7 @@ namespace DirectAnimation {
     /// </summary>
     [System.Runtime.InteropServices.ComImportAttribute]
     [System.Runtime.InteropServices.GuidAttribute("C46C1BC4-3C52-11D0-9200-848C1D000000")]
-    [System.Runtime.InteropServices.TypeLibTypeAttribute((short)2)]
+    [System.Runtime.InteropServices.TypeLibTypeAttribute(System.Runtime.InteropServices.TypeLibTypeFlags.FCanCreate)]
     [System.Runtime.InteropServices.ClassInterfaceAttribute(System.Runtime.InteropServices.ClassInterfaceType.None)]
     public class DAString : object, IDAString {    
         /// <summary>
@@ -254,7 +254,7 @@ namespace DirectAnimation {
     /// </summary>
     [System.Runtime.InteropServices.ComImportAttribute]
     [System.Runtime.InteropServices.GuidAttribute("C46C1BCC-3C52-11D0-9200-848C1D000000")]
-    [System.Runtime.InteropServices.TypeLibTypeAttribute((short)2)]
+    [System.Runtime.InteropServices.TypeLibTypeAttribute(System.Runtime.InteropServices.TypeLibTypeFlags.FCanCreate)]
     [System.Runtime.InteropServices.ClassInterfaceAttribute(System.Runtime.InteropServices.ClassInterfaceType.None)]
     public class DATransform2 : object, IDATransform2 {    
         [System.Runtime.InteropServices.DispIdAttribute(0x60020000)]
@@ -341,7 +341,7 @@ namespace DirectAnimation {
     /// </summary>
     [System.Runtime.InteropServices.ComImportAttribute]
     [System.Runtime.InteropServices.GuidAttribute("C46C1BDC-3C52-11D0-9200-848C1D000000")]
-    [System.Runtime.InteropServices.TypeLibTypeAttribute((short)2)]
+    [System.Runtime.InteropServices.TypeLibTypeAttribute(System.Runtime.InteropServices.TypeLibTypeFlags.FCanCreate)]
     [System.Runtime.InteropServices.ClassInterfaceAttribute(System.Runtime.InteropServices.ClassInterfaceType.None)]
     public class DATransform3 : object, IDATransform3 {    
         [System.Runtime.InteropServices.DispIdAttribute(0x60020000)]

@@ -8,7 +8,7 @@ namespace MediaPlayer
     /// under the given GUID; the extern members carry no managed bodies and must keep matching the
     /// COM interfaces in signature and order.
     /// </summary>
-    [ComImport, Guid("9C2263B0-3E3C-11D2-9BD3-204C4F4F5020"), TypeLibType((short) 2), ClassInterface((short) 0), ComSourceInterfaces("MediaPlayer._IRadioPlayerEvents\0\0"), ComVisible(false)]
+    [ComImport, Guid("9C2263B0-3E3C-11D2-9BD3-204C4F4F5020"), TypeLibType(TypeLibTypeFlags.FCanCreate), ClassInterface(ClassInterfaceType.None), ComSourceInterfaces("MediaPlayer._IRadioPlayerEvents\0\0"), ComVisible(false)]
     public class __RadioPlayer : IRadioPlayer, IRadioServer
     {
         /// <summary>

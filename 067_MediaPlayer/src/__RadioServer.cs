@@ -7,7 +7,7 @@ namespace MediaPlayer
     /// Shares the event source and player members of __RadioPlayer, and also implements the media
     /// player listener so the player can call back into it.
     /// </summary>
-    [Guid("8E71888A-423F-11D2-876E-00A0C9082467"), ClassInterface((short) 0), ComSourceInterfaces("MediaPlayer._IRadioPlayerEvents\0\0"), ComVisible(false), TypeLibType((short) 2), ComImport]
+    [Guid("8E71888A-423F-11D2-876E-00A0C9082467"), ClassInterface(ClassInterfaceType.None), ComSourceInterfaces("MediaPlayer._IRadioPlayerEvents\0\0"), ComVisible(false), TypeLibType(TypeLibTypeFlags.FCanCreate), ComImport]
     public class __RadioServer : IRadioPlayer, IRadioServerControl, IMediaPlayerListener
     {
         /// <summary>

@@ -9,8 +9,8 @@ namespace MSComCtl2
     /// Dispatch-only source interface (InterfaceType 2): calls arrive through IDispatch by DispId,
     /// so the DispIds matter, not method order.
     /// </summary>
-    [ComImport, TypeLibType((short) 4112), Guid("b09de714-87c1-11d1-8be3-0000f8754da1"),
-     InterfaceType((short) 2)]
+    [ComImport, TypeLibType(TypeLibTypeFlags.FHidden | TypeLibTypeFlags.FDispatchable), Guid("b09de714-87c1-11d1-8be3-0000f8754da1"),
+     InterfaceType(ComInterfaceType.InterfaceIsIDispatch)]
     public interface DAnimationEvents
     {
         /// <summary>

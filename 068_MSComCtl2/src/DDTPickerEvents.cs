@@ -9,7 +9,7 @@ namespace MSComCtl2
     /// Dispatch-only source interface for the date picker; events are matched by DispId, and
     /// ComImport means the type comes from the COM library.
     /// </summary>
-    [InterfaceType((short) 2), Guid("20dd1b9d-87c4-11d1-8be3-0000f8754da1"), TypeLibType((short) 4112)]
+    [InterfaceType(ComInterfaceType.InterfaceIsIDispatch), Guid("20dd1b9d-87c4-11d1-8be3-0000f8754da1"), TypeLibType(TypeLibTypeFlags.FHidden | TypeLibTypeFlags.FDispatchable)]
     [ComImport]
     public interface DDTPickerEvents
     {

@@ -10,8 +10,8 @@ namespace MSComCtl2
     /// dispatch id: the stock and OLE events carry the standard ids, the ids of the control's own
     /// events are not known here.
     /// </summary>
-    [ComImport, TypeLibType((short) 4112), Guid("fe387539-44a3-11d1-b5b7-0000c09000c4"),
-     InterfaceType((short) 2)]
+    [ComImport, TypeLibType(TypeLibTypeFlags.FHidden | TypeLibTypeFlags.FDispatchable), Guid("fe387539-44a3-11d1-b5b7-0000c09000c4"),
+     InterfaceType(ComInterfaceType.InterfaceIsIDispatch)]
     public interface DFlatSBEvents
     {
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime),

@@ -6,7 +6,7 @@ namespace MSComCtl2
     /// Each instance is one connection-point subscriber; FlatScrollBar creates one per added
     /// handler and sets only one of the two delegates.
     /// </summary>
-    [ClassInterface((short)0)]
+    [ClassInterface(ClassInterfaceType.None)]
     public sealed class DFlatSBEvents_SinkHelper : DFlatSBEvents
     {
         public DFlatSBEvents_ScrollEventHandler m_ScrollDelegate;

@@ -10,8 +10,8 @@ namespace MSComCtl2
     /// dispatch id: the stock and OLE events carry the standard ids, the ids of the control's own
     /// events are not known here.
     /// </summary>
-    [ComImport, TypeLibType((short) 4112), Guid("603c7e7f-87c2-11d1-8be3-0000f8754da1"),
-     InterfaceType((short) 2)]
+    [ComImport, TypeLibType(TypeLibTypeFlags.FHidden | TypeLibTypeFlags.FDispatchable), Guid("603c7e7f-87c2-11d1-8be3-0000f8754da1"),
+     InterfaceType(ComInterfaceType.InterfaceIsIDispatch)]
     public interface DUpDownEvents
     {
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime),

@@ -5,7 +5,7 @@ using System.Threading;
 
 namespace MSComCtl2
 {
-    [Guid("fe38753a-44a3-11d1-b5b7-0000c09000c4"), ClassInterface((short)0)]
+    [Guid("fe38753a-44a3-11d1-b5b7-0000c09000c4"), ClassInterface(ClassInterfaceType.None)]
     public partial class FlatScrollBar : __FlatScrollBar, DFlatSBEvents_Event
     {
         private ArrayList m_aDFlatSBEventsHelpers;
