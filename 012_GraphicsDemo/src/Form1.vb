@@ -98,7 +98,7 @@ End Sub
 Private Function GetPath() As GraphicsPath
    Dim P As New GraphicsPath
    P.AddString("GOTDOTNET.COM", _
-      New FontFamily("Garamond"), 1, 40, New PointF(10, 10), New StringFormat(StringFormatFlags.DirectionVertical))
+      New FontFamily("Garamond"), FontStyle.Bold, 40, New PointF(10, 10), New StringFormat(StringFormatFlags.DirectionVertical))
    Return P
 End Function
 
@@ -182,7 +182,7 @@ End Sub
 
 Private Function GetPath2() As GraphicsPath
    Dim P As New GraphicsPath
-   P.AddString(Chr(174), FontFamily.GenericSerif, 1, 100, _
+   P.AddString(Chr(174), FontFamily.GenericSerif, FontStyle.Bold, 100, _
       New PointF(50, 50), StringFormat.GenericDefault)
    Return P
 End Function
