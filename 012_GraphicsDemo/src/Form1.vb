@@ -180,7 +180,7 @@ Private Sub CopyPoints(ByVal Source() As PointF, ByRef Target() As PointF)
    Array.Copy(Source, Target, Target.Length)
 End Sub
 
-Private Function GetPath2() As GraphicsPath
+Private Function GetRegisteredMarkPath() As GraphicsPath
    Dim P As New GraphicsPath
    P.AddString(Chr(174), FontFamily.GenericSerif, FontStyle.Bold, 100, _
       New PointF(50, 50), StringFormat.GenericDefault)
@@ -188,7 +188,7 @@ Private Function GetPath2() As GraphicsPath
 End Function
 
 Private Sub DrawBezier(ByVal G As Graphics)
-   Dim P As GraphicsPath = GetPath2()
+   Dim P As GraphicsPath = GetRegisteredMarkPath()
    Dim M As New Matrix
    ' Scaling by 2 and then inverting leaves a 0.5 scale, so the glyph path is halved.
    M.Scale(2, 2)
