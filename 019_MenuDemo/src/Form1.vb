@@ -135,7 +135,7 @@ Public Class Form1
         End Try
     End Sub
 
-    Private Sub DoABout(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub DoAbout(ByVal sender As Object, ByVal e As System.EventArgs)
         MsgBox("Menu Demo" & ControlChars.CrLf _
                & "Example Press VB.NET Unleashed" & ControlChars.CrLf _
                & "Written by Jane Doe. Copyright (c) 2001.", MsgBoxStyle.Information, "About")
@@ -143,7 +143,7 @@ Public Class Form1
 
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim M As New MenuItem("About")
-        AddHandler M.Click, AddressOf DoABout
+        AddHandler M.Click, AddressOf DoAbout
         Me.MenuItemHelp.MenuItems.Add(M)
         Plugin(New AdvancedShape())
     End Sub
