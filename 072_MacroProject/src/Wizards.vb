@@ -6,10 +6,10 @@ Public Module Wizards
     ''' Nothing second.
     ''' </summary>
     Public Sub RunWizard()
-        Dim g As Guid = New Guid("{164B10B9-B200-11D0-8C61-00A0C91E29D5}")
-        Dim o As Object() = {g, Nothing}
+        Dim ContextGuid As Guid = New Guid("{164B10B9-B200-11D0-8C61-00A0C91E29D5}")
+        Dim ContextParams As Object() = {ContextGuid, Nothing}
         MsgBox("Launching")
-        DTE.LaunchWizard(Path, o)
+        DTE.LaunchWizard(Path, ContextParams)
 
     End Sub
 End Module
