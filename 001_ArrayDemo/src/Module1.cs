@@ -80,7 +80,7 @@ namespace ArrayDemo
 			// are still null.
 			obj = jaggedArray[0];
 			a1 = ((string[])(obj));
-			stringA = ((string[])(obj))[0];
+			stringA = a1[0];
 			Debug.WriteLine(stringA);
 		}
 	}
