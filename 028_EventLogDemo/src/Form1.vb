@@ -97,8 +97,8 @@ Partial Public Class Form1
         Me.TextBox1.Clear()
         Dim el As New EventLog(LogName)
         Try
-            For Each i As EventLogEntry In el.Entries
-                Me.TextBox1.Text &= i.Message & vbCrLf
+            For Each entry As EventLogEntry In el.Entries
+                Me.TextBox1.Text &= entry.Message & vbCrLf
             Next
         Finally
             el.Dispose()
