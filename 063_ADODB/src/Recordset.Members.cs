@@ -59,7 +59,7 @@ namespace ADODB
         }
 
         /// <summary>
-        /// Drops the rows added since the recordset was opened or last updated.
+        /// Undoes the rows added or changed since the recordset was opened or last updated.
         /// </summary>
         public void CancelUpdate()
         {
