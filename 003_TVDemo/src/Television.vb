@@ -65,12 +65,9 @@ Public Class Television
 
 	Public Sub Display(ByVal Value As String)
 		' This draws once on the player's surface and is not repainted.
-		Dim G As System.Drawing.Graphics = FDisplay.CreateGraphics()
-		Try
+		Using G As Graphics = FDisplay.CreateGraphics()
 			G.DrawString(Value, FDisplay.Font, Brushes.GreenYellow, 10, 10)
-		Finally
-			G.Dispose()
-		End Try
+		End Using
 	End Sub
 
 	Public Sub Display() Implements Control.Display
