@@ -79,11 +79,18 @@ Partial Public Class Form1
             ' Source and log share one name, so the first call also creates the FullLog log.
             EventLog.CreateEventSource("FullLog", "FullLog")
         End If
-        ' Nothing ends this loop but an exception from WriteEntry; the UI stays busy while it
-        ' runs.
-        Do
-            EventLog.WriteEntry("FullLog", CStr(Now))
-        Loop
+        ' The log is set not to overwrite old entries, so WriteEntry throws once it is full. Only
+        ' that exception ends this loop, and its message is shown. The UI stays busy while it runs.
+        Try
+            Using Log As New EventLog("FullLog")
+                Log.ModifyOverflowPolicy(OverflowAction.DoNotOverwrite, 7)
+            End Using
+            Do
+                EventLog.WriteEntry("FullLog", CStr(Now))
+            Loop
+        Catch ex As Exception
+            MsgBox(ex.Message)
+        End Try
     End Sub
 
     ''' <summary>
