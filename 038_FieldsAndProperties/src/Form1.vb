@@ -56,8 +56,12 @@ Public Class Form1
         ' "Four" is not in the list, so this shows -1.
         MsgBox(SomeStrings.Names("Four"))
         ' The setter validates first: "Five" gives -1, outside 0 to 2, so it throws an
-        ' IndexedException before Swap is reached.
-        SomeStrings.Names("Five") = 6
+        ' IndexedException before Swap is reached, and its message is shown.
+        Try
+            SomeStrings.Names("Five") = 6
+        Catch ex As IndexedException
+            MsgBox(ex.Message)
+        End Try
     End Sub
 
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click

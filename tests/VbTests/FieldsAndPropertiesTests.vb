@@ -56,14 +56,10 @@ Public Class FieldsAndPropertiesTests
     End Sub
 
     <Fact>
-    Public Sub TestIndexedShowsMinusOneThenThrowsIndexedException()
+    Public Sub TestIndexedShowsMinusOneThenTheIndexedExceptionsMessage()
         Using f As New Form1
             f.Show()
-            Dim thrown As Exception = Nothing
-            Dim shown = Dialogs.Answer(Sub() thrown = Record.Exception(Sub() f.Button3.PerformClick()))
-            Assert.Equal({"-1"}, shown)
-            Assert.IsType(Of IndexedException)(thrown)
-            Assert.Equal("-1 is an invalid index", thrown.Message)
+            Assert.Equal({"-1", "-1 is an invalid index"}, Dialogs.Answer(AddressOf f.Button3.PerformClick))
         End Using
     End Sub
 
