@@ -17,21 +17,18 @@ Public Class Main
 #End Region
 
     Private Sub Page_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        If IsPostBack Then
-        Else
-            ' The control is created only on the first request.
-            Dim WebControl As SearchControl = LoadControl("WebControl.ascx")
-            Dim i As Integer
+        ' The control is created on every request, so that on postback it gets its view state
+        ' back and raises its events.
+        Dim WebControl As SearchControl = LoadControl("WebControl.ascx")
+        Dim i As Integer
 
-            ' Only direct children of the page are checked; the search control is added to each
-            ' HtmlForm found there.
-            For i = 0 To Me.Controls.Count - 1
-                If Me.Controls(i).GetType Is GetType(System.Web.UI.HtmlControls.HtmlForm) Then
-                    Me.Controls(i).Controls.Add(WebControl)
-                End If
-            Next
-
-        End If
+        ' Only direct children of the page are checked; the search control is added to each
+        ' HtmlForm found there.
+        For i = 0 To Me.Controls.Count - 1
+            If Me.Controls(i).GetType Is GetType(System.Web.UI.HtmlControls.HtmlForm) Then
+                Me.Controls(i).Controls.Add(WebControl)
+            End If
+        Next
     End Sub
 
 End Class

@@ -29,4 +29,11 @@ Public Class SearchControlTests
         Assert.Contains("SearchControl.SearchControl.Initialize", answer.Body)
     End Sub
 
+    <Fact>
+    Public Sub MainAddsTheSearchControlOnPostBackToo()
+        Dim answer = Web.Send("Main.aspx", "__VIEWSTATE=")
+        Assert.Equal(HttpStatusCode.OK, answer.Status)
+        Assert.Contains("DropDownList1", answer.Body)
+    End Sub
+
 End Class
