@@ -17,10 +17,11 @@ namespace FileSort
         }
         private static IEnumerator GetEnumerator(string CommandLine)
         {
-            // Splits the raw process command line on both comma and space, ignoring the passed
-            // argument. Doubled separators yield empty entries, which fail the File.Exists check
-            // and are skipped.
-            return Interaction.Command().Split(", ".ToCharArray()).GetEnumerator();
+            // Splits the process's arguments on commas, ignoring the passed argument, so a quoted
+            // path that holds spaces stays whole. Doubled separators yield empty entries, which
+            // fail the File.Exists check and are skipped.
+            string[] Args = Environment.GetCommandLineArgs();
+            return string.Join(",", Args, 1, Args.Length - 1).Split(',').GetEnumerator();
         }
         private static void ProcessEach(string CommandLine)
         {

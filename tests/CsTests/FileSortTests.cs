@@ -33,6 +33,15 @@ public class FileSortTests
         Assert.Equal(new[] { "1 2", "apple fig kiwi pear" }, sorted);
     }
 
+    [Fact]
+    public void KeepsAQuotedPathWithASpaceWhole()
+    {
+        var root = NewFolderWithWork();
+        File.Move(Path.Combine(root.FullName, "work", "a.txt"), Path.Combine(root.FullName, "work", "a b.txt"));
+        Run.Output(typeof(Sorter).Assembly, "\"a b.txt\"", dir: Path.Combine(root.FullName, "work"));
+        Assert.Equal("apple fig kiwi pear", string.Join(" ", File.ReadAllLines(root.GetFiles("tmp*.tmp").Single().FullName)));
+    }
+
     [Theory]
     [InlineData("abcZ", "abcA", 1)]   // past the first three characters
     [InlineData("ab", "abc", -1)]        // shorter than three
