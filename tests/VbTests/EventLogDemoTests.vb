@@ -130,7 +130,7 @@ Public Class EventLogDemoTests
         Try
             Using form = NewForm(), watcher = form.EventLog1
                 Assert.Single(Dialogs.Answer(Sub() Click(form, "MenuItem14")))
-                Assert.InRange(New EventLog("FullLog").Entries.Count, 0, 4)
+                Assert.Equal(0, New EventLog("FullLog").Entries.Count)
             End Using
         Finally
             EventLog.Delete("FullLog")
